@@ -1,0 +1,1109 @@
+/*
+ * Wraps the video grabber ActiveX component in an AxHost so a form can call it and receive its
+ * events. AttachInterfaces casts the untyped control object to IVideoGrabberNET and stores it in
+ * ocx. Every method in the methods region checks ocx, throws InvalidActiveXStateException while it
+ * is null, and otherwise makes exactly one call on the component and returns the result.
+ * CreateSink connects an AxVideoGrabberNETEventMulticaster to the component's
+ * IVideoGrabberNETEvents connection point, and DetachSink undoes that connection. The internal
+ * RaiseOn methods pass an incoming event on to a subscribed handler, if one is present. Both sink
+ * methods and every method call depend on ocx, so nothing works until AttachInterfaces has
+ * succeeded.
+ */
+namespace AxVidgrab_NET {
+    using System;
+    using System.Windows.Forms;
+    using Vidgrab_NET;
+
+
+    public partial class AxVideoGrabberNET : AxHost {
+        #region methods
+
+        /// <summary>
+        /// Returns a double straight from the component with no cached copy. Two calls in a row can
+        /// therefore differ while playback is running.
+        /// </summary>
+        public virtual double GetPlayerDuration() {
+            // ocx is null until AttachInterfaces has stored the typed interface. It also stays
+            // null if the cast there failed, so a call made too early, or after a failed attach,
+            // stops here.
+            if ((this.ocx == null)) {
+                // Passing the method name and MethodInvoke lets the exception say which member was
+                // used before the component was ready.
+                throw new AxHost.InvalidActiveXStateException("GetPlayerDuration", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            // The result is converted explicitly to double. A whole value such as 120 reaches the
+            // caller as 120.0.
+            returnValue = ((double)(this.ocx.GetPlayerDuration()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// The count is exposed as a double, not an int. A caller that needs an index must convert
+        /// it, for example (int)GetPlayerFrameCount(), which turns 250.0 into 250.
+        /// </summary>
+        public virtual double GetPlayerFrameCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetPlayerFrameCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetPlayerFrameCount()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Being virtual, a derived control can override this or any other getter here. A caller
+        /// holding this type then reaches the override instead of the component.
+        /// </summary>
+        public virtual double GetPlayerFramePosition() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetPlayerFramePosition", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetPlayerFramePosition()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Reading this together with GetPlayerFramePosition takes two separate calls into the
+        /// component. During playback the two values can therefore belong to slightly different
+        /// moments.
+        /// </summary>
+        public virtual double GetPlayerTimePosition() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetPlayerTimePosition", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetPlayerTimePosition()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Nothing on this side checks the value. A caller that divides by it, for example frame
+        /// count over rate, has to handle zero itself.
+        /// </summary>
+        public virtual double GetPlayerFrameRate() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetPlayerFrameRate", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetPlayerFrameRate()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// The state value is returned exactly as the interface call gives it. No mapping,
+        /// validation or defaulting happens in this wrapper.
+        /// </summary>
+        public virtual TxPlayerState GetPlayerState() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetPlayerState", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            TxPlayerState returnValue;
+            returnValue = this.ocx.GetPlayerState();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Integer results like this one are returned without any conversion, unlike the getters
+        /// that cast to double.
+        /// </summary>
+        public virtual int GetRecordingBacktimedFramesCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetRecordingBacktimedFramesCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetRecordingBacktimedFramesCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Boolean results pass straight through from the interface call. A capability check and
+        /// the action it guards are two separate calls.
+        /// </summary>
+        public virtual bool GetRecordingCanPause() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetRecordingCanPause", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetRecordingCanPause();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Uses the same explicit double conversion as the player getters, so its result reads the
+        /// same way as GetPlayerDuration.
+        /// </summary>
+        public virtual double GetRecordingDuration() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetRecordingDuration", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetRecordingDuration()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// The string reference from the interface is handed back as is. A null from the component
+        /// reaches the caller as null, not as an empty string.
+        /// </summary>
+        public virtual string GetRecordingFourCC() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetRecordingFourCC", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetRecordingFourCC();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Width and height are fetched by two separate calls. A caller that needs both pays two
+        /// interop round trips and gets no guarantee they were read together.
+        /// </summary>
+        public virtual int GetRecordingHeight() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetRecordingHeight", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetRecordingHeight();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Pairs with GetRecordingHeight above. Reading both values needs two separate calls into
+        /// the component.
+        /// </summary>
+        public virtual int GetRecordingWidth() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetRecordingWidth", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetRecordingWidth();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// A frame value exposed as a double, like GetPlayerFramePosition. Convert it explicitly
+        /// where an integer frame number is needed.
+        /// </summary>
+        public virtual double GetReencodingStartFrame() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetReencodingStartFrame", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetReencodingStartFrame()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// A separate call from GetReencodingStartFrame, so the frame and the time are read at
+        /// different moments.
+        /// </summary>
+        public virtual double GetReencodingStartTime() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetReencodingStartTime", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetReencodingStartTime()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// An int counter read live on every call. Sampling it twice and subtracting gives the
+        /// change over that interval, for example 12 then 15 gives 3.
+        /// </summary>
+        public virtual int GetDroppedFrameCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDroppedFrameCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetDroppedFrameCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// The value comes back as an int, not an IntPtr. Code that passes it to Windows Forms or
+        /// Win32 APIs must convert it, for example with new IntPtr(value).
+        /// </summary>
+        public virtual int GetDisplay_VideoWindowHandle() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDisplay_VideoWindowHandle", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetDisplay_VideoWindowHandle();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Same int return shape as GetDisplay_VideoWindowHandle, with no conversion to IntPtr on
+        /// this side.
+        /// </summary>
+        public virtual int GetDualDisplay_VideoWindowHandle() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDualDisplay_VideoWindowHandle", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetDualDisplay_VideoWindowHandle();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// The whole list comes back as one string. This wrapper does not split or parse it.
+        /// </summary>
+        public virtual string GetAudioCompressors() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioCompressors", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetAudioCompressors();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// The count is a separate call from GetAudioCompressors. If the component's list changes
+        /// between the two calls, they can disagree.
+        /// </summary>
+        public virtual int GetAudioCompressorsCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioCompressorsCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetAudioCompressorsCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Returns a single string and pairs with GetAudioDevicesCount below, fetched by its own
+        /// call.
+        /// </summary>
+        public virtual string GetAudioDevices() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioDevices", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetAudioDevices();
+            return returnValue;
+        }
+        
+        public virtual int GetAudioDevicesCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioDevicesCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetAudioDevicesCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Single string result, passed through unchanged, like the other list getters in this
+        /// region.
+        /// </summary>
+        public virtual string GetAudioRenderers() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioRenderers", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetAudioRenderers();
+            return returnValue;
+        }
+        
+        public virtual int GetAudioRenderersCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioRenderersCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetAudioRenderersCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Shares its shape with GetDisplay_VideoHeight but makes a different interface call. The
+        /// two displays are read independently.
+        /// </summary>
+        public virtual int GetDualDisplay_VideoHeight() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDualDisplay_VideoHeight", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetDualDisplay_VideoHeight();
+            return returnValue;
+        }
+        
+        public virtual int GetDualDisplay_VideoWidth() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDualDisplay_VideoWidth", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetDualDisplay_VideoWidth();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Returns the component's TxFrameGrabberRGBFormat value unchanged. There is no setter in
+        /// this region.
+        /// </summary>
+        public virtual TxFrameGrabberRGBFormat GetFrameGrabberCurrentRGBFormat() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetFrameGrabberCurrentRGBFormat", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            TxFrameGrabberRGBFormat returnValue;
+            returnValue = this.ocx.GetFrameGrabberCurrentRGBFormat();
+            return returnValue;
+        }
+        
+        public virtual bool GetHoldRecording() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetHoldRecording", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetHoldRecording();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// An int selector read live. This class keeps no local copy to compare against.
+        /// </summary>
+        public virtual int GetImageOverlaySelector() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetImageOverlaySelector", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetImageOverlaySelector();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// A ratio returned through the explicit double conversion. For a 640 by 480 picture, a
+        /// caller comparing it with width over height would expect 1.333.
+        /// </summary>
+        public virtual double GetImageRatio() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetImageRatio", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetImageRatio()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Read on demand, so a handler can call it during an event to learn the component's
+        /// current state.
+        /// </summary>
+        public virtual bool GetInFrameProgressEvent() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetInFrameProgressEvent", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetInFrameProgressEvent();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsAnalogVideoDecoderAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsAnalogVideoDecoderAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsAnalogVideoDecoderAvailable();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsAudioCrossbarAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsAudioCrossbarAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsAudioCrossbarAvailable();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Returns TxTriState rather than bool. Callers must compare it against that type's members
+        /// instead of using it directly as an if condition.
+        /// </summary>
+        public virtual TxTriState GetIsAudioInputBalanceAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsAudioInputBalanceAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            TxTriState returnValue;
+            returnValue = this.ocx.GetIsAudioInputBalanceAvailable();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsCameraControlAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsCameraControlAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsCameraControlAvailable();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// One of a run of plain bool getters. Each crosses into the component once and keeps
+        /// nothing locally.
+        /// </summary>
+        public virtual bool GetIsDigitalVideoIn() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsDigitalVideoIn", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsDigitalVideoIn();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsDVCommandAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsDVCommandAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsDVCommandAvailable();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsHorizontalSyncLocked() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsHorizontalSyncLocked", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsHorizontalSyncLocked();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsMpegStream() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsMpegStream", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsMpegStream();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Another TxTriState result, like GetIsAudioInputBalanceAvailable. Handle it the same way,
+        /// not as a bool.
+        /// </summary>
+        public virtual TxTriState GetIsPlayerAudioStreamAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsPlayerAudioStreamAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            TxTriState returnValue;
+            returnValue = this.ocx.GetIsPlayerAudioStreamAvailable();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Read separately from the audio stream check, so the two results come from two distinct
+        /// calls.
+        /// </summary>
+        public virtual TxTriState GetIsPlayerVideoStreamAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsPlayerVideoStreamAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            TxTriState returnValue;
+            returnValue = this.ocx.GetIsPlayerVideoStreamAvailable();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsRecordingPaused() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsRecordingPaused", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsRecordingPaused();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// This bool getter breaks the GetIs naming pattern of its neighbours, but it forwards the
+        /// call the same way.
+        /// </summary>
+        public virtual bool GetTimeCodeReaderAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetTimeCodeReaderAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetTimeCodeReaderAvailable();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsTVAudioAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsTVAudioAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsTVAudioAvailable();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Polling this in a loop makes one interop call per iteration. Nothing here caches or
+        /// throttles it.
+        /// </summary>
+        public virtual bool GetIsTVAutoTuneRunning() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsTVAutoTuneRunning", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsTVAutoTuneRunning();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsTVTunerAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsTVTunerAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsTVTunerAvailable();
+            return returnValue;
+        }
+        
+        public virtual bool GetIsVideoControlAvailable() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetIsVideoControlAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetIsVideoControlAvailable();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Cursor values live only in the component. This class has no field for them, so each read
+        /// asks the component again.
+        /// </summary>
+        public virtual TxCursors GetBusyCursor() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetBusyCursor", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            TxCursors returnValue;
+            returnValue = this.ocx.GetBusyCursor();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// The value is forwarded without any range or enum check. Whatever TxCursors value is
+        /// passed reaches the component.
+        /// </summary>
+        public virtual void SetBusyCursor(TxCursors value) {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("SetBusyCursor", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            this.ocx.SetBusyCursor(value);
+        }
+        
+        public virtual TxCursors GetVideoCursor() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetVideoCursor", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            TxCursors returnValue;
+            returnValue = this.ocx.GetVideoCursor();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Like SetBusyCursor, this throws InvalidActiveXStateException instead of storing the
+        /// value when ocx is not yet set, so set cursors only after the control exists.
+        /// </summary>
+        public virtual void SetVideoCursor(TxCursors value) {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("SetVideoCursor", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            this.ocx.SetVideoCursor(value);
+        }
+        
+        public virtual TxCursors GetNormalCursor() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetNormalCursor", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            TxCursors returnValue;
+            returnValue = this.ocx.GetNormalCursor();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Completes the three cursor get/set pairs. Each setter is a single call with no return
+        /// value and no local state.
+        /// </summary>
+        public virtual void SetNormalCursor(TxCursors value) {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("SetNormalCursor", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            this.ocx.SetNormalCursor(value);
+        }
+        
+        /// <summary>
+        /// A list string whose count is fetched by GetAnalogVideoStandardsCount in a separate call.
+        /// </summary>
+        public virtual string GetAnalogVideoStandards() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAnalogVideoStandards", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetAnalogVideoStandards();
+            return returnValue;
+        }
+        
+        public virtual int GetAnalogVideoStandardsCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAnalogVideoStandardsCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetAnalogVideoStandardsCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// An int read live from the component, with no bounds applied here.
+        /// </summary>
+        public virtual int GetBufferCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetBufferCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetBufferCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// A single string list paired with GetASFProfilesCount below. The two calls are not
+        /// atomic.
+        /// </summary>
+        public virtual string GetASFProfiles() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetASFProfiles", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetASFProfiles();
+            return returnValue;
+        }
+        
+        public virtual int GetASFProfilesCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetASFProfilesCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetASFProfilesCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// An int level value passed through unclamped. Any range it follows comes from the
+        /// component.
+        /// </summary>
+        public virtual int GetAudioBalance() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioBalance", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetAudioBalance();
+            return returnValue;
+        }
+        
+        public virtual string GetAudioCompressorName() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioCompressorName", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetAudioCompressorName();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// A separate value from GetAudioBalance, read by its own interface call.
+        /// </summary>
+        public virtual int GetAudioInputBalance() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioInputBalance", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetAudioInputBalance();
+            return returnValue;
+        }
+        
+        public virtual int GetAudioInputLevel() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioInputLevel", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetAudioInputLevel();
+            return returnValue;
+        }
+        
+        public virtual bool GetAudioInputMono() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioInputMono", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetAudioInputMono();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// A list string paired with GetAudioInputsCount, read by a separate call.
+        /// </summary>
+        public virtual string GetAudioInputs() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioInputs", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetAudioInputs();
+            return returnValue;
+        }
+        
+        public virtual int GetAudioInputsCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioInputsCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetAudioInputsCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// The name string is returned unchanged, and a null from the interface stays null.
+        /// </summary>
+        public virtual string GetAudioDeviceName() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioDeviceName", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetAudioDeviceName();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Formats come back as one string with no parsing on this side and no matching count
+        /// method in this region.
+        /// </summary>
+        public virtual string GetAudioFormats() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioFormats", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetAudioFormats();
+            return returnValue;
+        }
+        
+        public virtual string GetAudioRendererName() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioRendererName", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetAudioRendererName();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// An int volume read live. There is no setter in this region, so this class only exposes
+        /// reading it.
+        /// </summary>
+        public virtual int GetAudioVolume() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetAudioVolume", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetAudioVolume();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Read on every call with no local flag, so it reflects the component's answer at that
+        /// moment only.
+        /// </summary>
+        public virtual bool GetBusy() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetBusy", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            bool returnValue;
+            returnValue = this.ocx.GetBusy();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Only the maximum cropping values have getters in this region. Each is read by its own
+        /// call.
+        /// </summary>
+        public virtual int GetCropping_YMax() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetCropping_YMax", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetCropping_YMax();
+            return returnValue;
+        }
+        
+        public virtual int GetCropping_XMax() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetCropping_XMax", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetCropping_XMax();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// A separate call from GetPlayerFrameRate, converted to double in the same way.
+        /// </summary>
+        public virtual double GetCurrentFrameRate() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetCurrentFrameRate", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetCurrentFrameRate()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Returns TxCurrentState unchanged. This differs from GetPlayerState and is read by a
+        /// different interface call.
+        /// </summary>
+        public virtual TxCurrentState GetCurrentState() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetCurrentState", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            TxCurrentState returnValue;
+            returnValue = this.ocx.GetCurrentState();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// A counter exposed as a double. Convert it explicitly before comparing it with the int
+        /// GetDroppedFrameCount.
+        /// </summary>
+        public virtual double GetDeliveredFrames() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDeliveredFrames", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            double returnValue;
+            returnValue = ((double)(this.ocx.GetDeliveredFrames()));
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// A list string paired with GetDirectShowFiltersCount, read by its own call.
+        /// </summary>
+        public virtual string GetDirectShowFilters() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDirectShowFilters", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            string returnValue;
+            returnValue = this.ocx.GetDirectShowFilters();
+            return returnValue;
+        }
+        
+        public virtual int GetDirectShowFiltersCount() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDirectShowFiltersCount", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetDirectShowFiltersCount();
+            return returnValue;
+        }
+        
+        /// <summary>
+        /// Pairs with GetDisplay_VideoWidth. The width and height are read by two calls, not one.
+        /// </summary>
+        public virtual int GetDisplay_VideoHeight() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDisplay_VideoHeight", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetDisplay_VideoHeight();
+            return returnValue;
+        }
+        
+        public virtual int GetDisplay_VideoWidth() {
+            if ((this.ocx == null)) {
+                throw new AxHost.InvalidActiveXStateException("GetDisplay_VideoWidth", AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            int returnValue;
+            returnValue = this.ocx.GetDisplay_VideoWidth();
+            return returnValue;
+        }
+        #endregion
+        
+        /// <summary>
+        /// AxHost calls this to connect events. Any exception is swallowed, so a failed connection
+        /// leaves the control usable for method calls but raising no events, and cookie is not
+        /// assigned.
+        /// </summary>
+        protected override void CreateSink() {
+            // Create the event multicaster and connect the event handlers.
+            try {
+                // The multicaster is built around this control before the connection is made, so
+                // it is ready when the first callback arrives.
+                this.eventMulticaster = new AxVideoGrabberNETEventMulticaster(this);
+                // The connection uses ocx as its source, so AttachInterfaces must already have set
+                // it. The returned cookie is the only handle DetachSink has to undo the
+                // connection.
+                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, eventMulticaster, typeof(IVideoGrabberNETEvents));
+            }
+            catch (System.Exception ) {
+            }
+        }
+
+        /// <summary>
+        /// AxHost calls this when events must stop. Exceptions are swallowed so that a broken or
+        /// missing connection does not interrupt teardown.
+        /// </summary>
+        protected override void DetachSink() {
+            // Disconnect the event multicaster from the event handlers.
+            try {
+                // If CreateSink never assigned cookie, this call fails and the surrounding catch
+                // hides the failure.
+                this.cookie.Disconnect();
+            }
+            catch (System.Exception ) {
+            }
+        }
+
+        /// <summary>
+        /// GetOcx returns the component as an untyped object. If it does not implement
+        /// IVideoGrabberNET, the cast throws, the catch leaves ocx unassigned, and every method
+        /// above then throws InvalidActiveXStateException.
+        /// </summary>
+        protected override void AttachInterfaces() {
+            // Initialize the ocx private variable
+            // using the application's untyped ocx value.
+            try {
+                this.ocx = ((IVideoGrabberNET)(this.GetOcx()));
+            }
+            catch (System.Exception ) {
+            }
+        }
+
+        /// <summary>
+        /// Each RaiseOn method checks one field for null and calls it with the same sender and
+        /// arguments. An event with no subscriber is dropped without error.
+        /// </summary>
+        internal void RaiseOnOnReinitializing(object sender, System.EventArgs e) {
+            if ((this.a != null)) {
+                this.a(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// The sender is forwarded exactly as received; this method does not substitute the control
+        /// for it.
+        /// </summary>
+        internal void RaiseOnOnResizeVideo(object sender, IVideoGrabberNETEvents_OnResizeVideoEvent e) {
+            if ((this.b != null)) {
+                this.b(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Handlers run synchronously inside this call. An exception thrown by a handler propagates
+        /// back to whoever called this method, since nothing here catches it.
+        /// </summary>
+        internal void RaiseOnOnTextOverlayScrollingCompleted(object sender, IVideoGrabberNETEvents_OnTextOverlayScrollingCompletedEvent e) {
+            if ((this.c != null)) {
+                this.c(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Follows the same null-check-then-call pattern, with its own argument type and its own
+        /// field.
+        /// </summary>
+        internal void RaiseOnOnThreadSync(object sender, IVideoGrabberNETEvents_OnThreadSyncEvent e) {
+            if ((this.d != null)) {
+                this.d(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Events without data use System.EventArgs instead of a dedicated argument class.
+        /// </summary>
+        internal void RaiseOnOnTVChannelScanCompleted(object sender, System.EventArgs e) {
+            if ((this.f != null)) {
+                this.f(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// The start of a scan has its own argument type, while the completion on
+        /// RaiseOnOnTVChannelScanCompleted carries plain EventArgs.
+        /// </summary>
+        internal void RaiseOnOnTVChannelScanStarted(object sender, IVideoGrabberNETEvents_OnTVChannelScanStartedEvent e) {
+            if ((this.g != null)) {
+                this.g(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// The argument object is handed to the handler as received, without inspection.
+        /// </summary>
+        internal void RaiseOnOnTVChannelSelected(object sender, IVideoGrabberNETEvents_OnTVChannelSelectedEvent e) {
+            if ((this.h != null)) {
+                this.h(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Checks its own field, so subscribing to any other event here does not deliver this one.
+        /// </summary>
+        internal void RaiseOnOnVideoCompressionSettings(object sender, IVideoGrabberNETEvents_OnVideoCompressionSettingsEvent e) {
+            if ((this.i != null)) {
+                this.i(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Another argument-free event that forwards the sender and EventArgs unchanged.
+        /// </summary>
+        internal void RaiseOnOnVideoDeviceSelected(object sender, System.EventArgs e) {
+            if ((this.j != null)) {
+                this.j(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Runs the handler synchronously, so the caller resumes only after the handler has
+        /// returned.
+        /// </summary>
+        internal void RaiseOnOnVideoFromBitmapsNextFrameNeeded(object sender, IVideoGrabberNETEvents_OnVideoFromBitmapsNextFrameNeededEvent e) {
+            if ((this.k != null)) {
+                this.k(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Same pattern, with its own argument type and its own field.
+        /// </summary>
+        internal void RaiseOnOnFrameOverlayUsingDIB(object sender, IVideoGrabberNETEvents_OnFrameOverlayUsingDIBEvent e) {
+            if ((this.l != null)) {
+                this.l(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// One of two frame progress variants, each with its own argument type and field.
+        /// Subscribing to one does not deliver the other.
+        /// </summary>
+        internal void RaiseOnOnFrameProgress(object sender, IVideoGrabberNETEvents_OnFrameProgressEvent e) {
+            if ((this.m != null)) {
+                this.m(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// The second frame progress variant, raised through a separate field from
+        /// RaiseOnOnFrameProgress.
+        /// </summary>
+        internal void RaiseOnOnFrameProgress2(object sender, IVideoGrabberNETEvents_OnFrameProgress2Event e) {
+            if ((this.n != null)) {
+                this.n(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// The last raise method here. It carries plain EventArgs and, like the rest, does nothing
+        /// when no handler is present.
+        /// </summary>
+        internal void RaiseOnOnGraphBuilt(object sender, System.EventArgs e) {
+            if ((this.o != null)) {
+                this.o(sender, e);
+            }
+        }
+    }
+}

@@ -1,0 +1,9 @@
+using System;
+
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnAudioPeakEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnAudioPeakEventHandler(object sender, EventArgs e);
+}

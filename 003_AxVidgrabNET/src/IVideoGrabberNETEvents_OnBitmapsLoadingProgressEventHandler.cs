@@ -1,0 +1,7 @@
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnBitmapsLoadingProgressEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnBitmapsLoadingProgressEventHandler(int loadedCount, int totalCount, int overlayLastBitmapElapsedTimeMilliseconds, ref bool cancelLoadingBitmaps);
+}

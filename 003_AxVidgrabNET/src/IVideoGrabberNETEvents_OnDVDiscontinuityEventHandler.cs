@@ -1,0 +1,9 @@
+using System;
+
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnDVDiscontinuityEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnDVDiscontinuityEventHandler(object sender, EventArgs e);
+}

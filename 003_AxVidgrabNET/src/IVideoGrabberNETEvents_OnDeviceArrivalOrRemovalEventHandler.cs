@@ -1,0 +1,9 @@
+using System;
+
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnDeviceArrivalOrRemovalEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnDeviceArrivalOrRemovalEventHandler(object sender, EventArgs e);
+}

@@ -1,0 +1,7 @@
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnDirectNetworkStreamingLicenseFileExpireEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnDirectNetworkStreamingLicenseFileExpireEventHandler(int day, int month, int year);
+}

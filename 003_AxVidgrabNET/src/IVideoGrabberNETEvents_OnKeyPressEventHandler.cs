@@ -1,0 +1,7 @@
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnKeyPressEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnKeyPressEventHandler(object sender, AxVidgrab_NET._IVideoGrabberNETEvents_OnKeyPressEvent e);
+}

@@ -1,0 +1,9 @@
+using System;
+
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnMotionDetectedEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnMotionDetectedEventHandler(object sender, EventArgs e);
+}

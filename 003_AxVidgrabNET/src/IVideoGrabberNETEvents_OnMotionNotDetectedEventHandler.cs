@@ -1,0 +1,9 @@
+using System;
+
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnMotionNotDetectedEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnMotionNotDetectedEventHandler(object sender, EventArgs e);
+}

@@ -1,0 +1,7 @@
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnMouseMoveEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnMouseMoveEventHandler(object sender, AxVidgrab_NET._IVideoGrabberNETEvents_OnMouseMoveEvent e);
+}

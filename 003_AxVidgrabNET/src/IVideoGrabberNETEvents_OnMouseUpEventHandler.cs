@@ -1,0 +1,7 @@
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnMouseUpEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnMouseUpEventHandler(object sender, AxVidgrab_NET._IVideoGrabberNETEvents_OnMouseUpEvent e);
+}

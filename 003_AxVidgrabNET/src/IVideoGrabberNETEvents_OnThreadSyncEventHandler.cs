@@ -1,0 +1,9 @@
+using System;
+
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnThreadSyncEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnThreadSyncEventHandler(object sender, EventArgs e);
+}

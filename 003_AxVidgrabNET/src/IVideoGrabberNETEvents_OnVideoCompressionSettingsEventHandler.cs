@@ -1,0 +1,9 @@
+using System;
+
+namespace AxVidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnVideoCompressionSettingsEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnVideoCompressionSettingsEventHandler(EventArgs e);
+}

@@ -1,0 +1,44 @@
+Imports System.Net.Mail
+Imports System.Text
+
+Public Class SendErr
+    Public Shared Sub SendError(ByVal XCept As String)
+        Try
+
+            Dim sPlainBody As String
+            Dim mailbody As AlternateView
+            Dim HTMLbody As String
+            Dim Obj As New MailMessage("reports@vendor.example", "reports@vendor.example")
+
+            Obj.Subject = "Compacting good" & strPracName & "  " & strPracZip & " " & iBuildNo & "  " & iMemory & " MB"
+            HTMLbody = "text/html"
+
+            Dim B As StringBuilder = New StringBuilder
+            With B
+
+                .Append("<p>" & Environment.NewLine)
+
+                .Append("     <pre>" & Environment.NewLine)
+                .Append(XCept & Environment.NewLine)
+                .Append("     </pre>" & Environment.NewLine)
+
+                .Append("</p>" & Environment.NewLine)
+
+            End With
+            sPlainBody = B.ToString
+            Obj.Body = sPlainBody
+            mailbody = AlternateView.CreateAlternateViewFromString(sPlainBody, Nothing, HTMLbody)
+            Obj.AlternateViews.Add(mailbody)
+
+            Dim SmtpMail As New SmtpClient("203.0.113.10")
+            SmtpMail.Port = 2525
+            SmtpMail.EnableSsl = False
+            SmtpMail.Credentials = New System.Net.NetworkCredential("reports@vendor.example", "<SMTP_PASSWORD>") '-----For Using Password Credential
+
+            SmtpMail.Send(Obj)
+
+        Catch ex As Exception
+        End Try
+        sCatchErr = XCept
+    End Sub
+End Class
