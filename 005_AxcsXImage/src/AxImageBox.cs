@@ -7,7 +7,6 @@ namespace AxcsXImage
     using System.Drawing.Design;
     using System.Drawing;
     using System.ComponentModel.Design;
-    using stdole;
 
 	#region AxHost ImageBox Wrapper
     public partial class AxImageBox : AxHost
