@@ -45,6 +45,8 @@ namespace CDRDicom
         [DispId(10), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.IDispatch)]
         public virtual extern object CreateDataQuery();
+        public virtual extern event ICDRApplicationEvents_OnAcquireImageEventHandler OnAcquireImage;
+        public virtual extern event ICDRApplicationEvents_OnQuitEventHandler OnQuit;
     }
     
     
@@ -320,6 +322,9 @@ namespace CDRDicom
         /// </summary>
         [DispId(0x6b), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern bool ImportImage([MarshalAs(UnmanagedType.BStr)] string ImageFilePath, [Optional, MarshalAs(UnmanagedType.Struct), In] object image);
+        public virtual extern event IExamDocumentEvents_OnNewExamEventHandler OnNewExam;
+        public virtual extern event IExamDocumentEvents_OnOpenPatientEventHandler OnOpenPatient;
+        public virtual extern event IExamDocumentEvents_OnCloseEventHandler OnClose;
     }
     
     
@@ -611,6 +616,12 @@ namespace CDRDicom
     }
     
     
+    [ComImport, Guid("E7D0A247-0C4C-11D6-8294-00B0D0403E92"), CoClass(typeof(ApplicationClass))]
+    public interface Application : ICDRApplication, ICDRApplicationEvents_Event
+    {
+    }
+    
+    
     /// <summary>
     /// ComVisible(false) keeps the handler delegates out of anything exported to COM. They serve
     /// only .NET subscribers.
@@ -659,6 +670,12 @@ namespace CDRDicom
     }
     
     
+    [ComImport, Guid("9E9DA866-0F4A-11D6-8296-00B0D0403E92"), CoClass(typeof(ExamDocumentClass))]
+    public interface ExamDocument : IExamDocument, IExamDocumentEvents_Event
+    {
+    }
+    
+    
     /// <summary>
     /// Handler type stored by sink helpers for OnClose. It carries no data.
     /// </summary>
@@ -690,6 +707,13 @@ namespace CDRDicom
         void OnQuit();
     }
     
+    [ComEventInterface(typeof(ICDRApplicationEvents), typeof(ICDRApplicationEvents_EventProvider)), ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public interface ICDRApplicationEvents_Event
+    {
+        event ICDRApplicationEvents_OnAcquireImageEventHandler OnAcquireImage;
+        event ICDRApplicationEvents_OnQuitEventHandler OnQuit;
+    }
+    
     /// <summary>
     /// Outgoing interface for exam documents. Its Guid is the IID that
     /// IExamDocumentEvents_EventProvider.Init looks up.
@@ -706,5 +730,13 @@ namespace CDRDicom
         void OnOpenPatient([MarshalAs(UnmanagedType.IDispatch), In] object Patient);
         [DispId(3), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void OnClose();
+    }
+    
+    [ComEventInterface(typeof(IExamDocumentEvents), typeof(IExamDocumentEvents_EventProvider)), ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public interface IExamDocumentEvents_Event
+    {
+        event IExamDocumentEvents_OnNewExamEventHandler OnNewExam;
+        event IExamDocumentEvents_OnOpenPatientEventHandler OnOpenPatient;
+        event IExamDocumentEvents_OnCloseEventHandler OnClose;
     }
 }

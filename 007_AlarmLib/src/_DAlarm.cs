@@ -10,6 +10,24 @@ namespace AlarmLib
     [ComImport]
     public interface _DAlarm
     {
+        [DispId(1)]
+        string DateFormat { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(-514)]
+        bool Enabled { get; set; }
+
+        [DispId(2)]
+        string Version { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(4)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        string get_AlarmTime(int index);
+
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(4)]
+        void set_AlarmTime(int index, [MarshalAs(UnmanagedType.BStr)] string param0);
+
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(3)]
         void Clear();

@@ -20,4 +20,14 @@ namespace AlarmLib
         [DispId(2)]
         void NewDate([MarshalAs(UnmanagedType.BStr)] ref string DateNow);
     }
+
+    [ComEventInterface(typeof(_DAlarmEvents), typeof(_DAlarmEvents_EventProvider))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
+    [ComVisible(false)]
+    public interface _DAlarmEvents_Event
+    {
+        event _DAlarmEvents_AlarmEventHandler Alarm;
+
+        event _DAlarmEvents_NewDateEventHandler NewDate;
+    }
 }
