@@ -976,8 +976,8 @@ namespace AxVidgrab_NET {
         /// arguments. An event with no subscriber is dropped without error.
         /// </summary>
         internal void RaiseOnOnReinitializing(object sender, System.EventArgs e) {
-            if ((this.a != null)) {
-                this.a(sender, e);
+            if ((this.eventHandler1 != null)) {
+                this.eventHandler1(sender, e);
             }
         }
         
@@ -986,8 +986,8 @@ namespace AxVidgrab_NET {
         /// for it.
         /// </summary>
         internal void RaiseOnOnResizeVideo(object sender, IVideoGrabberNETEvents_OnResizeVideoEvent e) {
-            if ((this.b != null)) {
-                this.b(sender, e);
+            if ((this.resizeVideoHandler != null)) {
+                this.resizeVideoHandler(sender, e);
             }
         }
         
@@ -996,8 +996,8 @@ namespace AxVidgrab_NET {
         /// back to whoever called this method, since nothing here catches it.
         /// </summary>
         internal void RaiseOnOnTextOverlayScrollingCompleted(object sender, IVideoGrabberNETEvents_OnTextOverlayScrollingCompletedEvent e) {
-            if ((this.c != null)) {
-                this.c(sender, e);
+            if ((this.textOverlayScrollingCompletedHandler != null)) {
+                this.textOverlayScrollingCompletedHandler(sender, e);
             }
         }
         
@@ -1006,8 +1006,8 @@ namespace AxVidgrab_NET {
         /// field.
         /// </summary>
         internal void RaiseOnOnThreadSync(object sender, IVideoGrabberNETEvents_OnThreadSyncEvent e) {
-            if ((this.d != null)) {
-                this.d(sender, e);
+            if ((this.threadSyncHandler != null)) {
+                this.threadSyncHandler(sender, e);
             }
         }
         
@@ -1015,8 +1015,8 @@ namespace AxVidgrab_NET {
         /// Events without data use System.EventArgs instead of a dedicated argument class.
         /// </summary>
         internal void RaiseOnOnTVChannelScanCompleted(object sender, System.EventArgs e) {
-            if ((this.f != null)) {
-                this.f(sender, e);
+            if ((this.eventHandler2 != null)) {
+                this.eventHandler2(sender, e);
             }
         }
         
@@ -1025,8 +1025,8 @@ namespace AxVidgrab_NET {
         /// RaiseOnOnTVChannelScanCompleted carries plain EventArgs.
         /// </summary>
         internal void RaiseOnOnTVChannelScanStarted(object sender, IVideoGrabberNETEvents_OnTVChannelScanStartedEvent e) {
-            if ((this.g != null)) {
-                this.g(sender, e);
+            if ((this.tvChannelScanStartedHandler != null)) {
+                this.tvChannelScanStartedHandler(sender, e);
             }
         }
         
@@ -1034,8 +1034,8 @@ namespace AxVidgrab_NET {
         /// The argument object is handed to the handler as received, without inspection.
         /// </summary>
         internal void RaiseOnOnTVChannelSelected(object sender, IVideoGrabberNETEvents_OnTVChannelSelectedEvent e) {
-            if ((this.h != null)) {
-                this.h(sender, e);
+            if ((this.tvChannelSelectedHandler != null)) {
+                this.tvChannelSelectedHandler(sender, e);
             }
         }
         
@@ -1043,8 +1043,8 @@ namespace AxVidgrab_NET {
         /// Checks its own field, so subscribing to any other event here does not deliver this one.
         /// </summary>
         internal void RaiseOnOnVideoCompressionSettings(object sender, IVideoGrabberNETEvents_OnVideoCompressionSettingsEvent e) {
-            if ((this.i != null)) {
-                this.i(sender, e);
+            if ((this.videoCompressionSettingsHandler != null)) {
+                this.videoCompressionSettingsHandler(sender, e);
             }
         }
         
@@ -1052,8 +1052,8 @@ namespace AxVidgrab_NET {
         /// Another argument-free event that forwards the sender and EventArgs unchanged.
         /// </summary>
         internal void RaiseOnOnVideoDeviceSelected(object sender, System.EventArgs e) {
-            if ((this.j != null)) {
-                this.j(sender, e);
+            if ((this.eventHandler3 != null)) {
+                this.eventHandler3(sender, e);
             }
         }
         
@@ -1062,8 +1062,8 @@ namespace AxVidgrab_NET {
         /// returned.
         /// </summary>
         internal void RaiseOnOnVideoFromBitmapsNextFrameNeeded(object sender, IVideoGrabberNETEvents_OnVideoFromBitmapsNextFrameNeededEvent e) {
-            if ((this.k != null)) {
-                this.k(sender, e);
+            if ((this.videoFromBitmapsNextFrameNeededHandler != null)) {
+                this.videoFromBitmapsNextFrameNeededHandler(sender, e);
             }
         }
         
@@ -1071,8 +1071,8 @@ namespace AxVidgrab_NET {
         /// Same pattern, with its own argument type and its own field.
         /// </summary>
         internal void RaiseOnOnFrameOverlayUsingDIB(object sender, IVideoGrabberNETEvents_OnFrameOverlayUsingDIBEvent e) {
-            if ((this.l != null)) {
-                this.l(sender, e);
+            if ((this.frameOverlayUsingDibHandler != null)) {
+                this.frameOverlayUsingDibHandler(sender, e);
             }
         }
         
@@ -1081,8 +1081,8 @@ namespace AxVidgrab_NET {
         /// Subscribing to one does not deliver the other.
         /// </summary>
         internal void RaiseOnOnFrameProgress(object sender, IVideoGrabberNETEvents_OnFrameProgressEvent e) {
-            if ((this.m != null)) {
-                this.m(sender, e);
+            if ((this.frameProgressHandler != null)) {
+                this.frameProgressHandler(sender, e);
             }
         }
         
@@ -1091,8 +1091,8 @@ namespace AxVidgrab_NET {
         /// RaiseOnOnFrameProgress.
         /// </summary>
         internal void RaiseOnOnFrameProgress2(object sender, IVideoGrabberNETEvents_OnFrameProgress2Event e) {
-            if ((this.n != null)) {
-                this.n(sender, e);
+            if ((this.frameProgress2Handler != null)) {
+                this.frameProgress2Handler(sender, e);
             }
         }
         
@@ -1101,8 +1101,8 @@ namespace AxVidgrab_NET {
         /// when no handler is present.
         /// </summary>
         internal void RaiseOnOnGraphBuilt(object sender, System.EventArgs e) {
-            if ((this.o != null)) {
-                this.o(sender, e);
+            if ((this.eventHandler4 != null)) {
+                this.eventHandler4(sender, e);
             }
         }
     }

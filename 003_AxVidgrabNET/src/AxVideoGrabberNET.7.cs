@@ -28,13 +28,13 @@ namespace AxVidgrab_NET
 			// on this object; without it, two threads subscribing at once could lose one handler.
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ br += value; }
+			{ eventHandler22 += value; }
 			// Remove takes the same instance lock, so it cannot interleave with an add. Removing a
 			// handler that was never added leaves the list as it was, as delegate subtraction
 			// does.
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ br -= value; }
+			{ eventHandler22 -= value; }
 		}
 
 		/// <summary>
@@ -45,10 +45,10 @@ namespace AxVidgrab_NET
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ bs += value; }
+			{ dvDiscontinuityHandler += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ bs -= value; }
+			{ dvDiscontinuityHandler -= value; }
 		}
 
 		/// <summary>
@@ -59,30 +59,30 @@ namespace AxVidgrab_NET
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ bt += value; }
+			{ dvCommandCompletedHandler += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ bt -= value; }
+			{ dvCommandCompletedHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnEnumerateWindowsEventHandler OnEnumerateWindows
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ bu += value; }
+			{ enumerateWindowsHandler += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ bu -= value; }
+			{ enumerateWindowsHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnFilterSelectedEventHandler OnFilterSelected
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ bv += value; }
+			{ filterSelectedHandler += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ bv -= value; }
+			{ filterSelectedHandler -= value; }
 		}
 
 		/// <summary>
@@ -93,10 +93,10 @@ namespace AxVidgrab_NET
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ bw += value; }
+			{ eventHandler23 += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ bw -= value; }
+			{ eventHandler23 -= value; }
 		}
 
 		/// <summary>
@@ -107,30 +107,30 @@ namespace AxVidgrab_NET
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ bx += value; }
+			{ frameBitmapHandler += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ bx -= value; }
+			{ frameBitmapHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnFrameCaptureCompletedEventHandler OnFrameCaptureCompleted
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ bz += value; }
+			{ frameCaptureCompletedHandler += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ bz -= value; }
+			{ frameCaptureCompletedHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnFrameOverlayUsingDCEventHandler OnFrameOverlayUsingDC
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ ca += value; }
+			{ frameOverlayUsingDcHandler += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ ca -= value; }
+			{ frameOverlayUsingDcHandler -= value; }
 		}
 
 		/// <summary>

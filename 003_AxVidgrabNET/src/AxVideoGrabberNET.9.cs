@@ -12,8 +12,6 @@ namespace AxVidgrab_NET
 
     using Vidgrab_NET;
 
-    [ System.ComponentModel.DesignTimeVisible(true)]
-    [ System.Windows.Forms.AxHost.ClsidAttribute("{E5BAE608-7264-462B-93D6-6B4D73DE9F91}")]
     public partial class AxVideoGrabberNET : System.Windows.Forms.AxHost
     {
 
@@ -27,13 +25,13 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnInactive(object sender, System.EventArgs e)
         {
-            if ((OnInactive != null))
+            if ((eventHandler5 != null))
             {
                 // sender is passed through as received rather than replaced by this control, so
                 // handlers see whatever object the caller named. If one handler throws, the
                 // handlers after it do not run and the exception reaches the caller of this
                 // method.
-                OnInactive(sender, e);
+                eventHandler5(sender, e);
             }
         }
 
@@ -43,9 +41,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnLastCommandCompleted(object sender, System.EventArgs e)
         {
-            if ((OnLastCommandCompleted != null))
+            if ((eventHandler6 != null))
             {
-                OnLastCommandCompleted(sender, e);
+                eventHandler6(sender, e);
             }
         }
 
@@ -56,9 +54,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnKeyPress(object sender, IVideoGrabberNETEvents_OnKeyPressEvent e)
         {
-            if ((OnKeyPress != null))
+            if ((keyPressHandler != null))
             {
-                OnKeyPress(sender, e);
+                keyPressHandler(sender, e);
             }
         }
 
@@ -68,9 +66,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnLog(object sender, IVideoGrabberNETEvents_OnLogEvent e)
         {
-            if ((OnLog != null))
+            if ((logHandler != null))
             {
-                OnLog(sender, e);
+                logHandler(sender, e);
             }
         }
 
@@ -81,9 +79,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnMotionDetected(object sender, IVideoGrabberNETEvents_OnMotionDetectedEvent e)
         {
-            if ((OnMotionDetected != null))
+            if ((motionDetectedHandler != null))
             {
-                OnMotionDetected(sender, e);
+                motionDetectedHandler(sender, e);
             }
         }
 
@@ -93,9 +91,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnMotionNotDetected(object sender, IVideoGrabberNETEvents_OnMotionNotDetectedEvent e)
         {
-            if ((OnMotionNotDetected != null))
+            if ((motionNotDetectedHandler != null))
             {
-                OnMotionNotDetected(sender, e);
+                motionNotDetectedHandler(sender, e);
             }
         }
 
@@ -105,9 +103,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnMouseDown(object sender, IVideoGrabberNETEvents_OnMouseDownEvent e)
         {
-            if ((OnMouseDown != null))
+            if ((mouseDownHandler != null))
             {
-                OnMouseDown(sender, e);
+                mouseDownHandler(sender, e);
             }
         }
 
@@ -117,9 +115,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnMouseMove(object sender, IVideoGrabberNETEvents_OnMouseMoveEvent e)
         {
-            if ((OnMouseMove != null))
+            if ((mouseMoveHandler != null))
             {
-                OnMouseMove(sender, e);
+                mouseMoveHandler(sender, e);
             }
         }
 
@@ -128,9 +126,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnMouseUp(object sender, IVideoGrabberNETEvents_OnMouseUpEvent e)
         {
-            if ((OnMouseUp != null))
+            if ((mouseUpHandler != null))
             {
-                OnMouseUp(sender, e);
+                mouseUpHandler(sender, e);
             }
         }
 
@@ -139,9 +137,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnMouseWheel(object sender, IVideoGrabberNETEvents_OnMouseWheelEvent e)
         {
-            if ((OnMouseWheel != null))
+            if ((mouseWheelHandler != null))
             {
-                OnMouseWheel(sender, e);
+                mouseWheelHandler(sender, e);
             }
         }
 
@@ -150,9 +148,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnNoVideoDevices(object sender, System.EventArgs e)
         {
-            if ((OnNoVideoDevices != null))
+            if ((eventHandler7 != null))
             {
-                OnNoVideoDevices(sender, e);
+                eventHandler7(sender, e);
             }
         }
 
@@ -162,33 +160,33 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnPlayerBufferingData(object sender, IVideoGrabberNETEvents_OnPlayerBufferingDataEvent e)
         {
-            if ((OnPlayerBufferingData != null))
+            if ((playerBufferingDataHandler != null))
             {
-                OnPlayerBufferingData(sender, e);
+                playerBufferingDataHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnPlayerEndOfPlaylist(object sender, System.EventArgs e)
         {
-            if ((OnPlayerEndOfPlaylist != null))
+            if ((eventHandler8 != null))
             {
-                OnPlayerEndOfPlaylist(sender, e);
+                eventHandler8(sender, e);
             }
         }
 
         internal void RaiseOnOnPlayerEndOfStream(object sender, System.EventArgs e)
         {
-            if ((OnPlayerEndOfStream != null))
+            if ((eventHandler9 != null))
             {
-                OnPlayerEndOfStream(sender, e);
+                eventHandler9(sender, e);
             }
         }
 
         internal void RaiseOnOnPlayerOpened(object sender, System.EventArgs e)
         {
-            if ((OnPlayerOpened != null))
+            if ((eventHandler10 != null))
             {
-                OnPlayerOpened(sender, e);
+                eventHandler10(sender, e);
             }
         }
 
@@ -198,17 +196,17 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnPlayerUpdateTrackbarPosition(object sender, IVideoGrabberNETEvents_OnPlayerUpdateTrackbarPositionEvent e)
         {
-            if ((OnPlayerUpdateTrackbarPosition != null))
+            if ((playerUpdateTrackbarPositionHandler != null))
             {
-                OnPlayerUpdateTrackbarPosition(sender, e);
+                playerUpdateTrackbarPositionHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnPreviewStarted(object sender, System.EventArgs e)
         {
-            if ((OnPreviewStarted != null))
+            if ((eventHandler11 != null))
             {
-                OnPreviewStarted(sender, e);
+                eventHandler11(sender, e);
             }
         }
 
@@ -218,9 +216,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnPlayerStateChanged(object sender, IVideoGrabberNETEvents_OnPlayerStateChangedEvent e)
         {
-            if ((OnPlayerStateChanged != null))
+            if ((playerStateChangedHandler != null))
             {
-                OnPlayerStateChanged(sender, e);
+                playerStateChangedHandler(sender, e);
             }
         }
 
@@ -230,9 +228,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnAuthenticationNeeded(object sender, IVideoGrabberNETEvents_OnAuthenticationNeededEvent e)
         {
-            if ((OnAuthenticationNeeded != null))
+            if ((authenticationNeededHandler != null))
             {
-                OnAuthenticationNeeded(sender, e);
+                authenticationNeededHandler(sender, e);
             }
         }
 
@@ -243,9 +241,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnRawAudioSample(object sender, IVideoGrabberNETEvents_OnRawAudioSampleEvent e)
         {
-            if ((OnRawAudioSample != null))
+            if ((rawAudioSampleHandler != null))
             {
-                OnRawAudioSample(sender, e);
+                rawAudioSampleHandler(sender, e);
             }
         }
 
@@ -255,9 +253,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnRawVideoSample(object sender, IVideoGrabberNETEvents_OnRawVideoSampleEvent e)
         {
-            if ((OnRawVideoSample != null))
+            if ((rawVideoSampleHandler != null))
             {
-                OnRawVideoSample(sender, e);
+                rawVideoSampleHandler(sender, e);
             }
         }
 
@@ -267,25 +265,25 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnRecordingCompleted(object sender, IVideoGrabberNETEvents_OnRecordingCompletedEvent e)
         {
-            if ((OnRecordingCompleted != null))
+            if ((recordingCompletedHandler != null))
             {
-                OnRecordingCompleted(sender, e);
+                recordingCompletedHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnRecordingPaused(object sender, System.EventArgs e)
         {
-            if ((OnRecordingPaused != null))
+            if ((eventHandler12 != null))
             {
-                OnRecordingPaused(sender, e);
+                eventHandler12(sender, e);
             }
         }
 
         internal void RaiseOnOnRecordingReadyToStart(object sender, System.EventArgs e)
         {
-            if ((OnRecordingReadyToStart != null))
+            if ((eventHandler13 != null))
             {
-                OnRecordingReadyToStart(sender, e);
+                eventHandler13(sender, e);
             }
         }
 
@@ -295,9 +293,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnRecordingStarted(object sender, IVideoGrabberNETEvents_OnRecordingStartedEvent e)
         {
-            if ((OnRecordingStarted != null))
+            if ((recordingStartedHandler != null))
             {
-                OnRecordingStarted(sender, e);
+                recordingStartedHandler(sender, e);
             }
         }
 
@@ -307,9 +305,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnReencodingCompleted(object sender, IVideoGrabberNETEvents_OnReencodingCompletedEvent e)
         {
-            if ((OnReencodingCompleted != null))
+            if ((reencodingCompletedHandler != null))
             {
-                OnReencodingCompleted(sender, e);
+                reencodingCompletedHandler(sender, e);
             }
         }
 
@@ -319,25 +317,25 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnReencodingProgress(object sender, IVideoGrabberNETEvents_OnReencodingProgressEvent e)
         {
-            if ((OnReencodingProgress != null))
+            if ((reencodingProgressHandler != null))
             {
-                OnReencodingProgress(sender, e);
+                reencodingProgressHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnReencodingStarted(object sender, IVideoGrabberNETEvents_OnReencodingStartedEvent e)
         {
-            if ((OnReencodingStarted != null))
+            if ((reencodingStartedHandler != null))
             {
-                OnReencodingStarted(sender, e);
+                reencodingStartedHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnResize(object sender, System.EventArgs e)
         {
-            if ((OnResize != null))
+            if ((eventHandler14 != null))
             {
-                OnResize(sender, e);
+                eventHandler14(sender, e);
             }
         }
 
@@ -347,9 +345,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnCanResize(object sender, IVideoGrabberNETEvents_OnCanResizeEvent e)
         {
-            if ((OnCanResize != null))
+            if ((canResizeHandler != null))
             {
-                OnCanResize(sender, e);
+                canResizeHandler(sender, e);
             }
         }
 
@@ -359,9 +357,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnConstrainedResize(object sender, IVideoGrabberNETEvents_OnConstrainedResizeEvent e)
         {
-            if ((OnConstrainedResize != null))
+            if ((constrainedResizeHandler != null))
             {
-                OnConstrainedResize(sender, e);
+                constrainedResizeHandler(sender, e);
             }
         }
 
@@ -371,17 +369,17 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnAVIDurationUpdated(object sender, IVideoGrabberNETEvents_OnAVIDurationUpdatedEvent e)
         {
-            if ((OnAVIDurationUpdated != null))
+            if ((aviDurationUpdatedHandler != null))
             {
-                OnAVIDurationUpdated(sender, e);
+                aviDurationUpdatedHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnAudioDeviceSelected(object sender, System.EventArgs e)
         {
-            if ((OnAudioDeviceSelected != null))
+            if ((eventHandler15 != null))
             {
-                OnAudioDeviceSelected(sender, e);
+                eventHandler15(sender, e);
             }
         }
 
@@ -391,17 +389,17 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnAudioPeak(object sender, IVideoGrabberNETEvents_OnAudioPeakEvent e)
         {
-            if ((OnAudioPeak != null))
+            if ((audioPeakHandler != null))
             {
-                OnAudioPeak(sender, e);
+                audioPeakHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnBacktimedFramesCountReached(object sender, System.EventArgs e)
         {
-            if ((OnBacktimedFramesCountReached != null))
+            if ((eventHandler16 != null))
             {
-                OnBacktimedFramesCountReached(sender, e);
+                eventHandler16(sender, e);
             }
         }
 
@@ -410,25 +408,25 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnBitmapsLoadingProgress(object sender, IVideoGrabberNETEvents_OnBitmapsLoadingProgressEvent e)
         {
-            if ((OnBitmapsLoadingProgress != null))
+            if ((bitmapsLoadingProgressHandler != null))
             {
-                OnBitmapsLoadingProgress(sender, e);
+                bitmapsLoadingProgressHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnClick(object sender, System.EventArgs e)
         {
-            if ((OnClick != null))
+            if ((eventHandler17 != null))
             {
-                OnClick(sender, e);
+                eventHandler17(sender, e);
             }
         }
 
         internal void RaiseOnOnDblClick(object sender, System.EventArgs e)
         {
-            if ((OnDblClick != null))
+            if ((eventHandler18 != null))
             {
-                OnDblClick(sender, e);
+                eventHandler18(sender, e);
             }
         }
 
@@ -438,17 +436,17 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnClientConnection(object sender, IVideoGrabberNETEvents_OnClientConnectionEvent e)
         {
-            if ((OnClientConnection != null))
+            if ((clientConnectionHandler != null))
             {
-                OnClientConnection(sender, e);
+                clientConnectionHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnColorKeyChange(object sender, IVideoGrabberNETEvents_OnColorKeyChangeEvent e)
         {
-            if ((OnColorKeyChange != null))
+            if ((colorKeyChangeHandler != null))
             {
-                OnColorKeyChange(sender, e);
+                colorKeyChangeHandler(sender, e);
             }
         }
 
@@ -458,25 +456,25 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnCopyPreallocDataCompleted(object sender, IVideoGrabberNETEvents_OnCopyPreallocDataCompletedEvent e)
         {
-            if ((OnCopyPreallocDataCompleted != null))
+            if ((copyPreallocDataCompletedHandler != null))
             {
-                OnCopyPreallocDataCompleted(sender, e);
+                copyPreallocDataCompletedHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnCopyPreallocDataProgress(object sender, IVideoGrabberNETEvents_OnCopyPreallocDataProgressEvent e)
         {
-            if ((OnCopyPreallocDataProgress != null))
+            if ((copyPreallocDataProgressHandler != null))
             {
-                OnCopyPreallocDataProgress(sender, e);
+                copyPreallocDataProgressHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnCopyPreallocDataStarted(object sender, IVideoGrabberNETEvents_OnCopyPreallocDataStartedEvent e)
         {
-            if ((OnCopyPreallocDataStarted != null))
+            if ((copyPreallocDataStartedHandler != null))
             {
-                OnCopyPreallocDataStarted(sender, e);
+                copyPreallocDataStartedHandler(sender, e);
             }
         }
 
@@ -486,25 +484,25 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnCreatePreallocFileCompleted(object sender, IVideoGrabberNETEvents_OnCreatePreallocFileCompletedEvent e)
         {
-            if ((OnCreatePreallocFileCompleted != null))
+            if ((createPreallocFileCompletedHandler != null))
             {
-                OnCreatePreallocFileCompleted(sender, e);
+                createPreallocFileCompletedHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnCreatePreallocFileProgress(object sender, IVideoGrabberNETEvents_OnCreatePreallocFileProgressEvent e)
         {
-            if ((OnCreatePreallocFileProgress != null))
+            if ((createPreallocFileProgressHandler != null))
             {
-                OnCreatePreallocFileProgress(sender, e);
+                createPreallocFileProgressHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnCreatePreallocFileStarted(object sender, IVideoGrabberNETEvents_OnCreatePreallocFileStartedEvent e)
         {
-            if ((OnCreatePreallocFileStarted != null))
+            if ((createPreallocFileStartedHandler != null))
             {
-                OnCreatePreallocFileStarted(sender, e);
+                createPreallocFileStartedHandler(sender, e);
             }
         }
 
@@ -514,9 +512,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnDeviceArrivalOrRemoval(object sender, IVideoGrabberNETEvents_OnDeviceArrivalOrRemovalEvent e)
         {
-            if ((OnDeviceArrivalOrRemoval != null))
+            if ((deviceArrivalOrRemovalHandler != null))
             {
-                OnDeviceArrivalOrRemoval(sender, e);
+                deviceArrivalOrRemovalHandler(sender, e);
             }
         }
 
@@ -526,25 +524,25 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnDeviceLost(object sender, System.EventArgs e)
         {
-            if ((OnDeviceLost != null))
+            if ((eventHandler19 != null))
             {
-                OnDeviceLost(sender, e);
+                eventHandler19(sender, e);
             }
         }
 
         internal void RaiseOnOnDeviceReconnecting(object sender, System.EventArgs e)
         {
-            if ((OnDeviceReconnecting != null))
+            if ((eventHandler20 != null))
             {
-                OnDeviceReconnecting(sender, e);
+                eventHandler20(sender, e);
             }
         }
 
         internal void RaiseOnOnDeviceReconnected(object sender, System.EventArgs e)
         {
-            if ((OnDeviceReconnected != null))
+            if ((eventHandler21 != null))
             {
-                OnDeviceReconnected(sender, e);
+                eventHandler21(sender, e);
             }
         }
 
@@ -553,17 +551,17 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnDirectNetworkStreamingHostUrl(object sender, IVideoGrabberNETEvents_OnDirectNetworkStreamingHostUrlEvent e)
         {
-            if ((OnDirectNetworkStreamingHostUrl != null))
+            if ((directNetworkStreamingHostUrlHandler != null))
             {
-                OnDirectNetworkStreamingHostUrl(sender, e);
+                directNetworkStreamingHostUrlHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnDiskFull(object sender, System.EventArgs e)
         {
-            if ((OnDiskFull != null))
+            if ((eventHandler22 != null))
             {
-                OnDiskFull(sender, e);
+                eventHandler22(sender, e);
             }
         }
 
@@ -573,17 +571,17 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnDVDiscontinuity(object sender, IVideoGrabberNETEvents_OnDVDiscontinuityEvent e)
         {
-            if ((OnDVDiscontinuity != null))
+            if ((dvDiscontinuityHandler != null))
             {
-                OnDVDiscontinuity(sender, e);
+                dvDiscontinuityHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnDVCommandCompleted(object sender, IVideoGrabberNETEvents_OnDVCommandCompletedEvent e)
         {
-            if ((OnDVCommandCompleted != null))
+            if ((dvCommandCompletedHandler != null))
             {
-                OnDVCommandCompleted(sender, e);
+                dvCommandCompletedHandler(sender, e);
             }
         }
 
@@ -593,49 +591,49 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnEnumerateWindows(object sender, IVideoGrabberNETEvents_OnEnumerateWindowsEvent e)
         {
-            if ((OnEnumerateWindows != null))
+            if ((enumerateWindowsHandler != null))
             {
-                OnEnumerateWindows(sender, e);
+                enumerateWindowsHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnFilterSelected(object sender, IVideoGrabberNETEvents_OnFilterSelectedEvent e)
         {
-            if ((OnFilterSelected != null))
+            if ((filterSelectedHandler != null))
             {
-                OnFilterSelected(sender, e);
+                filterSelectedHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnFirstFrameReceived(object sender, System.EventArgs e)
         {
-            if ((OnFirstFrameReceived != null))
+            if ((eventHandler23 != null))
             {
-                OnFirstFrameReceived(sender, e);
+                eventHandler23(sender, e);
             }
         }
 
         internal void RaiseOnOnFrameBitmap(object sender, IVideoGrabberNETEvents_OnFrameBitmapEvent e)
         {
-            if ((OnFrameBitmap != null))
+            if ((frameBitmapHandler != null))
             {
-                OnFrameBitmap(sender, e);
+                frameBitmapHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnFrameCaptureCompleted(object sender, IVideoGrabberNETEvents_OnFrameCaptureCompletedEvent e)
         {
-            if ((OnFrameCaptureCompleted != null))
+            if ((frameCaptureCompletedHandler != null))
             {
-                OnFrameCaptureCompleted(sender, e);
+                frameCaptureCompletedHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnFrameOverlayUsingDC(object sender, IVideoGrabberNETEvents_OnFrameOverlayUsingDCEvent e)
         {
-            if ((OnFrameOverlayUsingDC != null))
+            if ((frameOverlayUsingDcHandler != null))
             {
-                OnFrameOverlayUsingDC(sender, e);
+                frameOverlayUsingDcHandler(sender, e);
             }
         }
 

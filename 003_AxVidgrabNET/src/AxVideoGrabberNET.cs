@@ -35,8 +35,8 @@ namespace AxVidgrab_NET
 
 		/// <summary>
 		/// One handler field per control event. Fields typed EventHandler take the standard sender
-		/// and EventArgs pair, and the rest use the delegate types declared alongside, whose
-		/// parameter lists follow the control's own event signatures.
+		/// and EventArgs pair, and the rest take the sender and the event's data object; the notes
+		/// below describe the control's own event parameters (its delegates in Vidgrab_NET).
 		/// </summary>
 		private EventHandler eventHandler1;
 		/// <summary>

@@ -3,5 +3,5 @@ namespace AxVidgrab_NET
 	/// <summary>
 	/// Summary description for IVideoGrabberNETEvents_OnColorKeyChangeEventHandler
 	/// </summary>
-	public delegate void IVideoGrabberNETEvents_OnColorKeyChangeEventHandler(AxVidgrab_NET._IVideoGrabberNETEvents_OnColorKeyChangeEvent e);
+	public delegate void IVideoGrabberNETEvents_OnColorKeyChangeEventHandler(object sender, IVideoGrabberNETEvents_OnColorKeyChangeEvent e);
 }

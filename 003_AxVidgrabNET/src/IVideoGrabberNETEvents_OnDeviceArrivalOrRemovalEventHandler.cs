@@ -5,5 +5,5 @@ namespace AxVidgrab_NET
 	/// <summary>
 	/// Summary description for IVideoGrabberNETEvents_OnDeviceArrivalOrRemovalEventHandler
 	/// </summary>
-	public delegate void IVideoGrabberNETEvents_OnDeviceArrivalOrRemovalEventHandler(object sender, EventArgs e);
+	public delegate void IVideoGrabberNETEvents_OnDeviceArrivalOrRemovalEventHandler(object sender, IVideoGrabberNETEvents_OnDeviceArrivalOrRemovalEvent e);
 }

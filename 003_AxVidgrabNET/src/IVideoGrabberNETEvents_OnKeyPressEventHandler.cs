@@ -3,5 +3,5 @@ namespace AxVidgrab_NET
 	/// <summary>
 	/// Summary description for IVideoGrabberNETEvents_OnKeyPressEventHandler
 	/// </summary>
-	public delegate void IVideoGrabberNETEvents_OnKeyPressEventHandler(object sender, AxVidgrab_NET._IVideoGrabberNETEvents_OnKeyPressEvent e);
+	public delegate void IVideoGrabberNETEvents_OnKeyPressEventHandler(object sender, IVideoGrabberNETEvents_OnKeyPressEvent e);
 }

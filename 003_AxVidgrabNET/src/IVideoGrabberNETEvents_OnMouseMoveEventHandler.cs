@@ -3,5 +3,5 @@ namespace AxVidgrab_NET
 	/// <summary>
 	/// Summary description for IVideoGrabberNETEvents_OnMouseMoveEventHandler
 	/// </summary>
-	public delegate void IVideoGrabberNETEvents_OnMouseMoveEventHandler(object sender, AxVidgrab_NET._IVideoGrabberNETEvents_OnMouseMoveEvent e);
+	public delegate void IVideoGrabberNETEvents_OnMouseMoveEventHandler(object sender, IVideoGrabberNETEvents_OnMouseMoveEvent e);
 }

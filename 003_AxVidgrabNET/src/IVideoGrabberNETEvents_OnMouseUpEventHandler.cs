@@ -3,5 +3,5 @@ namespace AxVidgrab_NET
 	/// <summary>
 	/// Summary description for IVideoGrabberNETEvents_OnMouseUpEventHandler
 	/// </summary>
-	public delegate void IVideoGrabberNETEvents_OnMouseUpEventHandler(object sender, AxVidgrab_NET._IVideoGrabberNETEvents_OnMouseUpEvent e);
+	public delegate void IVideoGrabberNETEvents_OnMouseUpEventHandler(object sender, IVideoGrabberNETEvents_OnMouseUpEvent e);
 }

@@ -1,7 +1,0 @@
-namespace AxVidgrab_NET
-{
-	/// <summary>
-	/// Summary description for IVideoGrabberNETEvents_OnRecordingCompletedEventHandler
-	/// </summary>
-	public delegate void IVideoGrabberNETEvents_OnRecordingCompletedEventHandler(string filename, double recordingDuration, double recordingVideoDuration, double recordingAudioDuration, int recordedFramesCount, int droppedFramesCount, int frameBytes);
-}

@@ -1,0 +1,8 @@
+// Stands in for the interop assembly's own event delegate of this event (Vidgrab_NET).
+namespace Vidgrab_NET
+{
+	/// <summary>
+	/// Summary description for IVideoGrabberNETEvents_OnEnumerateWindowsEventHandler
+	/// </summary>
+	public delegate void IVideoGrabberNETEvents_OnEnumerateWindowsEventHandler(string windowCaption, int windowHandle, ref bool selectWindow);
+}
