@@ -35,6 +35,9 @@ Partial Class MyApplication
         image.ContentId = "SCREENSHOT"
         alt_view.LinkedResources.Add(image)
 
+        ' A Body that is not Nothing keeps Mono's SmtpClient from dropping the linked screenshot.
+        mail.Body = ""
+
         ' Add the alternate views.
         mail.AlternateViews.Add(alt_view)
        

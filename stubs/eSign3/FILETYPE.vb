@@ -1,0 +1,7 @@
+' Stand-in for the eSign3 signature pad library's type library (Interop.eSign3): the image formats
+' that AxesCapture.GetImageBytes writes.
+Namespace eSign3
+    Public Enum FILETYPE
+        FMT_TIF
+    End Enum
+End Namespace
