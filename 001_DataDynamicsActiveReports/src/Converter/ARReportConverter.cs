@@ -121,7 +121,7 @@ namespace DataDynamics.ActiveReports.Converter
 
 			this.svc = new ServiceContainer();
 
-			this.dte = dte;
+			this.dte = (EnvDTE._DTE)dte;
 			this.uiService = uiService;
 
 			// Replaces the field's initial "8.0" with the running IDE's version, which every

@@ -110,7 +110,7 @@ namespace DataDynamics.ActiveReports.Converter
             options.BlankLinesBetweenMembers = false;
 
             CodeCompileUnit unit = new CodeCompileUnit();
-            CodeNamespace ns = new CodeNamespace("ARTemp");
+            System.CodeDom.CodeNamespace ns = new System.CodeDom.CodeNamespace("ARTemp");
             unit.Namespaces.Add(ns);
             ns.Types.Add(type);
 
@@ -214,7 +214,7 @@ namespace DataDynamics.ActiveReports.Converter
             newCode = new StringBuilder(code);
             if (golCode != -1)
             {
-                int ARPos = code.IndexOf("ActiveReport", golCode);
+                int ARPos = mtc.Groups["BaseClass"].Length == "ActiveReport".Length ? code.IndexOf("ActiveReport", golCode) : -1;
                 if (ARPos != -1)
                 {
                     int i = ARPos + "ActiveReport".Length;
@@ -406,7 +406,7 @@ namespace DataDynamics.ActiveReports.Converter
             code = code.Replace("[!output SAFE_CLASS_NAME]", className);
             FileStream fs = new FileStream(codeFile, FileMode.Create, FileAccess.Write, FileShare.None);
             BinaryWriter bw = new BinaryWriter(fs, encoding);
-            bw.Write(code);
+            bw.Write(code.ToCharArray());
             bw.Close();
             fs.Close();
             return codeFile;

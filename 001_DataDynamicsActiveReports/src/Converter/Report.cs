@@ -635,14 +635,14 @@ namespace DataDynamics.ActiveReports.Converter
                 if (uiService != null)
                     uiService.ShowMessage("Exception thrown while converting project: " + ex.Message, "ActiveReports Report Converter");
                 else
-                    MessageBox.Show("Exception thrown while converting project: " + ex.Message, "ActiveReports Report Converter");
+                    Error = "Exception thrown while converting project: " + ex.Message;
             }
         }
 
         protected string GetResourceFile(string codeFileName, MemoryStream mms)
         {
             if (mms == null) return string.Empty;
-            byte[] buffer = mms.GetBuffer();
+            byte[] buffer = mms.ToArray();
             int count = buffer.Length;
             if (count == 0) return string.Empty;
 

@@ -118,7 +118,7 @@ namespace DataDynamics.ActiveReports.Converter
 			// A compile unit is needed to drive the generator; the namespace name does not
 			// survive, because GetText later keeps only the Sub block.
 			CodeCompileUnit cu= new CodeCompileUnit();
-			CodeNamespace ns=new CodeNamespace("ARTemp");
+			System.CodeDom.CodeNamespace ns=new System.CodeDom.CodeNamespace("ARTemp");
 			cu.Namespaces.Add(ns);
 			ns.Types.Add(type);
     
@@ -246,7 +246,7 @@ namespace DataDynamics.ActiveReports.Converter
             if(iStart != -1)
             {                
                 string className = "ActiveReport";
-                int index = code.IndexOf(className, iStart);
+                int index = m.Groups["BaseClass"].Length == className.Length ? code.IndexOf(className, iStart) : -1;
 
                 if (index == -1)
                 {
@@ -475,7 +475,7 @@ namespace DataDynamics.ActiveReports.Converter
 			FileStream s=new FileStream(codeFileName, FileMode.Create, FileAccess.Write, FileShare.None);
 			BinaryWriter w = new BinaryWriter(s, encoding);
 
-			w.Write(code);
+			w.Write(code.ToCharArray());
 			s.Close();
 
 			return codeFileName;

@@ -63,7 +63,7 @@ namespace DataDynamics.ActiveReports.Package
         [DoNotObfuscateType]
         private class ReportExplorerWindowPane : ToolWindowPane
         {
-            private SelectionContainer _selectionContainer;
+            private Microsoft.VisualStudio.Shell.SelectionContainer _selectionContainer;
             private ITrackSelection _trackSelection;
             private ReportExplorer _reportExplorer;
 
@@ -84,13 +84,13 @@ namespace DataDynamics.ActiveReports.Package
                 this._reportExplorer.TabIndex = 0;
             }
 
-            internal SelectionContainer SelectionContainer
+            internal Microsoft.VisualStudio.Shell.SelectionContainer SelectionContainer
             {
                 get
                 {
                     if (this._selectionContainer == null)
                     {
-                        this._selectionContainer = new SelectionContainer(false, false);
+                        this._selectionContainer = new Microsoft.VisualStudio.Shell.SelectionContainer(false, false);
                     }
                     return this._selectionContainer;
                 }
@@ -136,6 +136,10 @@ namespace DataDynamics.ActiveReports.Package
 
             IServiceContainer container = this;
             container.AddService(typeof(IPackageService), this, true);
+
+            // The .rpx editor advertised by ProvideEditorExtension
+            editorFactory = new Editor.EditorFactory(this);
+            RegisterEditorFactory(editorFactory);
 
             // Add our command handlers for menu (commands must exist in the .vsct file)
             OleMenuCommandService service = GetService(typeof(IMenuCommandService)) as OleMenuCommandService;
