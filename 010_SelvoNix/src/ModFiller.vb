@@ -196,7 +196,7 @@ Module modFiller
         Application.DoEvents()
 
         Dim parameters As Hashtable = New Hashtable()
-        parameters.Add("LocalFileName", "C:\QuaneRo\" & ssFile)
+        parameters.Add("LocalFileName", "c:\ACERemind\" & ssFile)
         sFile = ssFile
         CalculateHashBackgroundWorker.RunWorkerAsync(parameters)
 
@@ -250,11 +250,11 @@ Module modFiller
             parameters.Add("RequestURL", requestURL)
             parameters.Add("RequestMethod", requestMethod)
             parameters.Add("ExtraRequestHeaders", extraRequestHeaders)
-            parameters.Add("LocalFileName", "C:\QuaneRo\" & sFile)
+            parameters.Add("LocalFileName", "c:\ACERemind\" & sFile)
 
 
             Dim Upload As System.IO.FileInfo
-            Upload = My.Computer.FileSystem.GetFileInfo("C:\QuaneRo\" & sFile)
+            Upload = My.Computer.FileSystem.GetFileInfo("c:\ACERemind\" & sFile)
 
             UploadBackgroundWorker.RunWorkerAsync(parameters)
 
@@ -274,7 +274,7 @@ Module modFiller
     End Sub
 
     Private Sub UploadBackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles UploadBackgroundWorker.RunWorkerCompleted
-        frmBackup.Label9.Text = "S3 done " & Month(Today) & Day(Today) & Year(Today) & " " & Now.TimeOfDay.ToString
+        frmBackup.Label9.Text = "S3 done " & Month(Today) & DateAndTime.Day(Today) & Year(Today) & " " & Now.TimeOfDay.ToString
 
 
         Cursor.Current = Cursors.Default

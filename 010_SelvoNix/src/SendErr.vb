@@ -30,7 +30,7 @@ Public Class SendErr
             mailbody = AlternateView.CreateAlternateViewFromString(sPlainBody, Nothing, HTMLbody)
             Obj.AlternateViews.Add(mailbody)
 
-            Dim SmtpMail As New SmtpClient("203.0.113.10")
+            Dim SmtpMail As New SmtpClient(My.Settings.SMTPServerName)
             SmtpMail.Port = 2525
             SmtpMail.EnableSsl = False
             SmtpMail.Credentials = New System.Net.NetworkCredential("reports@vendor.example", "<SMTP_PASSWORD>") '-----For Using Password Credential

@@ -688,10 +688,10 @@ L0:
             With psi
                 .UseShellExecute = True
                 .FileName = "7za"
-                ' The archive name ends in a space, which separates it from the source path.
-                ' Neither path is quoted, so neither may contain spaces. -mhe also encrypts the
+                ' Both paths are quoted: Mono splits the arguments as a shell does, where an
+                ' unquoted backslash escapes the next character. -mhe also encrypts the
                 ' archive headers.
-                .Arguments = "a" & " " & "-t7z" & " -p9999" & " -mhe " & sZipName & sDestFile
+                .Arguments = "a" & " " & "-t7z" & " -p9999" & " -mhe """ & Trim(sZipName) & """ """ & sDestFile & """"
                 .WorkingDirectory = Application.StartupPath()
                 .WindowStyle = ProcessWindowStyle.Hidden
             End With
@@ -703,8 +703,8 @@ L0:
             pProcess.WaitForExit(600000)
             Sleep(2000)
             ' The date parts are not zero-padded, matching the log file names.
-            NL("Compressed. " & Month(Today) & Day(Today) & Year(Today) & " " & Now.TimeOfDay.ToString)
-            Label8.Text = "Compressed. " & Month(Today) & Day(Today) & Year(Today) & " " & Now.TimeOfDay.ToString
+            NL("Compressed. " & Month(Today) & DateAndTime.Day(Today) & Year(Today) & " " & Now.TimeOfDay.ToString)
+            Label8.Text = "Compressed. " & Month(Today) & DateAndTime.Day(Today) & Year(Today) & " " & Now.TimeOfDay.ToString
             NL("Send to UploadS3.")
             If bSQLSer Then
                 ' The upload gets the bare archive name, without folder or trailing space.
@@ -730,7 +730,7 @@ L0:
                 IO.Directory.CreateDirectory("c:\ACERemind\Log")
             End If
             Dim f As String
-            f = "c:\ACERemind\Log\" & Month(Today) & Day(Today) & Year(Today) & "_Log.txt"
+            f = "c:\ACERemind\Log\" & Month(Today) & DateAndTime.Day(Today) & Year(Today) & "_Log.txt"
             Dim w As New System.IO.StreamWriter(f, True)
             w.WriteLine(Now.TimeOfDay.ToString & " " & s)
             w.Close()

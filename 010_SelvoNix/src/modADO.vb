@@ -577,7 +577,7 @@ Module modADO
         ' Month and day are padded to two digits: a month of 3 and a day of 5 become "03" and
         ' "05". Only the last two digits of the year are kept.
         mo = Month(dtDH)
-        dy = Day(dtDH)
+        dy = DateAndTime.Day(dtDH)
         yr = Year(dtDH)
         mo = IIf(Len(mo) < 2, "0" & mo, mo)
         dy = IIf(Len(dy) < 2, "0" & dy, dy)
@@ -765,6 +765,14 @@ Module modADO
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Builds the connection strings through ConnectString; True when one was set.
+    ''' </summary>
+    Private Function DataOpen() As Boolean
+        ConnectString()
+        Return If(bSQLSer, SqlConn.ConnectionString, OleConn.ConnectionString) <> ""
     End Function
 
     Public Sub AppQuit()
@@ -1227,7 +1235,7 @@ Module modADO
             Dim iFN As Integer
             Dim sFile As String
             iFN = FreeFile()
-            sFile = sDBPath & "ACERestore\UL\" & Month(Today) & Day(Today) & Year(Today) & "user.txt"
+            sFile = sDBPath & "ACERestore\UL\" & Month(Today) & DateAndTime.Day(Today) & Year(Today) & "user.txt"
             FileOpen(iFN, sFile, OpenMode.Append)
             PrintLine(iFN, sUserLog)
             FileClose(iFN)

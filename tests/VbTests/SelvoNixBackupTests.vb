@@ -1,0 +1,113 @@
+Imports System.IO
+Imports System.Net
+Imports System.Windows.Forms
+Imports SelvoNix
+Imports Xunit
+
+' Backup, compress, S3 upload and e-mail reports of SelvoNix (010), on the two servers .ci/run
+' starts: moto_server with the ValroDex bucket (S3_ENDPOINT, default http://127.0.0.1:4566) and the
+' SMTP sink on 127.0.0.1:2525, whose output is the file SELVONIX_SMTP_LOG names.
+<Collection("VB forms in a scratch directory")>
+Public Class SelvoNixBackupTests
+    Inherits SelvoNixScratch
+
+    Private ReadOnly m_Archive As String = "zarc2.00" & Weekday(Today)
+
+    Public Sub New()
+        MyBase.New(True)
+        If Environment.GetEnvironmentVariable("S3_ENDPOINT") Is Nothing Then Environment.SetEnvironmentVariable("S3_ENDPOINT", "http://127.0.0.1:4566")
+        Touch("c:\ACERemind\server.txt")
+        modADO.strPracName = "Clinic " & Guid.NewGuid().ToString("N").Substring(0, 10)
+        modADO.strPracPhn = "5550001234"
+        modADO.LeBackup = 0
+    End Sub
+
+    Private Shared Function SinkLog() As String
+        Dim f As String = Environment.GetEnvironmentVariable("SELVONIX_SMTP_LOG")
+        Assert.False(String.IsNullOrEmpty(f), "SELVONIX_SMTP_LOG names the SMTP sink's output")
+        Using r As New StreamReader(New FileStream(f, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            Return r.ReadToEnd()
+        End Using
+    End Function
+
+    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean), ByVal seconds As Integer) As Boolean
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do Until cond()
+            If Now > until Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+        Loop
+        Return True
+    End Function
+
+    ' The object the upload put under bku\<practice><phone>\ in the S3 stand-in.
+    Private Function S3Object() As Byte()
+        Dim key As String = "bku\z" & Replace(modADO.strPracName, " ", "") & "1234\" & m_Archive
+        Using c As New WebClient()
+            c.Headers.Add("Authorization", "AWS YOUR_AWS_ACCESS_KEY_ID:x")
+            Return c.DownloadData(Environment.GetEnvironmentVariable("S3_ENDPOINT") & "/ValroDex/" & Uri.EscapeDataString(key))
+        End Using
+    End Function
+
+    ' What the archive holds, opened with the password.
+    Private Shared Function Unpacked(ByVal archive As String) As String
+        Using p As Process = Process.Start(New ProcessStartInfo("7za", "e -so -p9999 """ & archive & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim text As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return If(p.ExitCode = 0, text, Nothing)
+        End Using
+    End Function
+
+    ' 10c, 10d, 10g: Backup now, Access branch, with the code's own waits (about 2.5 minutes).
+    <Fact>
+    Public Sub BackupNowCopiesCompactsCompressesUploadsAndReports()
+        Dim content As String = "Standard Jet DB " & Now.Ticks
+        Dim db As Byte() = Text.Encoding.ASCII.GetBytes(content)
+        File.WriteAllBytes("C:\Data\ace.mdb", db)
+        SaveSetting("ACE Dental", "Settings", "DBName", "C:\Data\ace.mdb")
+        Dim f As frmBackup = Form
+
+        Invoke(f, "cmdOK_Click", f.cmdOK, EventArgs.Empty)
+
+        Assert.Equal(db, File.ReadAllBytes("c:\ACERemind\ace.bku"))
+        Assert.Equal(db, File.ReadAllBytes("ace.00" & Weekday(Today)))
+        Assert.Equal(db, File.ReadAllBytes("C:\Data\ace.mdb"))
+        Assert.False(File.Exists("C:\Data\ace.cpt"))
+        Assert.False(File.Exists("C:\Data\stop.txt"))
+        Assert.Equal(content, Unpacked("c:\ACERemind\" & m_Archive))
+        Assert.StartsWith("Compressed.", f.Label8.Text)
+        Assert.True(WaitFor(Function() f.Label9.Text.StartsWith("S3 done"), 60), f.Label9.Text)
+        Assert.Equal(File.ReadAllBytes("c:\ACERemind\" & m_Archive), S3Object())
+        Dim log As String = TodayLog()
+        For Each s As String In {"Backup start.", "Backup error other than primary key.", "Backup compress called.", "Start compress", "Compressed.", "Send to UploadS3."}
+            Assert.Contains(s, log)
+        Next
+        ' the key check needs the Jet provider: its report reaches the sink
+        Assert.True(WaitFor(Function() SinkLog().Contains(modADO.strPracName & " - There is a problem with your backup. 5"), 10))
+    End Sub
+
+    ' 10d: Compress and Upload archives the file with the password and uploads the archive.
+    <Fact>
+    Public Sub CompressAndUploadArchivesAndUploads()
+        Dim content As String = "backup " & Now.Ticks
+        Touch("C:\aceremind\ace.bku", content)
+        Dim f As frmBackup = Form
+
+        Invoke(f, "cmdCancel_Click", f.cmdCancel, EventArgs.Empty)
+
+        Assert.Equal(content, Unpacked("c:\ACERemind\" & m_Archive))
+        Assert.StartsWith("Compressed.", f.Label8.Text)
+        Assert.True(WaitFor(Function() f.Label9.Text.StartsWith("S3 done"), 60), f.Label9.Text)
+        Assert.Equal(File.ReadAllBytes("c:\ACERemind\" & m_Archive), S3Object())
+    End Sub
+
+    ' 10g
+    <Fact>
+    Public Sub SendErrorDeliversToSink()
+        Dim body As String = "report " & Guid.NewGuid().ToString("N")
+        SendErr.SendError(body)
+        Assert.Equal(body, modADO.sCatchErr)
+        Assert.True(WaitFor(Function() SinkLog().Contains("Subject: Compacting good" & modADO.strPracName), 10))
+        Assert.Contains(body, SinkLog())
+    End Sub
+End Class
