@@ -16,7 +16,6 @@ using Microsoft.VisualStudio.OLE.Interop;
 using Microsoft.VisualStudio.Shell.Interop;
 using Microsoft.VisualStudio.Shell;
 using Microsoft.VisualStudio.TextManager.Interop;
-// using DataDynamics.ActiveReports.Package.Integration; (no such namespace is served; nothing here uses it)
 
 namespace DataDynamics.ActiveReports.Package.Editor
 {
