@@ -768,9 +768,15 @@ Module modADO
     End Function
 
     ''' <summary>
-    ''' Builds the connection strings through ConnectString; True when one was set.
+    ''' Builds the connection strings through ConnectString; True when one was set. Right after
+    ''' Open File (Button1 sets bMDIClose), the Jet connection is built for the picked strDBName.
     ''' </summary>
     Private Function DataOpen() As Boolean
+        If bMDIClose Then
+            bMDIClose = False
+            OleConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data source=" & strDBName & ";OLE DB Services = -1"
+            Return True
+        End If
         ConnectString()
         Return If(bSQLSer, SqlConn.ConnectionString, OleConn.ConnectionString) <> ""
     End Function

@@ -174,8 +174,8 @@ Public Class SelvoNixTests
         Assert.True(File.Exists("C:\Data\stop.txt"))
     End Sub
 
-    ' 10f: the picked file's name is taken and the preferences reload through Main, which stops at
-    ' the Jet provider this machine lacks.
+    ' 10f: the preferences reload through Main from the picked file, and stop at the Jet provider
+    ' this machine lacks; the next Main (start, DOpen) goes back through ConnectString's setting.
     <Fact>
     Public Sub OpenFilePicksDatabaseAndReloadsPreferences()
         Dim f As frmBackup = Form
@@ -185,6 +185,8 @@ Public Class SelvoNixTests
         Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Sub() CloseDialogsDuring(Sub() Invoke(f, "Button1_Click", f.Button1, EventArgs.Empty)))
         Assert.Contains("Microsoft.Jet.OLEDB.4.0", ex.Message)
         Assert.True(modADO.bFOpen)
+        Assert.Equal("Provider=Microsoft.Jet.OLEDB.4.0; Data source=C:\Other\clinic.mdb;OLE DB Services = -1", modADO.OleConn.ConnectionString)
+        Assert.ThrowsAny(Of Exception)(Sub() modADO.Main())
         Assert.Contains("Data source=C:\Data\ace.mdb", modADO.OleConn.ConnectionString)
     End Sub
 
