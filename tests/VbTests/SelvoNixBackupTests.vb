@@ -20,6 +20,7 @@ Public Class SelvoNixBackupTests
         modADO.strPracName = "Clinic " & Guid.NewGuid().ToString("N").Substring(0, 10)
         modADO.strPracPhn = "5550001234"
         modADO.LeBackup = 0
+        modADO.iDtDiff = 0
     End Sub
 
     Private Shared Function SinkLog() As String
@@ -40,9 +41,9 @@ Public Class SelvoNixBackupTests
         Return True
     End Function
 
-    ' The object the upload put under bku\<practice><phone>\ in the S3 stand-in.
-    Private Function S3Object() As Byte()
-        Dim key As String = "bku\z" & Replace(modADO.strPracName, " ", "") & "1234\" & m_Archive
+    ' The object the upload put under bku\z<practice><last 4 of phone>\ in the S3 stand-in.
+    Private Function S3Object(ByVal practice As String, ByVal phone As String) As Byte()
+        Dim key As String = "bku\z" & Replace(practice, " ", "") & Right(phone, 4) & "\" & m_Archive
         Using c As New WebClient()
             c.Headers.Add("Authorization", "AWS YOUR_AWS_ACCESS_KEY_ID:x")
             Return c.DownloadData(Environment.GetEnvironmentVariable("S3_ENDPOINT") & "/ValroDex/" & Uri.EscapeDataString(key))
@@ -50,22 +51,24 @@ Public Class SelvoNixBackupTests
     End Function
 
     ' What the archive holds, opened with the password.
-    Private Shared Function Unpacked(ByVal archive As String) As String
+    Private Shared Function Unpacked(ByVal archive As String) As Byte()
         Using p As Process = Process.Start(New ProcessStartInfo("7za", "e -so -p9999 """ & archive & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim text As String = p.StandardOutput.ReadToEnd()
+            Dim data As New MemoryStream()
+            p.StandardOutput.BaseStream.CopyTo(data)
             p.WaitForExit()
-            Return If(p.ExitCode = 0, text, Nothing)
+            Return If(p.ExitCode = 0, data.ToArray(), Nothing)
         End Using
     End Function
 
-    ' 10c, 10d, 10g: Backup now, Access branch, with the code's own waits (about 2.5 minutes).
+    ' 10c, 10d, 10g: Backup now, Access branch, with the code's own waits (about 2.5 minutes), on
+    ' the preferences that loading the form read from the database.
     <Fact>
     Public Sub BackupNowCopiesCompactsCompressesUploadsAndReports()
-        Dim content As String = "Standard Jet DB " & Now.Ticks
-        Dim db As Byte() = Text.Encoding.ASCII.GetBytes(content)
-        File.WriteAllBytes("C:\Data\ace.mdb", db)
+        Dim practice As String = "Dental " & Guid.NewGuid().ToString("N").Substring(0, 10)
+        Dim db As Byte() = MakeDatabase("C:\Data\ace.mdb", "(ID, PracName, PracPhone) VALUES (1, '" & practice & "', '5550109876')")
         SaveSetting("ACE Dental", "Settings", "DBName", "C:\Data\ace.mdb")
         Dim f As frmBackup = Form
+        Invoke(f, "frmBackup_Load", f, EventArgs.Empty)
 
         Invoke(f, "cmdOK_Click", f.cmdOK, EventArgs.Empty)
 
@@ -74,16 +77,34 @@ Public Class SelvoNixBackupTests
         Assert.Equal(db, File.ReadAllBytes("C:\Data\ace.mdb"))
         Assert.False(File.Exists("C:\Data\ace.cpt"))
         Assert.False(File.Exists("C:\Data\stop.txt"))
-        Assert.Equal(content, Unpacked("c:\ACERemind\" & m_Archive))
+        Assert.Equal(db, Unpacked("c:\ACERemind\" & m_Archive))
         Assert.StartsWith("Compressed.", f.Label8.Text)
         Assert.True(WaitFor(Function() f.Label9.Text.StartsWith("S3 done"), 60), f.Label9.Text)
-        Assert.Equal(File.ReadAllBytes("c:\ACERemind\" & m_Archive), S3Object())
+        Assert.Equal(File.ReadAllBytes("c:\ACERemind\" & m_Archive), S3Object(practice, "5550109876"))
         Dim log As String = TodayLog()
-        For Each s As String In {"Backup start.", "Backup error other than primary key.", "Backup compress called.", "Start compress", "Compressed.", "Send to UploadS3."}
+        For Each s As String In {"Backup start.", "Backup Primary key problem. 4 iC = 1, tbl = tblCLMS", "Backup compress called.", "Start compress", "Compressed.", "Send to UploadS3."}
             Assert.Contains(s, log)
         Next
-        ' the key check needs the Jet provider: its report reaches the sink
-        Assert.True(WaitFor(Function() SinkLog().Contains(modADO.strPracName & " - There is a problem with your backup. 5"), 10))
+        ' SQLite has no ALTER TABLE ... ADD PRIMARY KEY: the key check reports it, and the report
+        ' reaches the sink
+        Assert.True(WaitFor(Function() SinkLog().Contains(practice & " - Primary key problem. 4"), 10))
+    End Sub
+
+    ' 10c: once the maintenance date (Text3) has passed, Backup now copies the database and stops:
+    ' no compaction, no archive, no upload.
+    <Fact>
+    Public Sub BackupNowStopsAfterTheCopyOnceMaintenanceHasExpired()
+        Dim db As Byte() = MakeDatabase("C:\Data\ace.mdb", "(ID, AskProv, PracName, Long7, Text3) VALUES (1, 0, 'Expired Dental', 0, '2020-01-01')")
+        SaveSetting("ACE Dental", "Settings", "DBName", "C:\Data\ace.mdb")
+        Dim f As frmBackup = Form
+        Invoke(f, "frmBackup_Load", f, EventArgs.Empty)
+
+        Invoke(f, "cmdOK_Click", f.cmdOK, EventArgs.Empty)
+
+        Assert.Equal(db, File.ReadAllBytes("c:\ACERemind\ace.bku"))
+        Assert.False(File.Exists("ace.00" & Weekday(Today)))
+        Assert.False(File.Exists("c:\ACERemind\" & m_Archive))
+        Assert.DoesNotContain("Backup compress called.", TodayLog())
     End Sub
 
     ' 10d: Compress and Upload archives the file with the password and uploads the archive.
@@ -95,10 +116,10 @@ Public Class SelvoNixBackupTests
 
         Invoke(f, "cmdCancel_Click", f.cmdCancel, EventArgs.Empty)
 
-        Assert.Equal(content, Unpacked("c:\ACERemind\" & m_Archive))
+        Assert.Equal(content, Text.Encoding.ASCII.GetString(Unpacked("c:\ACERemind\" & m_Archive)))
         Assert.StartsWith("Compressed.", f.Label8.Text)
         Assert.True(WaitFor(Function() f.Label9.Text.StartsWith("S3 done"), 60), f.Label9.Text)
-        Assert.Equal(File.ReadAllBytes("c:\ACERemind\" & m_Archive), S3Object())
+        Assert.Equal(File.ReadAllBytes("c:\ACERemind\" & m_Archive), S3Object(modADO.strPracName, modADO.strPracPhn))
     End Sub
 
     ' 10g

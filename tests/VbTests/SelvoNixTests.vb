@@ -73,6 +73,18 @@ Public MustInherit Class SelvoNixScratch
         End Try
     End Sub
 
+    ' A database made as the README makes it: the ace.sql that ships with the program, then the
+    ' test's own tblPref row.
+    Protected Shared Function MakeDatabase(ByVal name As String, ByVal row As String) As Byte()
+        Dim schema As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ace.sql")
+        Using p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & name & """") With {.UseShellExecute = False, .RedirectStandardInput = True})
+            p.StandardInput.Write(File.ReadAllText(schema) & "INSERT INTO tblPref " & row & ";")
+            p.StandardInput.Close()
+            p.WaitForExit()
+        End Using
+        Return File.ReadAllBytes(name)
+    End Function
+
     Protected Shared Function TodayLog() As String
         Dim f As String = LogPrefix & Month(Today) & DateAndTime.Day(Today) & Year(Today) & "_Log.txt"
         Return If(File.Exists(f), File.ReadAllText(f), "")
@@ -134,17 +146,19 @@ Public Class SelvoNixTests
         Assert.False(f.Visible)
     End Sub
 
-    ' 10a, 10g: the first tick of the hidden form's timer loads the preferences and logs it; the
-    ' missing Jet provider is logged too.
+    ' 10a, 10g: the first tick of the hidden form's timer loads the preferences from the database
+    ' and logs it.
     <Fact>
     Public Sub FirstTimerTickRunsSubLoad()
+        MakeDatabase("C:\Data\ace.mdb", "(ID, PracName, PracPhone) VALUES (1, 'Harbor Dental', '5550104321')")
         Dim f As frmBackup = Form
         Invoke(f, "Timer1_Tick", f.Timer1, EventArgs.Empty)
         Dim log As String = TodayLog()
         Assert.Contains("Timer start subLoad.", log)
         Assert.Contains("Backup sub load.", log)
-        Assert.Contains("Microsoft.Jet.OLEDB.4.0", log)
         Assert.Equal("C:\Data\", modADO.sDBPath)
+        Assert.Equal("Harbor Dental", modADO.strPracName)
+        Assert.Equal("5550104321", modADO.strPracPhn)
     End Sub
 
     ' 10b: Save keeps the time; the next start shows it again.
@@ -174,20 +188,19 @@ Public Class SelvoNixTests
         Assert.True(File.Exists("C:\Data\stop.txt"))
     End Sub
 
-    ' 10f: the preferences reload through Main from the picked file, and stop at the Jet provider
-    ' this machine lacks; the next Main (start, DOpen) goes back through ConnectString's setting.
+    ' 10f: the preferences reload through Main from the picked file; the next Main (start, DOpen)
+    ' goes back through ConnectString's setting.
     <Fact>
     Public Sub OpenFilePicksDatabaseAndReloadsPreferences()
+        MakeDatabase("C:\Data\ace.mdb", "(ID, PracName) VALUES (1, 'Harbor Dental')")
+        MakeDatabase("C:\Other\clinic.mdb", "(ID, PracName) VALUES (1, 'Other Clinic')")
         Dim f As frmBackup = Form
         f.dlgCommonDialogOpen.FileName = "C:\Other\clinic.mdb"
-        modADO.sDBFile = ""
-        modADO.OleConn.ConnectionString = ""
-        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Sub() CloseDialogsDuring(Sub() Invoke(f, "Button1_Click", f.Button1, EventArgs.Empty)))
-        Assert.Contains("Microsoft.Jet.OLEDB.4.0", ex.Message)
-        Assert.True(modADO.bFOpen)
-        Assert.Equal("Provider=Microsoft.Jet.OLEDB.4.0; Data source=C:\Other\clinic.mdb;OLE DB Services = -1", modADO.OleConn.ConnectionString)
-        Assert.ThrowsAny(Of Exception)(Sub() modADO.Main())
-        Assert.Contains("Data source=C:\Data\ace.mdb", modADO.OleConn.ConnectionString)
+        CloseDialogsDuring(Sub() Invoke(f, "Button1_Click", f.Button1, EventArgs.Empty))
+        Assert.Equal("Other Clinic", modADO.strPracName)
+        Assert.Equal("From Path: C:\Other\clinic.mdb", f.Label5.Text)
+        modADO.Main()
+        Assert.Equal("Harbor Dental", modADO.strPracName)
     End Sub
 
     ' ConnectString: a secondary database named in DBName is mapped back to ace.mdb.

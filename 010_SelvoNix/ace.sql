@@ -1,0 +1,28 @@
+-- tblPref of the practice database, as Main reads it: row 1 holds the practice's preferences.
+CREATE TABLE tblPref (
+  ID INTEGER PRIMARY KEY,
+  AskProv BOOLEAN,
+  PracName TEXT,
+  PracAddr TEXT,
+  PracCity TEXT,
+  PracST TEXT,
+  PracZip TEXT,
+  PracPhone TEXT,
+  PracTID TEXT,
+  PracLic TEXT,
+  PreTreMemo TEXT,
+  Text2 TEXT,
+  Text3 TEXT,
+  Text4 TEXT,
+  Text6 TEXT,
+  Text8 TEXT,
+  Text9 TEXT,
+  Text10 TEXT,
+  Text14 TEXT,
+  Text15 TEXT,
+  Text16 TEXT,
+  Text18 TEXT,
+  Long2 INTEGER,
+  Long3 INTEGER,
+  Long7 INTEGER
+);
