@@ -31,43 +31,57 @@ Module modFiller
     Public Sub FillPoint(ByVal hdc As Integer, ByVal X As Short, ByVal Y As Short, ByVal width As Short, ByVal height As Short, ByVal FColor As Integer, ByVal OColor As Integer)
         On Error Resume Next
         If OColor = FColor Then Exit Sub
-        SetPixel(hdc, X, Y, FColor)
-        If GetPixel(hdc, X - 1, Y) = OColor And X > 0 Then FillPoint(hdc, X - 1, Y, width, height, FColor, OColor)
-        If GetPixel(hdc, X + 1, Y) = OColor And X < width Then FillPoint(hdc, X + 1, Y, width, height, FColor, OColor)
-        If GetPixel(hdc, X, Y - 1) = OColor And Y > 0 Then FillPoint(hdc, X, Y - 1, width, height, FColor, OColor)
-        If GetPixel(hdc, X, Y + 1) = OColor And Y < height Then FillPoint(hdc, X, Y + 1, width, height, FColor, OColor)
+        ' the points still to fill wait on a stack, so a large region takes no deep recursion
+        Dim points As New Stack(Of Point)
+        points.Push(New Point(X, Y))
+        Do While points.Count > 0
+            Dim pt As Point = points.Pop()
+            X = pt.X : Y = pt.Y
+            SetPixel(hdc, X, Y, FColor)
+            If GetPixel(hdc, X - 1, Y) = OColor And X > 0 Then points.Push(New Point(X - 1, Y))
+            If GetPixel(hdc, X + 1, Y) = OColor And X < width Then points.Push(New Point(X + 1, Y))
+            If GetPixel(hdc, X, Y - 1) = OColor And Y > 0 Then points.Push(New Point(X, Y - 1))
+            If GetPixel(hdc, X, Y + 1) = OColor And Y < height Then points.Push(New Point(X, Y + 1))
+        Loop
     End Sub
 
     ' fill a map by start filling a point using the corresponding point pattern found in the other map
     Public Sub FillMap(ByVal hdc As Integer, ByVal X As Short, ByVal Y As Short, ByVal width As Short, ByVal height As Short, ByVal hdc2 As Integer, ByVal width2 As Short, ByVal height2 As Short, ByVal OColor As Integer)
         On Error Resume Next
+        ' the points still to fill wait on a stack, so a large region takes no deep recursion
+        Dim points As New Stack(Of Point)
+        points.Push(New Point(X, Y))
+        Do While points.Count > 0
+            Dim pt As Point = points.Pop()
+            X = pt.X : Y = pt.Y
 
-        Dim X_ As Short = X
-        Dim Y_ As Short = Y
+            Dim X_ As Short = X
+            Dim Y_ As Short = Y
 
-        While (X_ >= width2)
-            X_ = X_ - width2
-        End While
+            While (X_ >= width2)
+                X_ = X_ - width2
+            End While
 
-        While (Y_ >= height2)
-            Y_ = Y_ - height2
-        End While
+            While (Y_ >= height2)
+                Y_ = Y_ - height2
+            End While
 
-        ' get the color that we'll be using to fill the point
-        Dim FColor = GetPixel(hdc2, X_, Y_)
+            ' get the color that we'll be using to fill the point
+            Dim FColor = GetPixel(hdc2, X_, Y_)
 
 
-        ' exit condition... in this case, condition match
-        If FColor = OColor Then Exit Sub
+            ' exit condition for this point... in this case, condition match
+            If FColor = OColor Then Continue Do
 
-        ' fill the current point
-        SetPixel(hdc, X, Y, FColor)
+            ' fill the current point
+            SetPixel(hdc, X, Y, FColor)
 
-        ' for each direction, try to fill that point
-        If GetPixel(hdc, X - 1, Y) = OColor And X > 0 Then FillMap(hdc, X - 1, Y, width, height, hdc2, width2, height2, OColor)
-        If GetPixel(hdc, X + 1, Y) = OColor And X < width Then FillMap(hdc, X + 1, Y, width, height, hdc2, width2, height2, OColor)
-        If GetPixel(hdc, X, Y - 1) = OColor And Y > 0 Then FillMap(hdc, X, Y - 1, width, height, hdc2, width2, height2, OColor)
-        If GetPixel(hdc, X, Y + 1) = OColor And Y < height Then FillMap(hdc, X, Y + 1, width, height, hdc2, width2, height2, OColor)
+            ' for each direction, try to fill that point
+            If GetPixel(hdc, X - 1, Y) = OColor And X > 0 Then points.Push(New Point(X - 1, Y))
+            If GetPixel(hdc, X + 1, Y) = OColor And X < width Then points.Push(New Point(X + 1, Y))
+            If GetPixel(hdc, X, Y - 1) = OColor And Y > 0 Then points.Push(New Point(X, Y - 1))
+            If GetPixel(hdc, X, Y + 1) = OColor And Y < height Then points.Push(New Point(X, Y + 1))
+        Loop
     End Sub
 
 
@@ -88,15 +102,14 @@ Module modFiller
             ftp_req.Method = Net.WebRequestMethods.Ftp.UploadFile
             ftp_req.Credentials = New Net.NetworkCredential(user_name, password)
 
-            Dim SR As New IO.StreamReader(local_file)
-            send_bytes = System.Text.Encoding.UTF8.GetBytes(SR.ReadToEnd)
-            SR.Close()
+            send_bytes = IO.File.ReadAllBytes(local_file)
 
             ftp_req.ContentLength = send_bytes.Length
             send_stream = ftp_req.GetRequestStream
             send_stream.Write(send_bytes, 0, send_bytes.Length)
             send_stream.Close()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -121,8 +134,10 @@ Module modFiller
 
         Dim send_stream As IO.Stream
         send_stream = ftp_req.GetRequestStream
-        send_stream.Write(send_bytes, 0, send_bytes.Length)
-        send_stream.Close()
+        Using send_stream
+            send_stream.Write(send_bytes, 0, send_bytes.Length)
+            send_stream.Close()
+        End Using
 
         send_stream.Dispose()
 
@@ -259,7 +274,7 @@ Module modFiller
             UploadBackgroundWorker.RunWorkerAsync(parameters)
 
         Else
-
+            SendError(strPracName & " - S3 upload not started, hash error " & MyCalculateHash.ErrorNumber & ". " & sFile)
         End If
 
     End Sub
@@ -274,7 +289,11 @@ Module modFiller
     End Sub
 
     Private Sub UploadBackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles UploadBackgroundWorker.RunWorkerCompleted
-        frmBackup.Label9.Text = "S3 done " & Month(Today) & DateAndTime.Day(Today) & Year(Today) & " " & Now.TimeOfDay.ToString
+        If e.Error Is Nothing AndAlso e.Result Then
+            frmBackup.Label9.Text = "S3 done " & Month(Today) & DateAndTime.Day(Today) & Year(Today) & " " & Now.TimeOfDay.ToString
+        Else
+            SendError(strPracName & " - S3 upload failed. " & sFile & " " & If(e.Error Is Nothing, "", e.Error.ToString()))
+        End If
 
 
         Cursor.Current = Cursors.Default

@@ -8,7 +8,7 @@ Public Class SendErr
             Dim sPlainBody As String
             Dim mailbody As AlternateView
             Dim HTMLbody As String
-            Dim Obj As New MailMessage("reports@vendor.example", "reports@vendor.example")
+            Using Obj As New MailMessage("reports@vendor.example", "reports@vendor.example")
 
             Obj.Subject = "Compacting good" & strPracName & "  " & strPracZip & " " & iBuildNo & "  " & iMemory & " MB"
             HTMLbody = "text/html"
@@ -30,12 +30,14 @@ Public Class SendErr
             mailbody = AlternateView.CreateAlternateViewFromString(sPlainBody, Nothing, HTMLbody)
             Obj.AlternateViews.Add(mailbody)
 
-            Dim SmtpMail As New SmtpClient(My.Settings.SMTPServerName)
+            Using SmtpMail As New SmtpClient(My.Settings.SMTPServerName)
             SmtpMail.Port = 2525
-            SmtpMail.EnableSsl = False
+            SmtpMail.EnableSsl = True
             SmtpMail.Credentials = New System.Net.NetworkCredential("reports@vendor.example", "<SMTP_PASSWORD>") '-----For Using Password Credential
 
             SmtpMail.Send(Obj)
+            End Using
+            End Using
 
         Catch ex As Exception
         End Try

@@ -52,6 +52,7 @@ Friend Class frmBackup
                 bSQLSer = True
                 Dim objReader As New System.IO.StreamReader(sDBPath & "sql.txt")
                 sSqlServ = objReader.ReadLine.Trim
+                objReader.Close()
                 ' For SQL Server, only an sql.txt whose first line starts with "azure" goes on.
                 ' Any other value returns before modADO.Main and the shortcut handling. An empty
                 ' file makes ReadLine return Nothing and Trim throw, which Timer1_Tick catches and
@@ -103,7 +104,7 @@ Friend Class frmBackup
 
             Fw.IsPortAllowed("C:\ACEvx\acenet.exe", NetFwTypeLib.NET_FW_IP_PROTOCOL_.NET_FW_IP_PROTOCOL_TCP, 0, vbNullString, NetFwTypeLib.NET_FW_IP_VERSION_.NET_FW_IP_VERSION_V4, portAllowed, restricted)
             If portAllowed = False OrElse restricted = True Then
-                ' Process.Start does not wait, so the delete and the two adds run side by side.
+                ' The delete is waited for, so it cannot remove the rules the two adds make.
                 DelNetshAceBU()
                 RunNetshINBU()
                 RunNetshOUTBU()
@@ -258,7 +259,7 @@ ErrorHandler:
                     Catch
                     End Try
                     Dim iWait As Integer
-                    Dest = Replace(strDBName, ".mdb", ".ldb")
+                    Dest = Replace(strDBName, ".mdb", ".ldb", Compare:=CompareMethod.Text)
                     ' Jet keeps the .ldb lock file while anyone has the database open, and
                     ' deleting it fails until they close. This loop tries for about 60 seconds and
                     ' jumps to DBClosed once the file is gone.
@@ -289,7 +290,7 @@ ErrorHandler:
 DBClosed:
                     'Copy the file to a backup file, make sure an old backup has been removed.
                     Dest = Dir$(strDBName)
-                    Dest = Replace(Dest, ".mdb", ".bku")
+                    Dest = Replace(Dest, ".mdb", ".bku", Compare:=CompareMethod.Text)
                     sBUNm = "c:\ACERemind\" & Dest
                     Dim sigdir, docdir As String
                     sigdir = "c:\ACERemind\sigdoc.bku"
@@ -336,7 +337,7 @@ DBClosed:
                     ' Re-reading the setting makes the compact act on the saved DBName even if
                     ' Button1 picked another file.
                     strDBName = GetSetting("ACE Dental", "Settings", "DBName", sDataPath & "\ace.mdb")
-                    Dest = Replace(strDBName, ".mdb", ".cpt")
+                    Dest = Replace(strDBName, ".mdb", ".cpt", Compare:=CompareMethod.Text)
                     ' CompactDatabase needs a destination that does not exist yet, so any old .cpt
                     ' is removed first. Engine Type=5 writes the Jet 4.0 format.
                     If System.IO.File.Exists(Dest) Then System.IO.File.Delete(Dest)
@@ -367,6 +368,9 @@ DBClosed:
                     If IO.File.Exists(sDBPath & "stop.txt") Then IO.File.Delete(sDBPath & "stop.txt")
                 Catch ex As Exception
                     SendError(strDBName & "   " & ex.ToString())
+                Finally
+                    ' Clients may come back however the run ended.
+                    If IO.File.Exists(sDBPath & "stop.txt") Then IO.File.Delete(sDBPath & "stop.txt")
                 End Try
             End If
         Catch ex As Exception
@@ -611,16 +615,21 @@ L0:
             DtBUTime = CDate(DtCheck)
             ' Timer1 ticks every 240000 ms (4 minutes), so this 4-minute window catches roughly
             ' one tick; bRan stops a second run if two ticks land inside it. Example: 12:05 AM
-            ' runs on a tick between 00:05:00 and 00:08:59.
-            If TimeOfDay >= DtBUTime AndAlso TimeOfDay < DateAdd(DateInterval.Minute, 4, DtBUTime) AndAlso Not bRan Then
+            ' runs on a tick between 00:05:00 and 00:08:59. A time of day before the set time
+            ' counts as the next day, so a window may run past midnight: 11:58 PM runs on a tick
+            ' between 23:58:00 and 00:01:59.
+            Dim dtNow As Date = If(TimeOfDay < DtBUTime, DateAdd(DateInterval.Day, 1, TimeOfDay), TimeOfDay)
+            If dtNow >= DtBUTime AndAlso dtNow < DateAdd(DateInterval.Minute, 4, DtBUTime) AndAlso Not bRan Then
                 NL("Timer start Backup.")
                 BackUpDB()
                 bRan = True
                 GetSQLSetup()
             End If
             ' bRan is cleared 25 to 29 minutes after the set time, which allows the next day's
-            ' run. Example: 12:05 AM clears between 00:30 and 00:33:59.
-            If TimeOfDay >= DateAdd(DateInterval.Minute, 25, DtBUTime) AndAlso TimeOfDay < DateAdd(DateInterval.Minute, 29, DtBUTime) Then
+            ' run. Example: 12:05 AM clears between 00:30 and 00:33:59, 11:50 PM between 00:15
+            ' and 00:18:59.
+            dtNow = If(TimeOfDay < DtBUTime, DateAdd(DateInterval.Day, 1, TimeOfDay), TimeOfDay)
+            If dtNow >= DateAdd(DateInterval.Minute, 25, DtBUTime) AndAlso dtNow < DateAdd(DateInterval.Minute, 29, DtBUTime) Then
                 bRan = False
                 NL("Timer finished Backup.")
             End If
@@ -772,18 +781,18 @@ L0:
         Dim p As System.Diagnostics.Process = Nothing
         Dim psi As New System.Diagnostics.ProcessStartInfo
         psi.FileName = "cmd.exe"
-        ' With UseShellExecute, "runas" asks for elevation. /k leaves each hidden cmd window open
-        ' after netsh.
+        ' With UseShellExecute, "runas" asks for elevation. /c closes each hidden cmd window after
+        ' netsh.
         psi.Verb = "runas"
-        psi.Arguments = "/k netsh advfirewall firewall delete rule name=all program=""C:\ACEvx\SelvoNix.exe"""
+        psi.Arguments = "/c netsh advfirewall firewall delete rule name=all program=""C:\ACEvx\SelvoNix.exe"""
         psi.WindowStyle = ProcessWindowStyle.Hidden
         psi.CreateNoWindow = True
         psi.UseShellExecute = True
         Try
             p = System.Diagnostics.Process.Start(psi)
+            If p IsNot Nothing Then p.WaitForExit()
         Catch ex As Exception
         Finally
-            ' Dispose releases only the process handle; netsh keeps running.
             If p IsNot Nothing Then
                 p.Dispose()
             End If
@@ -795,7 +804,7 @@ L0:
         Dim psi As New System.Diagnostics.ProcessStartInfo
         psi.FileName = "cmd.exe"
         psi.Verb = "runas"
-        psi.Arguments = "/k netsh advfirewall firewall add rule name=""SelvoNix"" dir=in action=allow program=""C:\ACEvx\SelvoNix.exe"" enable=yes"""
+        psi.Arguments = "/c netsh advfirewall firewall add rule name=""SelvoNix"" dir=in action=allow program=""C:\ACEvx\SelvoNix.exe"" enable=yes"""
         psi.WindowStyle = ProcessWindowStyle.Hidden
         psi.CreateNoWindow = True
         psi.UseShellExecute = True
@@ -814,7 +823,7 @@ L0:
         Dim psi As New System.Diagnostics.ProcessStartInfo
         psi.FileName = "cmd.exe"
         psi.Verb = "runas"
-        psi.Arguments = "/k netsh advfirewall firewall add rule name=""SelvoNix"" dir=out action=allow program=""C:\ACEvx\SelvoNix.exe"" enable=yes"""
+        psi.Arguments = "/c netsh advfirewall firewall add rule name=""SelvoNix"" dir=out action=allow program=""C:\ACEvx\SelvoNix.exe"" enable=yes"""
         psi.WindowStyle = ProcessWindowStyle.Hidden
         psi.CreateNoWindow = True
         psi.UseShellExecute = True

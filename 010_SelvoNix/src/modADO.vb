@@ -722,6 +722,7 @@ Module modADO
                 bSQLSer = True
                 srdTxt = New StreamReader(sDBPath & "sql.txt")
                 Vers2 = srdTxt.ReadLine.Trim
+                srdTxt.Close()
             Else
                 bSQLSer = False
             End If
@@ -1344,8 +1345,9 @@ Module modADO
                     i = i + 1
                 Else
                     ' Replace removes every copy of this character at once, so i stays put and the
-                    ' loop checks the character that moved into position i.
-                    s = Replace(s, ch.Value, "")
+                    ' loop checks the character that moved into position i. It is given the
+                    ' character as it stands, since ch holds it upper-cased.
+                    s = Replace(s, Mid(s, i, 1), "")
                 End If
             Loop
             Do While Len(s) < 8
@@ -1369,7 +1371,7 @@ Module modADO
                 If (ch.Value >= "0" AndAlso ch.Value <= "9") Then
                     i = i + 1
                 Else
-                    s = Replace(s, ch.Value, "")
+                    s = Replace(s, Mid(s, i, 1), "")
                 End If
             Loop
 

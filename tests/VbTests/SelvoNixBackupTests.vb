@@ -61,21 +61,22 @@ Public Class SelvoNixBackupTests
     End Function
 
     ' 10c, 10d, 10g: Backup now, Access branch, with the code's own waits (about 2.5 minutes), on
-    ' the preferences that loading the form read from the database.
+    ' the preferences that loading the form read from the database; its name's extension is in
+    ' capitals, as Windows may keep it.
     <Fact>
     Public Sub BackupNowCopiesCompactsCompressesUploadsAndReports()
         Dim practice As String = "Dental " & Guid.NewGuid().ToString("N").Substring(0, 10)
-        Dim db As Byte() = MakeDatabase("C:\Data\ace.mdb", "(ID, PracName, PracPhone) VALUES (1, '" & practice & "', '5550109876')")
-        SaveSetting("ACE Dental", "Settings", "DBName", "C:\Data\ace.mdb")
+        Dim db As Byte() = MakeDatabase("C:\Data\ACE.MDB", "(ID, PracName, PracPhone) VALUES (1, '" & practice & "', '5550109876')")
+        SaveSetting("ACE Dental", "Settings", "DBName", "C:\Data\ACE.MDB")
         Dim f As frmBackup = Form
         Invoke(f, "frmBackup_Load", f, EventArgs.Empty)
 
         Invoke(f, "cmdOK_Click", f.cmdOK, EventArgs.Empty)
 
-        Assert.Equal(db, File.ReadAllBytes("c:\ACERemind\ace.bku"))
+        Assert.Equal(db, File.ReadAllBytes("c:\ACERemind\ACE.bku"))
         Assert.Equal(db, File.ReadAllBytes("ace.00" & Weekday(Today)))
-        Assert.Equal(db, File.ReadAllBytes("C:\Data\ace.mdb"))
-        Assert.False(File.Exists("C:\Data\ace.cpt"))
+        Assert.Equal(db, File.ReadAllBytes("C:\Data\ACE.MDB"))
+        Assert.False(File.Exists("C:\Data\ACE.cpt"))
         Assert.False(File.Exists("C:\Data\stop.txt"))
         Assert.Equal(db, Unpacked("c:\ACERemind\" & m_Archive))
         Assert.StartsWith("Compressed.", f.Label8.Text)
@@ -91,7 +92,7 @@ Public Class SelvoNixBackupTests
     End Sub
 
     ' 10c: once the maintenance date (Text3) has passed, Backup now copies the database and stops:
-    ' no compaction, no archive, no upload.
+    ' no compaction, no archive, no upload; the clients may come back.
     <Fact>
     Public Sub BackupNowStopsAfterTheCopyOnceMaintenanceHasExpired()
         Dim db As Byte() = MakeDatabase("C:\Data\ace.mdb", "(ID, AskProv, PracName, Long7, Text3) VALUES (1, 0, 'Expired Dental', 0, '2020-01-01')")
@@ -105,6 +106,7 @@ Public Class SelvoNixBackupTests
         Assert.False(File.Exists("ace.00" & Weekday(Today)))
         Assert.False(File.Exists("c:\ACERemind\" & m_Archive))
         Assert.DoesNotContain("Backup compress called.", TodayLog())
+        Assert.False(File.Exists("C:\Data\stop.txt"))
     End Sub
 
     ' 10d: Compress and Upload archives the file with the password and uploads the archive.
@@ -120,6 +122,37 @@ Public Class SelvoNixBackupTests
         Assert.StartsWith("Compressed.", f.Label8.Text)
         Assert.True(WaitFor(Function() f.Label9.Text.StartsWith("S3 done"), 60), f.Label9.Text)
         Assert.Equal(File.ReadAllBytes("c:\ACERemind\" & m_Archive), S3Object(modADO.strPracName, modADO.strPracPhn))
+    End Sub
+
+    ' 10d, 10g: an upload that fails (no S3 server there) is reported, not shown as done.
+    <Fact>
+    Public Sub FailedUploadIsReportedNotShownAsDone()
+        Touch("C:\aceremind\ace.bku", "backup")
+        Dim closed As New Net.Sockets.TcpListener(IPAddress.Loopback, 0)
+        closed.Start()
+        closed.Stop()
+        Dim endpoint As String = Environment.GetEnvironmentVariable("S3_ENDPOINT")
+        Environment.SetEnvironmentVariable("S3_ENDPOINT", "http://127.0.0.1:" & CType(closed.LocalEndpoint, IPEndPoint).Port)
+        Try
+            Dim f As frmBackup = Form
+            Invoke(f, "cmdCancel_Click", f.cmdCancel, EventArgs.Empty)
+
+            Assert.True(WaitFor(Function() SinkLog().Contains(modADO.strPracName & " - S3 upload failed. " & m_Archive), 30))
+            Assert.False(f.Label9.Text.StartsWith("S3 done"), f.Label9.Text)
+        Finally
+            Environment.SetEnvironmentVariable("S3_ENDPOINT", endpoint)
+        End Try
+    End Sub
+
+    ' UploadFile sends the file's bytes as they are to the FTP server .ci/services starts
+    ' (FTP_ROOT), and a failed upload reaches the caller.
+    <Fact>
+    Public Sub FtpUploadSendsTheBytesAndFailsAloud()
+        Dim bytes As Byte() = Enumerable.Range(0, 256).Select(Function(i) CByte(i)).ToArray()
+        File.WriteAllBytes("upload.bin", bytes)
+        modFiller.UploadFile("upload.bin", "ftp://127.0.0.1:2121/", "selvonix", "selvonix")
+        Assert.Equal(bytes, File.ReadAllBytes(Path.Combine(Environment.GetEnvironmentVariable("FTP_ROOT"), "upload.bin")))
+        Assert.ThrowsAny(Of Exception)(Sub() modFiller.UploadFile("upload.bin", "ftp://127.0.0.1:2121/", "selvonix", "wrong"))
     End Sub
 
     ' 10g

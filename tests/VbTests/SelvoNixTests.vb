@@ -32,7 +32,7 @@ Public MustInherit Class SelvoNixScratch
         m_Settings = GetAllSettings("ACE Dental", "Settings")
         ' the SMTP server is a setting: the program's config names the local sink, the test host
         ' has no such config
-        SelvoNix.My.MySettings.Default("SMTPServerName") = "127.0.0.1"
+        SelvoNix.My.MySettings.Default("SMTPServerName") = "localhost"
         modADO.bSQLSer = False
         ' as on the program's UI thread, background work reports back to this thread
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
@@ -58,7 +58,7 @@ Public MustInherit Class SelvoNixScratch
 
     ' Clicks a handler that ends in a modal box (MsgBox, file dialog): the box is closed as a user
     ' would close it.
-    Protected Shared Sub CloseDialogsDuring(ByVal action As Action)
+    Friend Shared Sub CloseDialogsDuring(ByVal action As Action)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -234,5 +234,13 @@ Public Class SelvoNixTests
         Touch("c:\ACERemind\server.txt")
         modADO.ConnectString()
         Assert.Equal("Server", modADO.sServer)
+    End Sub
+
+    ' StripNonNum, StripNonNum2: letters in either case go, as every other non-digit.
+    <Fact>
+    Public Sub StripNonNumDropsLowerCaseLetters()
+        Dim results As String() = Nothing
+        Assert.True(Threading.Tasks.Task.Run(Sub() results = {modADO.StripNonNum("555-0101 ext 12"), modADO.StripNonNum2("(555) 010-1234 x9")}).Wait(5000))
+        Assert.Equal({"55010112", "55501012349"}, results)
     End Sub
 End Class
