@@ -62,7 +62,7 @@ Public Class Form1
         ' capture was cancelled, so only an empty Stop.txt marker is written.
         If Not eventArgs.bSignStatus = 0 Then
             ImgBytes = esCapture1.GetImageBytes(213, 83,
-                                    eSign3.FILETYPE.FMT_TIF, 100)
+                                    eSign3.FILETYPE.FMT_JPG, 100)
 
             My.Computer.FileSystem.WriteAllBytes("c:\ACERemind\Sig\Sample.jpg", ImgBytes, False)
 

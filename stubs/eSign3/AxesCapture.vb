@@ -48,7 +48,7 @@ Namespace AxeSign3
                 g.ScaleTransform(CSng(width / Math.Max(1, ClientSize.Width)), CSng(height / Math.Max(1, ClientSize.Height)))
                 DrawStrokes(g, pen)
                 Using ms As New MemoryStream()
-                    bm.Save(ms, ImageFormat.Tiff)
+                    bm.Save(ms, If(fileType = eSign3.FILETYPE.FMT_JPG, ImageFormat.Jpeg, ImageFormat.Tiff))
                     Return ms.ToArray()
                 End Using
             End Using

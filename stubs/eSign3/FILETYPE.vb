@@ -3,5 +3,6 @@
 Namespace eSign3
     Public Enum FILETYPE
         FMT_TIF
+        FMT_JPG
     End Enum
 End Namespace

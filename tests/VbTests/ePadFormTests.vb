@@ -42,7 +42,7 @@ Public Class ePadFormTests
     <Fact>
     Public Sub FinishedCaptureWritesImageAndData()
         Dim f = StartedForm()
-        Dim image = f.esCapture1.GetImageBytes(213, 83, eSign3.FILETYPE.FMT_TIF, 100)
+        Dim image = f.esCapture1.GetImageBytes(213, 83, eSign3.FILETYPE.FMT_JPG, 100)
         Dim data = f.esCapture1.GetSignData()
 
         Pad(f.esCapture1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
