@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Chatter_Client
@@ -66,6 +67,27 @@ Public Class ChatWindowTests
 
             Assert.IsType(Of ArgumentNullException)(ex.InnerException)
             Assert.Empty(f.ListBox1.Items)
+        End Using
+    End Sub
+
+    ' 9b: the application's handler mails the screenshot (here no server takes it) and asks
+    ' Abort/Retry/Ignore; then it lets go of error.jpg, which the next error writes again.
+    <Fact>
+    Public Sub UnhandledErrorHandlerLetsGoOfTheScreenshot()
+        Dim app = Chatter_Client.My.MyProject.Application
+        Chatter_Client.My.MySettings.Default("SMTPServerName") = "localhost"
+        Using f As New frmChatCl()
+            f.Show()
+            GetType(ApplicationServices.WindowsFormsApplicationBase).GetProperty("MainForm", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(app, f)
+            Dim e As New ApplicationServices.UnhandledExceptionEventArgs(True, New ArgumentNullException())
+            Try
+                SelvoNixScratch.CloseDialogsDuring(Sub() app.GetType().GetMethod("MyApplication_UnhandledException", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, {app, e}))
+
+                Using New FileStream("error.jpg", FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                End Using
+            Finally
+                File.Delete("error.jpg")
+            End Try
         End Using
     End Sub
 End Class

@@ -52,6 +52,10 @@ Partial Class MyApplication
         Catch ex As Exception
             MsgBox("Unable to send email message. Check the Application Settings." + vbCrLf + vbCrLf + ex.ToString())
         End Try
+        ' The linked screenshot holds error.jpg open until its view is disposed; the next error
+        ' writes it again.
+        alt_view.Dispose()
+        mail.Dispose()
 
         Dim errtext As String = "An unexpected error has occurred and is being sent to tech support." + _
         " You can continue working by clicking Retry or Ignore. Or, to be safe, click Abort and restart Ace." + _
