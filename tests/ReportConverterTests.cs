@@ -1,8 +1,15 @@
 using System;
 using System.Collections;
 using System.IO;
+using System.Reflection;
+using System.Runtime.Remoting;
+using System.Runtime.Remoting.Messaging;
+using System.Runtime.Remoting.Proxies;
+using System.Windows.Forms;
+using System.Windows.Forms.Design;
 using System.Xml;
 using DataDynamics.ActiveReports.Converter;
+using EnvDTE;
 using Xunit;
 
 public class ReportConverterTests : IDisposable
@@ -84,5 +91,63 @@ public class ReportConverterTests : IDisposable
         Assert.Contains("Report3.rpx", report.Error);
         Assert.Equal(old, File.ReadAllText(Path.Combine(dir, "Report3.cs")));
         Assert.False(File.Exists(Path.Combine(dir, "Report3.resx")));
+    }
+
+    [Fact]
+    public void EventSubscribedFirstInInitializeReportIsKept()
+    {
+        string old = "namespace Samples\n{\n    public class Report4 : ActiveReport\n    {\n        private void InitializeReport()\n        {\n" +
+            "            this.ReportStart += new System.EventHandler(this.Report4_ReportStart);\n        }\n    }\n}\n";
+        Assert.Null(Convert("Report4", old, false).Error);
+        Assert.Contains("this.ReportStart += new System.EventHandler(this.Report4_ReportStart);", File.ReadAllText(Path.Combine(dir, "Report4.cs")));
+    }
+
+    /// <summary>An IDE object (project, item, DTE, UI service): answers each call by its member name.</summary>
+    class Ide : RealProxy, IRemotingTypeInfo
+    {
+        readonly Func<string, object> answer;
+        public string TypeName { get; set; }
+        public bool CanCastTo(Type type, object o) { return true; }
+        Ide(Type type, Func<string, object> answer) : base(type) { this.answer = answer; }
+        public static T Of<T>(Func<string, object> answer) { return (T)new Ide(typeof(T), answer).GetTransparentProxy(); }
+        public override IMessage Invoke(IMessage msg)
+        {
+            IMethodCallMessage call = (IMethodCallMessage)msg;
+            object result = call.MethodName == "GetHashCode" ? GetHashCode() : call.MethodName == "Equals" ? (object)(call.Args[0] == GetTransparentProxy()) : answer(call.MethodName);
+            return new ReturnMessage(result, null, 0, call.LogicalCallContext, call);
+        }
+    }
+
+    [Fact]
+    public void WebConfigWithoutOldEntriesIsSavedWithTheDocumentAssembly()
+    {
+        string config = Path.Combine(dir, "web.config");
+        File.WriteAllText(config, "<configuration><system.web><compilation /></system.web></configuration>");
+        ProjectItem item = Ide.Of<ProjectItem>(m => config);
+        ProjectItems items = Ide.Of<ProjectItems>(m => item);
+        ARReportConverter.ModifyWebConfig(Ide.Of<Project>(m => items));
+        Assert.Contains("<add assembly=\"ActiveReports.Document, Version=", File.ReadAllText(config));
+    }
+
+    [Fact]
+    public void BackupKeepsSameNamedReportsOfTwoSubfolders()
+    {
+        string projectFile = Path.Combine(dir, "Reports.csproj");
+        File.WriteAllText(projectFile, "<Project />");
+        Project project = Ide.Of<Project>(m => m == "get_FileName" ? projectFile : "{FAE04EC0-301F-11D3-BF4B-00C04F79EFBC}");
+        ArrayList reports = new ArrayList();
+        foreach (string folder in new[] { "a", "b" })
+        {
+            string name = Path.Combine(Directory.CreateDirectory(Path.Combine(dir, folder)).FullName, "Report1");
+            File.WriteAllText(name + ".rpx", Rpx);
+            File.WriteAllText(name + ".cs", folder);
+            Report report = new CSharpReport(name + ".rpx", name + ".cs");
+            typeof(Report).GetField("project", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(report, project);
+            reports.Add(report);
+        }
+        // Each report's Modify then needs the IDE and fails; its message goes to the UI service.
+        new ARReportConverter(Ide.Of<DTE>(m => "17.0"), Ide.Of<IUIService>(m => null)).ConvertReports(reports, new ProgressBar());
+        Assert.Equal("a", File.ReadAllText(Path.Combine(dir, "ARConverterBackup", "a", "Report1.cs")));
+        Assert.Equal("b", File.ReadAllText(Path.Combine(dir, "ARConverterBackup", "b", "Report1.cs")));
     }
 }

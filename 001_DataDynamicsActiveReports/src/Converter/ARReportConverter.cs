@@ -329,6 +329,7 @@ namespace DataDynamics.ActiveReports.Converter
 				return;
 
 			string arInstallPath = rk.GetValue("InstallPath") as string;
+			rk.Close();
 			if (arInstallPath == null)
 				return;
 
@@ -403,6 +404,7 @@ namespace DataDynamics.ActiveReports.Converter
 				if (rk != null)
 				{
 					InstallDir = rk.GetValue("InstallDir") as string;
+					rk.Close();
 					string templateFile;
 					// The two language GUIDs select the CSharp or VisualBasic template path; any
 					// other language throws, so nothing is written.
@@ -539,6 +541,7 @@ namespace DataDynamics.ActiveReports.Converter
 
 					//add the new node
 					nodesToAdd.Add(assemblyNode);
+					madeChanges = true;
 				}
 
 				//clean up
@@ -553,7 +556,7 @@ namespace DataDynamics.ActiveReports.Converter
 			}
 
 
-			// The file is written only when at least one old entry was matched.
+			// The file is written only when an entry was replaced or added.
 			if (madeChanges)
 				doc.Save(webconfigpath);
 		}
@@ -626,9 +629,8 @@ namespace DataDynamics.ActiveReports.Converter
 
 				if (!string.IsNullOrEmpty(report.CodeFileName))
 				{
-					// The code-behind goes flat into whichever backup folder folderName holds at
-					// this point, not into the report's subfolder.
-					backupFile = Path.Combine(folderName, Path.GetFileName(report.CodeFileName));
+					// The code-behind goes beside the report's own backup, in its subfolder.
+					backupFile = Path.Combine(Path.GetDirectoryName(backupFile), Path.GetFileName(report.CodeFileName));
 					File.Copy(report.CodeFileName, backupFile);
 				}
 			}
@@ -682,7 +684,8 @@ namespace DataDynamics.ActiveReports.Converter
 			}
 			catch (Exception ex)
 			{
-				uiService.ShowMessage(Resources.REPORTFAILEDTOCONVERT + ex.Message, messageBoxCaption);
+				uiService.ShowMessage(string.Format(Resources.REPORTFAILEDTOCONVERT,
+					string.Join(", ", reports.Cast<Report>().Select(r => r.RpxFileName)), ex.Message), messageBoxCaption);
 			}
 		}
 

@@ -433,7 +433,7 @@ namespace DataDynamics.ActiveReports.Converter
                 {
                     if (oldCode[startDotCom] == '{')
                     {
-                        throw new Exception(" reached the start of og InitializeReport");
+                        newStart = startDotCom;
                     }
                 }
             } while (newStart == -1);

@@ -493,7 +493,7 @@ namespace DataDynamics.ActiveReports.Converter
 
             //Now write out the new codetext for the report to the codefilename file.
             FileStream fs = new FileStream(codeFileName, FileMode.Create, FileAccess.Write, FileShare.None);
-            TextWriter sw = new StreamWriter(fs, Encoding.Default);
+            TextWriter sw = new StreamWriter(fs, encoding);
             sw.Write(oldCode);
             sw.Flush();
             fs.Close();
@@ -546,15 +546,13 @@ namespace DataDynamics.ActiveReports.Converter
                 if (tempCodeFileName == null)
                     return;
 
-                StreamReader sr = new StreamReader(this.codeFileName, Encoding.Default);
+                StreamReader sr = new StreamReader(this.codeFileName, encoding);
                 oldCode = sr.ReadToEnd();
                 sr.Close();
                 codeFileBackup = string.Format("{0}\\{1}", directory, "tempCode");
                 rpxFileBackup = string.Format("{0}\\{1}", directory, "tempRpx");
                 File.Copy(tempCodeFileName, codeFileBackup, true);
                 File.Copy(this.rpxFileName, rpxFileBackup, true);
-                File.Delete(codeFileBackup);
-                File.Delete(rpxFileBackup);
 
                 string textCode = string.Empty;
                 MemoryStream resxMemoryStream = null;
@@ -613,10 +611,12 @@ namespace DataDynamics.ActiveReports.Converter
 
                 //Now write out the new codetext for the report to the codefilename file.
                 FileStream fs = new FileStream(tempCodeFileName, FileMode.Create, FileAccess.Write, FileShare.None);
-                TextWriter sw = new StreamWriter(fs, Encoding.Default);
+                TextWriter sw = new StreamWriter(fs, encoding);
                 sw.Write(oldCode);
                 sw.Flush();
                 fs.Close();
+                File.Delete(codeFileBackup);
+                File.Delete(rpxFileBackup);
 
                 //We also need to write out the resx file to the disk.
                 try

@@ -76,6 +76,8 @@ namespace DataDynamics.ActiveReports.Converter
 				{
 					sb.AppendFormat("{0}\r\n", s);
 				}
+				designerLoader.Dispose();
+				host.Dispose();
 				throw new System.ApplicationException(sb.ToString());
 			}
 
@@ -83,6 +85,8 @@ namespace DataDynamics.ActiveReports.Converter
 
 			if(type==null)
 			{
+				designerLoader.Dispose();
+				host.Dispose();
 				throw new System.ApplicationException(Resources.CouldNotGenerateInitializeComponent);
 			}
 

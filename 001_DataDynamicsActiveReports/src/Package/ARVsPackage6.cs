@@ -860,7 +860,7 @@ namespace DataDynamics.ActiveReports.Package
 
         void IPackageService.UpdateCommandUI(bool immediateUpdate)
         {
-            IVsUIShell shell = GetService(typeof(IVsUIShell)) as IVsUIShell;
+            IVsUIShell shell = GetService(typeof(SVsUIShell)) as IVsUIShell;
             if (shell != null)
             {
                 shell.UpdateCommandUI(immediateUpdate ? 1 : 0);
@@ -981,6 +981,7 @@ namespace DataDynamics.ActiveReports.Package
                                 if (rk != null)
                                 {
                                     string installPath = rk.GetValue("InstallPath") as string;
+                                    rk.Close();
                                     if (installPath != null && installPath.Length > 0)
                                     {
                                         vsProject.References.Add(installPath + System.IO.Path.DirectorySeparatorChar + assemblyName);
@@ -1020,6 +1021,7 @@ namespace DataDynamics.ActiveReports.Package
                             if (rk != null)
                             {
                                 string install = rk.GetValue("InstallDir") as string;
+                                rk.Close();
                                 string templateFileName = string.Empty;
                                 switch (project.CodeModel.Language)
                                 {

@@ -203,7 +203,7 @@ namespace DataDynamics.ActiveReports.Package {
         }
         
         /// <summary>
-        ///   Looks up a localized string similar to Failed to convert {0}.
+        ///   Looks up a localized string similar to Failed to convert {0}: {1}.
         /// </summary>
         internal static string REPORTFAILEDTOCONVERT {
             get {

@@ -119,11 +119,12 @@ namespace DataDynamics.ActiveReports.Package.Editor
 			}
 
 			this.editor = new EditorPane( pszMkDocument, docData, _package);
-		    // Clearing the field when the pane is disposed lets the next request build a fresh
-		    // pane.
+		    // Clearing the field when the pane it holds is disposed lets the next request build a
+		    // fresh pane.
 		    editor.Disposed += (e,o)=>
 		        {
-		            this.editor = null;
+		            if (this.editor == e)
+		                this.editor = null;
 		        };
 		    editor.SetScriptTabActive(pszPhysicalView == _codeView);
 

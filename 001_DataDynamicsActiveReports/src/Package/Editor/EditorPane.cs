@@ -239,7 +239,7 @@ namespace DataDynamics.ActiveReports.Package.Editor
 			Win32Methods.SetParent(Handle, hwndParent);
 			hwnd = Handle;
 
-			Size = new System.Drawing.Size(cx - x, cy - y);
+			Size = new System.Drawing.Size(cx, cy);
 			return VSConstants.S_OK;
 		}
 		#endregion IVsWindowPane
@@ -271,6 +271,7 @@ namespace DataDynamics.ActiveReports.Package.Editor
 				try
 				{
 					LoadFromText(text);
+					UnregisterErrorTask();
 				}
 				catch (System.Xml.XmlException xmlException)
 				{

@@ -77,8 +77,6 @@ namespace DataDynamics.ActiveReports.Package.Editor
 				_VStoolbox.RemoveTab(category);
 			}
 
-			AddItemToVS(toolboxItem, category);
-
 			//Add the ToolBoxItem to the item list.
 			if (!_toolBoxItems.ContainsKey(category))
 			{
@@ -97,6 +95,7 @@ namespace DataDynamics.ActiveReports.Package.Editor
 
 			if (!found)
 			{
+				AddItemToVS(toolboxItem, category);
 				_toolBoxItems[category].Add(toolboxItem);
 			}
 		}
