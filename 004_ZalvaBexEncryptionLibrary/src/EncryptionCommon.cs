@@ -38,6 +38,7 @@ namespace ZalvaBex.EncryptionLibrary
             //SHA256/SHA512 non FIPS 
             provider = new System.Security.Cryptography.SHA512Managed();
             hashedResult = provider.ComputeHash(tokenBytes);
+            provider.Dispose();
 
             sReturn = EncodingUtility.GetString(hashedResult, encodingResult);
 
