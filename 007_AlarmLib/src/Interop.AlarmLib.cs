@@ -157,8 +157,18 @@ namespace AlarmLib
 
         public void Dispose()
         {
-            // Only finalization is suppressed here. Subscriptions end when their handlers are
-            // removed.
+            // Unadvises the helpers still subscribed and releases the connection point.
+            lock (this)
+            {
+                if (m_ConnectionPoint != null)
+                {
+                    foreach (_DAlarmEvents_SinkHelper helper in m_aEventSinkHelpers)
+                        m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+            }
             GC.SuppressFinalize(this);
         }
     }
