@@ -32,9 +32,9 @@ namespace DataDynamics.ActiveReports.Package
     [ProvideLoadKey("Standard", "6.0", "ActiveReports 6", "GrapeCity, inc.", 101)]
     [ProvideMenuResource(1000, 1)]
     [ProvideToolWindow(typeof(ARVsPackage6.ReportExplorerWindowPane))]
-    [ProvideToolWindowVisibility(typeof(ARVsPackage6.ReportExplorerWindowPane), "f1536ef8-92ec-443c-9ed7-fdadf150da82")]
-    [ProvideAutoLoad("f1536ef8-92ec-443c-9ed7-fdadf150da82")]
-    [Guid("E317E4D1-0C60-49f1-B7E2-E46A5015BF6C")]
+    [ProvideToolWindowVisibility(typeof(ARVsPackage6.ReportExplorerWindowPane), GuidList.guidStrCommandUIContext)]
+    [ProvideAutoLoad(GuidList.guidStrCommandUIContext)]
+    [Guid(GuidList.guidStrARVsPackagePkg)]
     [ProvideEditorLogicalView(typeof(Editor.EditorFactory), "{7651a701-06e5-11d1-8ebd-00a0c90f26ea}")]
     [ProvideEditorLogicalView(typeof(Editor.EditorFactory), "{7651a702-06e5-11d1-8ebd-00a0c90f26ea}")]
     [ProvideEditorExtension(typeof(Editor.EditorFactory), ".rpx", 32, ProjectGuid = "{A2FE74E1-B743-11d0-AE1A-00A0C90FFFC3}")]
@@ -59,7 +59,7 @@ namespace DataDynamics.ActiveReports.Package
 
         #region ReportExplorer Window Class
 
-        [Guid("3066656A-3D13-45ad-8588-6851D7534287")]
+        [Guid(GuidList.guidStrReportToolwindowPane)]
         [DoNotObfuscateType]
         private class ReportExplorerWindowPane : ToolWindowPane
         {
@@ -147,59 +147,59 @@ namespace DataDynamics.ActiveReports.Package
             if (null != service)
             {
                 // Create the command for the tool window
-                CommandID toolwndCommandID = new CommandID(GuidList.guidARVsPackageCmdSet, 1335);
+                CommandID toolwndCommandID = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdViewMenuExplorer);
                 MenuCommand menuToolWin = new MenuCommand(new EventHandler(OnShowToolWindow), toolwndCommandID);
                 service.AddCommand(menuToolWin);
 
-                CommandID toggleReportExplorerCommandID = new CommandID(GuidList.guidARVsPackageCmdSet, 37);
+                CommandID toggleReportExplorerCommandID = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdToggleViewExplorer);
                 menuToolWin = new MenuCommand(new EventHandler(OnToogleToolWindow), toggleReportExplorerCommandID);
                 service.AddCommand(menuToolWin);
 
-                CommandID convertCommandID = new CommandID(GuidList.guidARVsPackageCmdSet, 2048);
+                CommandID convertCommandID = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdRPXConverter);
                 menuToolWin = new MenuCommand(new EventHandler(OnConvertReport), convertCommandID);
                 service.AddCommand(menuToolWin);
 
                 //FontNameCombo command
-                CommandID fontNameComboCommand = new CommandID(GuidList.guidARVsPackageCmdSet, 20);
+                CommandID fontNameComboCommand = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdFontCombo);
                 OleMenuCommand fontNameOleComboCommand = new OleMenuCommand(new EventHandler(OnFontCombo), fontNameComboCommand);
                 fontNameOleComboCommand.BeforeQueryStatus += new EventHandler(OnFontComboQueryStatus);
                 fontNameOleComboCommand.Enabled = false;
                 service.AddCommand(fontNameOleComboCommand);
 
-                CommandID fontNameComboCommandfill = new CommandID(GuidList.guidARVsPackageCmdSet, 21);
+                CommandID fontNameComboCommandfill = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdFontComboFill);
                 fontNameOleComboCommand = new OleMenuCommand(new EventHandler(OnFontComboFill), fontNameComboCommandfill);
                 service.AddCommand(fontNameOleComboCommand);
 
                 //FontSize command
-                CommandID fontSizeComboCommand = new CommandID(GuidList.guidARVsPackageCmdSet, 22);
+                CommandID fontSizeComboCommand = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdSizeCombo);
                 OleMenuCommand fontSizeOleComboCommand = new OleMenuCommand(new EventHandler(OnSizeCombo), fontSizeComboCommand);
                 fontSizeOleComboCommand.BeforeQueryStatus += new EventHandler(OnSizeComboQueryStatus);
                 fontSizeOleComboCommand.Enabled = false;
                 service.AddCommand(fontSizeOleComboCommand);
 
-                CommandID FontSizeComboCommandfill = new CommandID(GuidList.guidARVsPackageCmdSet, 23);
+                CommandID FontSizeComboCommandfill = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdSizeComboFill);
                 fontSizeOleComboCommand = new OleMenuCommand(new EventHandler(OnSizeComboFill), FontSizeComboCommandfill);
                 service.AddCommand(fontSizeOleComboCommand);
 
                 //Style command
-                CommandID styleComboCommand = new CommandID(GuidList.guidARVsPackageCmdSet, 18);
+                CommandID styleComboCommand = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdStyleCombo);
                 OleMenuCommand styleOleComboCommand = new OleMenuCommand(new EventHandler(OnStyleCombo), styleComboCommand);
                 styleOleComboCommand.BeforeQueryStatus += new EventHandler(OnStyleComboQueryStatus);
                 styleOleComboCommand.Enabled = false;
                 service.AddCommand(styleOleComboCommand);
 
-                CommandID styleComboCommandfill = new CommandID(GuidList.guidARVsPackageCmdSet, 19);
+                CommandID styleComboCommandfill = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdStyleComboFill);
                 styleOleComboCommand = new OleMenuCommand(new EventHandler(OnStyleComboFill), styleComboCommandfill);
                 service.AddCommand(styleOleComboCommand);
 
                 //Zoom Command
-                CommandID zoomComboCommand = new CommandID(GuidList.guidARVsPackageCmdSet, 57);
+                CommandID zoomComboCommand = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdZoomCombo);
                 OleMenuCommand zoomOleComboCommand = new OleMenuCommand(new EventHandler(OnZoomCombo), zoomComboCommand);
                 zoomOleComboCommand.BeforeQueryStatus += new EventHandler(OnZoomComboBeforeQueryStatus);
                 zoomOleComboCommand.Enabled = false;
                 service.AddCommand(zoomOleComboCommand);
 
-                CommandID zoomComboCommandFill = new CommandID(GuidList.guidARVsPackageCmdSet, 58);
+                CommandID zoomComboCommandFill = new CommandID(GuidList.guidARVsPackageCmdSet, (int)PkgCmdIDList.cmdZoomComboFill);
                 zoomOleComboCommand = new OleMenuCommand(new EventHandler(OnZoomComboFill), zoomComboCommandFill);
                 service.AddCommand(zoomOleComboCommand);
 

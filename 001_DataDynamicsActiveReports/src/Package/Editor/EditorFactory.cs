@@ -23,7 +23,7 @@ namespace DataDynamics.ActiveReports.Package.Editor
 	/// This class can be used as a base class for simple EditorFactories.
 	/// It implements a simple IVsEditorFactory interface.
 	/// </summary>
-	[Guid("87B15C40-DD92-428d-9B59-C5A673485608")]
+	[Guid(GuidList.guidEditorFactoryString)]
     public sealed class EditorFactory : IVsEditorFactory, IDisposable
 	{
 		/// <summary>
