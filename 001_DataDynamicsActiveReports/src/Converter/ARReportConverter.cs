@@ -213,7 +213,7 @@ namespace DataDynamics.ActiveReports.Converter
 
 					// Items of these two kinds are not examined as reports; their children are
 					// scanned recursively instead.
-					if (projectItem.Kind == "{6BB5F8EF-4483-11D3-8BCF-00C04F8EC28C}" || projectItem.Kind == "{6BB5F8F0-4483-11D3-8BCF-00C04F8EC28C}")
+					if (projectItem.Kind == Constants.vsProjectItemKindPhysicalFolder || projectItem.Kind == Constants.vsProjectItemKindVirtualFolder)
 					{
 						PopulateReportList(projectItem.ProjectItems);
 						continue;
@@ -410,8 +410,8 @@ namespace DataDynamics.ActiveReports.Converter
 					// other language throws, so nothing is written.
 					switch (project.CodeModel.Language)
 					{
-						case "{B5E9BD34-6D3E-4B5D-925E-8A43B79820B4}": templateFile = InstallDir + "ItemTemplatesCache\\Web\\CSharp\\" + CultureInfo.CurrentCulture.LCID + "\\WebConfig.zip\\WebConfig.vstemplate"; break;
-						case "{B5E9BD33-6D3E-4B5D-925E-8A43B79820B4}": templateFile = InstallDir + "ItemTemplatesCache\\Web\\VisualBasic\\" + CultureInfo.CurrentCulture.LCID + "\\WebConfig.zip\\WebConfig.vstemplate"; break;
+						case CodeModelLanguageConstants.vsCMLanguageCSharp: templateFile = InstallDir + "ItemTemplatesCache\\Web\\CSharp\\" + CultureInfo.CurrentCulture.LCID + "\\WebConfig.zip\\WebConfig.vstemplate"; break;
+						case CodeModelLanguageConstants.vsCMLanguageVB: templateFile = InstallDir + "ItemTemplatesCache\\Web\\VisualBasic\\" + CultureInfo.CurrentCulture.LCID + "\\WebConfig.zip\\WebConfig.vstemplate"; break;
 						default: throw new ApplicationException("Language currently not supported.");
 					}
 
@@ -598,7 +598,7 @@ namespace DataDynamics.ActiveReports.Converter
 				{
 					folderName = CreateUniqueBackupFolder(projectFullName);
 					backup.Add(p, folderName);
-					if (p.Kind.ToUpper().CompareTo("{E24C65DC-7377-472B-9ABA-BC803B73C61A}") != 0)
+					if (p.Kind.ToUpper().CompareTo(GuidList.StrProjectKindWeb) != 0)
 						File.Copy(projectFullName, Path.Combine(folderName, Path.GetFileName(projectFullName)));
 				}
 
@@ -663,7 +663,7 @@ namespace DataDynamics.ActiveReports.Converter
 						//check to see what type of project we are modifying
 						//if Web then modify web.config
 						//else modify references
-						if (report.ContainingProject.Kind.ToUpper().CompareTo("{E24C65DC-7377-472B-9ABA-BC803B73C61A}") == 0)
+						if (report.ContainingProject.Kind.ToUpper().CompareTo(GuidList.StrProjectKindWeb) == 0)
 							ModifyWebConfig(report.ContainingProject);
 						else
 							ChangeReferences(report.ContainingProject.Object as VSLangProj.VSProject);

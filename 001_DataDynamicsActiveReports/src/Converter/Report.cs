@@ -82,8 +82,8 @@ namespace DataDynamics.ActiveReports.Converter
         ///<summary>This function determines what type of language the target project is in</summary>
         private static string GetProjectLanguage(Project project)
         {
-            if (project.CodeModel == null && project.Kind.ToUpper().CompareTo("{E24C65DC-7377-472B-9ABA-BC803B73C61A}") == 0)
-                return "{B5E9BD34-6D3E-4B5D-925E-8A43B79820B4}";
+            if (project.CodeModel == null && project.Kind.ToUpper().CompareTo(Package.GuidList.StrProjectKindWeb) == 0)
+                return CodeModelLanguageConstants.vsCMLanguageCSharp;
 
             return project.CodeModel.Language;
         }
@@ -93,9 +93,9 @@ namespace DataDynamics.ActiveReports.Converter
         {
             switch (GetProjectLanguage(rpxItem.ContainingProject))
             {
-                case "{B5E9BD34-6D3E-4B5D-925E-8A43B79820B4}":
+                case CodeModelLanguageConstants.vsCMLanguageCSharp:
                     return new CSharpReport(rpxFileName, rpxItem, version, svc, uiService);
-                case "{B5E9BD33-6D3E-4B5D-925E-8A43B79820B4}":
+                case CodeModelLanguageConstants.vsCMLanguageVB:
                     return new VBReport(rpxFileName, rpxItem, version, svc, uiService);
             }
 
