@@ -438,13 +438,13 @@ namespace DataDynamics.ActiveReports.Converter
 			doc.Load(webconfigpath);
 
 			XmlNamespaceManager nsmgr = null;
-			bool uselessName = false;
+			bool hasNamespace = false;
 			string uri = doc.DocumentElement.NamespaceURI;
 			// When the root element declares a default namespace, unprefixed XPath would not
 			// match, so the "bs" prefix is bound to it and used in every query.
 			if (uri != String.Empty)
 			{
-				uselessName = true;
+				hasNamespace = true;
 				nsmgr = new XmlNamespaceManager(doc.NameTable);
 				nsmgr.AddNamespace("bs", uri);
 			}
@@ -453,7 +453,7 @@ namespace DataDynamics.ActiveReports.Converter
 			List<XmlNode> nodesToAdd = new List<XmlNode>();
 
 			XmlNode assemblies;
-			if (uselessName)
+			if (hasNamespace)
 			{
 				assemblies = doc.SelectSingleNode("//bs:system.web/bs:compilation/bs:assemblies", nsmgr);
 			}
@@ -467,7 +467,7 @@ namespace DataDynamics.ActiveReports.Converter
 			if (assemblies == null)
 			{
 				XmlNode compilation;
-				if (uselessName)
+				if (hasNamespace)
 					compilation = doc.SelectSingleNode("//bs:system.web/bs:compilation", nsmgr);
 				else
 					compilation = doc.SelectSingleNode("//system.web/compilation", nsmgr);
@@ -482,7 +482,7 @@ namespace DataDynamics.ActiveReports.Converter
 
 			if (assemblies != null)
 			{
-				XmlNode oldARAssembly = null;
+				XmlNode documentAssembly = null;
 
 				XmlNodeList assemblyNodes = assemblies.ChildNodes;
 				foreach (XmlNode node in assemblyNodes)
@@ -522,7 +522,7 @@ namespace DataDynamics.ActiveReports.Converter
 								// Remembers that a Document entry is already being added, so the
 								// fallback below does not add a second one.
 								if (String.Compare(CurrentAssemblies[index], "ActiveReports.Document", StringComparison.InvariantCultureIgnoreCase) == 0)
-									oldARAssembly = assemblyNode;
+									documentAssembly = assemblyNode;
 							}
 
 							madeChanges = true;
@@ -530,7 +530,7 @@ namespace DataDynamics.ActiveReports.Converter
 					}
 				}
 
-				if (oldARAssembly == null)
+				if (documentAssembly == null)
 				{
 					XmlNode assemblyNode = doc.CreateElement(String.Empty, "add", uri);
 					XmlAttribute assemblyNameAttrib = doc.CreateAttribute(String.Empty, "assembly", String.Empty);

@@ -197,8 +197,8 @@ namespace DataDynamics.ActiveReports.Converter
             StringBuilder newCode = null;
             string oldCode = string.Empty;
             string fetchEventText;
-            int golCode = -1;
-            int returnValue = 0;
+            int baseClassSearchStart = -1;
+            int length = 0;
             int start = 0, end = 0;
             #region Replace the base class
             Regex reg = null;
@@ -208,13 +208,13 @@ namespace DataDynamics.ActiveReports.Converter
             {
                 if (mtc.Groups["BaseClass"].Success == true)
                 {
-                    golCode = mtc.Groups["BaseClass"].Index - 3;
+                    baseClassSearchStart = mtc.Groups["BaseClass"].Index - 3;
                 }
             }
             newCode = new StringBuilder(code);
-            if (golCode != -1)
+            if (baseClassSearchStart != -1)
             {
-                int ARPos = mtc.Groups["BaseClass"].Length == "ActiveReport".Length ? code.IndexOf("ActiveReport", golCode) : -1;
+                int ARPos = mtc.Groups["BaseClass"].Length == "ActiveReport".Length ? code.IndexOf("ActiveReport", baseClassSearchStart) : -1;
                 if (ARPos != -1)
                 {
                     int i = ARPos + "ActiveReport".Length;
@@ -228,7 +228,7 @@ namespace DataDynamics.ActiveReports.Converter
                 }
                 else
                 {
-                    ARPos = code.IndexOf("DataDynamics.ActiveReports.ActiveReport", golCode);
+                    ARPos = code.IndexOf("DataDynamics.ActiveReports.ActiveReport", baseClassSearchStart);
                     if (ARPos != -1)
                     {
                         int i = ARPos + "DataDynamics.ActiveReports.ActiveReport".Length;
@@ -272,12 +272,12 @@ namespace DataDynamics.ActiveReports.Converter
             {
                 end = code.IndexOf(endParan, start);
             }
-            returnValue = end - start + 1;
+            length = end - start + 1;
             if (start != -1
                 && end != -1
                 && end > start)
             {
-                oldCode = code.Substring(start, returnValue);
+                oldCode = code.Substring(start, length);
             }
 
 

@@ -186,14 +186,14 @@ namespace DataDynamics.ActiveReports.Converter
             switch (codeElement.Kind)
             {
                 case vsCMElement.vsCMElementClass:
-                    CodeClass c = codeElement as CodeClass;
+                    CodeClass codeClass = codeElement as CodeClass;
 
-                    foreach (EnvDTE.CodeElement b in c.Bases)
+                    foreach (EnvDTE.CodeElement baseElement in codeClass.Bases)
                     {
                         foreach (string avs in PREVIOUS_AR)
                         {
-                            if (string.Compare(b.Name, avs, true) == 0)
-                                return b.Name;
+                            if (string.Compare(baseElement.Name, avs, true) == 0)
+                                return baseElement.Name;
                         }
                     }
 
@@ -310,11 +310,11 @@ namespace DataDynamics.ActiveReports.Converter
                         CodeFunction function = codeElement as CodeFunction;
                         foreach (CodeElement param in function.Parameters)
                         {
-                            CodeParameter code = param as CodeParameter;
-                            if (string.Compare(code.Type.AsString, FETCHDATA_3, true) == 0)
+                            CodeParameter codeParameter = param as CodeParameter;
+                            if (string.Compare(codeParameter.Type.AsString, FETCHDATA_3, true) == 0)
                             {
                                 function.RemoveParameter(param);
-                                function.AddParameter(code.Name, FETCHDATA_1, -1);
+                                function.AddParameter(codeParameter.Name, FETCHDATA_1, -1);
                             }
                         }
 

@@ -104,8 +104,8 @@ namespace DataDynamics.ActiveReports.Converter
 						if(method.Name.CompareTo("InitializeComponent")==0)
 						{
 							CodeFieldReferenceExpression left=new CodeFieldReferenceExpression(new CodeThisReferenceExpression(),"ds");
-							CodeFieldReferenceExpression expr2=new CodeFieldReferenceExpression(new CodeThisReferenceExpression(), "DataSource");
-							CodeCastExpression right=new CodeCastExpression(dsTypeName, expr2);
+							CodeFieldReferenceExpression dataSource=new CodeFieldReferenceExpression(new CodeThisReferenceExpression(), "DataSource");
+							CodeCastExpression right=new CodeCastExpression(dsTypeName, dataSource);
 							CodeAssignStatement codeAssignStatement= new CodeAssignStatement(left, right);
 							method.Statements.Add(codeAssignStatement);
 						}
@@ -438,19 +438,19 @@ namespace DataDynamics.ActiveReports.Converter
 		/// </summary>
 		protected override string GetText(string text)
 		{
-			int iStart = -1;
+			int iEnd = -1;
 			int iStart_initialize = text.IndexOf(INITIALIZECOMPONENT_VB);
 
 			if(iStart_initialize != -1)
 			{
-				iStart = text.LastIndexOf(ENDCOMPONENT_VB, text.Length-1, text.Length-1-iStart_initialize);
+				iEnd = text.LastIndexOf(ENDCOMPONENT_VB, text.Length-1, text.Length-1-iStart_initialize);
 			}
 			string subInitializeComponentText = string.Empty;
 
 
-			int totalLength=iStart-iStart_initialize;
+			int totalLength=iEnd-iStart_initialize;
 
-			if(iStart_initialize!=-1 && iStart!=-1 && iStart>iStart_initialize)
+			if(iStart_initialize!=-1 && iEnd!=-1 && iEnd>iStart_initialize)
 			{
 				subInitializeComponentText=text.Substring(iStart_initialize, totalLength);
 			}
