@@ -121,9 +121,9 @@ namespace DataDynamics.ActiveReports.Package.Editor
 			this.editor = new EditorPane( pszMkDocument, docData, _package);
 		    // Clearing the field when the pane it holds is disposed lets the next request build a
 		    // fresh pane.
-		    editor.Disposed += (e,o)=>
+		    editor.Disposed += (sender,args)=>
 		        {
-		            if (this.editor == e)
+		            if (this.editor == sender)
 		                this.editor = null;
 		        };
 		    editor.SetScriptTabActive(pszPhysicalView == _codeView);

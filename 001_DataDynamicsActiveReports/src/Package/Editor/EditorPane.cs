@@ -405,9 +405,9 @@ namespace DataDynamics.ActiveReports.Package.Editor
 		private void SetText(string newText)
 		{
 			// Obtain last line index and last line length for the text buffer.
-			int countOfLines;
+			int lastLine;
 			int lenghtOfLastLine;
-			ErrorHandler.ThrowOnFailure(textLines.GetLastLineIndex(out countOfLines, out lenghtOfLastLine));
+			ErrorHandler.ThrowOnFailure(textLines.GetLastLineIndex(out lastLine, out lenghtOfLastLine));
 
 			// Set length of new text.
 			int length = newText == null ? 0 : newText.Length;
@@ -417,7 +417,7 @@ namespace DataDynamics.ActiveReports.Package.Editor
 			try
 			{
 				// Call replace lines to update the buffer with the new text.
-				ErrorHandler.ThrowOnFailure(textLines.ReplaceLines(0, 0, countOfLines, lenghtOfLastLine, pointer, length, null));
+				ErrorHandler.ThrowOnFailure(textLines.ReplaceLines(0, 0, lastLine, lenghtOfLastLine, pointer, length, null));
 			}
 			finally
 			{
