@@ -139,7 +139,6 @@ namespace DataDynamics.ActiveReports.Converter
 
 			dte = null;
 			svc = null;
-			dte = null;
 			uiService = null;
 			version = null;
 			messageBoxCaption = null;

@@ -378,7 +378,7 @@ namespace DataDynamics.ActiveReports.Converter
 			}
 
 			int finalIndex;
-			finalIndex = finalIndex= code.IndexOf(')', initialIndex);
+			finalIndex = code.IndexOf(')', initialIndex);
 
 			if(finalIndex==-1)
 			{

@@ -143,7 +143,7 @@ namespace DataDynamics.ActiveReports.Package.Editor
 		public bool IsToolboxItem(object serializedObject, IDesignerHost host)
 		{
 			DataObject dObj = serializedObject as DataObject;
-			return (dObj != null) && dObj.GetDataPresent(typeof(ToolboxItem)) && true;
+			return (dObj != null) && dObj.GetDataPresent(typeof(ToolboxItem));
 		}
 
 		/// <summary>
