@@ -81,15 +81,14 @@ namespace AxAlarmLib {
 			if ((ocx == null)) {
 				throw new AxHost.InvalidActiveXStateException("get_AlarmTime", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			System.String returnValue = ocx.get_AlarmTime(index);
-			return returnValue;
+			return ocx.get_AlarmTime(index);
 		}
 		
-		public virtual void set_AlarmTime(System.Int32 index, string param0) {
+		public virtual void set_AlarmTime(System.Int32 index, string alarmTime) {
 			if ((ocx == null)) {
 				throw new AxHost.InvalidActiveXStateException("set_AlarmTime", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			ocx.set_AlarmTime(index, param0);
+			ocx.set_AlarmTime(index, alarmTime);
 		}
 		
 		public virtual void Clear() {
