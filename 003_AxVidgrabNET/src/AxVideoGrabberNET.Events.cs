@@ -1,7 +1,7 @@
 /*
- * The control's events that the other parts raise (RaiseOnOn...) but did not declare, each stored in
- * the handler field AxVideoGrabberNET.cs holds for it, and the event data of the six events whose
- * data class was missing, written like those in AxVideoGrabberNET.9.cs.
+ * The control's events that the RaiseOnOn... methods raise, each stored in the handler field
+ * AxVideoGrabberNET.cs holds for it, and the event data of six of them, written like those in
+ * AxVideoGrabberNET.RaiseMethodsAndEventData.cs.
  */
 namespace AxVidgrab_NET
 {
