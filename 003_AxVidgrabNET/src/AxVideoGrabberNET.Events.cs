@@ -13,8 +13,8 @@ namespace AxVidgrab_NET
 	{
 		public event EventHandler OnReinitializing
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler1 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler1 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { reinitializingHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { reinitializingHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnResizeVideoEventHandler OnResizeVideo
@@ -37,8 +37,8 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnTVChannelScanCompleted
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler2 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler2 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { tvChannelScanCompletedHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { tvChannelScanCompletedHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnTVChannelScanStartedEventHandler OnTVChannelScanStarted
@@ -61,8 +61,8 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnVideoDeviceSelected
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler3 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler3 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { videoDeviceSelectedHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { videoDeviceSelectedHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnVideoFromBitmapsNextFrameNeededEventHandler OnVideoFromBitmapsNextFrameNeeded
@@ -91,20 +91,20 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnGraphBuilt
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler4 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler4 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { graphBuiltHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { graphBuiltHandler -= value; }
 		}
 
 		public event EventHandler OnInactive
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler5 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler5 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { inactiveHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { inactiveHandler -= value; }
 		}
 
 		public event EventHandler OnLastCommandCompleted
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler6 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler6 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { lastCommandCompletedHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { lastCommandCompletedHandler -= value; }
 		}
 
 		public new event IVideoGrabberNETEvents_OnKeyPressEventHandler OnKeyPress
@@ -157,8 +157,8 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnNoVideoDevices
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler7 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler7 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { noVideoDevicesHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { noVideoDevicesHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnPlayerBufferingDataEventHandler OnPlayerBufferingData
@@ -169,20 +169,20 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnPlayerEndOfPlaylist
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler8 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler8 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { playerEndOfPlaylistHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { playerEndOfPlaylistHandler -= value; }
 		}
 
 		public event EventHandler OnPlayerEndOfStream
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler9 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler9 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { playerEndOfStreamHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { playerEndOfStreamHandler -= value; }
 		}
 
 		public event EventHandler OnPlayerOpened
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler10 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler10 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { playerOpenedHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { playerOpenedHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnPlayerUpdateTrackbarPositionEventHandler OnPlayerUpdateTrackbarPosition
@@ -193,8 +193,8 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnPreviewStarted
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler11 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler11 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { previewStartedHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { previewStartedHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnPlayerStateChangedEventHandler OnPlayerStateChanged
@@ -229,14 +229,14 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnRecordingPaused
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler12 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler12 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { recordingPausedHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { recordingPausedHandler -= value; }
 		}
 
 		public event EventHandler OnRecordingReadyToStart
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler13 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler13 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { recordingReadyToStartHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { recordingReadyToStartHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnRecordingStartedEventHandler OnRecordingStarted
@@ -265,8 +265,8 @@ namespace AxVidgrab_NET
 
 		public new event EventHandler OnResize
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler14 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler14 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { resizeHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { resizeHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnCanResizeEventHandler OnCanResize
@@ -289,8 +289,8 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnAudioDeviceSelected
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler15 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler15 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { audioDeviceSelectedHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { audioDeviceSelectedHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnAudioPeakEventHandler OnAudioPeak
@@ -301,8 +301,8 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnBacktimedFramesCountReached
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler16 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler16 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { backtimedFramesCountReachedHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { backtimedFramesCountReachedHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnBitmapsLoadingProgressEventHandler OnBitmapsLoadingProgress
@@ -313,14 +313,14 @@ namespace AxVidgrab_NET
 
 		public new event EventHandler OnClick
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler17 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler17 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { clickHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { clickHandler -= value; }
 		}
 
 		public event EventHandler OnDblClick
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler18 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler18 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { dblClickHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { dblClickHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnClientConnectionEventHandler OnClientConnection
@@ -379,20 +379,20 @@ namespace AxVidgrab_NET
 
 		public event EventHandler OnDeviceLost
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler19 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler19 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { deviceLostHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { deviceLostHandler -= value; }
 		}
 
 		public event EventHandler OnDeviceReconnecting
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler20 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler20 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { deviceReconnectingHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { deviceReconnectingHandler -= value; }
 		}
 
 		public event EventHandler OnDeviceReconnected
 		{
-			[MethodImpl(MethodImplOptions.Synchronized)] add { eventHandler21 += value; }
-			[MethodImpl(MethodImplOptions.Synchronized)] remove { eventHandler21 -= value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] add { deviceReconnectedHandler += value; }
+			[MethodImpl(MethodImplOptions.Synchronized)] remove { deviceReconnectedHandler -= value; }
 		}
 
 		public event IVideoGrabberNETEvents_OnDirectNetworkStreamingHostUrlEventHandler OnDirectNetworkStreamingHostUrl

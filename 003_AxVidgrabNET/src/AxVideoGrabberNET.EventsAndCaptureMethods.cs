@@ -28,13 +28,13 @@ namespace AxVidgrab_NET
 			// on this object; without it, two threads subscribing at once could lose one handler.
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ eventHandler22 += value; }
+			{ diskFullHandler += value; }
 			// Remove takes the same instance lock, so it cannot interleave with an add. Removing a
 			// handler that was never added leaves the list as it was, as delegate subtraction
 			// does.
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ eventHandler22 -= value; }
+			{ diskFullHandler -= value; }
 		}
 
 		/// <summary>
@@ -93,10 +93,10 @@ namespace AxVidgrab_NET
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
-			{ eventHandler23 += value; }
+			{ firstFrameReceivedHandler += value; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
-			{ eventHandler23 -= value; }
+			{ firstFrameReceivedHandler -= value; }
 		}
 
 		/// <summary>

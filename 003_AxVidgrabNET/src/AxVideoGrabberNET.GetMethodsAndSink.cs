@@ -976,8 +976,8 @@ namespace AxVidgrab_NET {
         /// arguments. An event with no subscriber is dropped without error.
         /// </summary>
         internal void RaiseOnOnReinitializing(object sender, System.EventArgs e) {
-            if ((this.eventHandler1 != null)) {
-                this.eventHandler1(sender, e);
+            if ((this.reinitializingHandler != null)) {
+                this.reinitializingHandler(sender, e);
             }
         }
         
@@ -1015,8 +1015,8 @@ namespace AxVidgrab_NET {
         /// Events without data use System.EventArgs instead of a dedicated argument class.
         /// </summary>
         internal void RaiseOnOnTVChannelScanCompleted(object sender, System.EventArgs e) {
-            if ((this.eventHandler2 != null)) {
-                this.eventHandler2(sender, e);
+            if ((this.tvChannelScanCompletedHandler != null)) {
+                this.tvChannelScanCompletedHandler(sender, e);
             }
         }
         
@@ -1052,8 +1052,8 @@ namespace AxVidgrab_NET {
         /// Another argument-free event that forwards the sender and EventArgs unchanged.
         /// </summary>
         internal void RaiseOnOnVideoDeviceSelected(object sender, System.EventArgs e) {
-            if ((this.eventHandler3 != null)) {
-                this.eventHandler3(sender, e);
+            if ((this.videoDeviceSelectedHandler != null)) {
+                this.videoDeviceSelectedHandler(sender, e);
             }
         }
         
@@ -1101,8 +1101,8 @@ namespace AxVidgrab_NET {
         /// when no handler is present.
         /// </summary>
         internal void RaiseOnOnGraphBuilt(object sender, System.EventArgs e) {
-            if ((this.eventHandler4 != null)) {
-                this.eventHandler4(sender, e);
+            if ((this.graphBuiltHandler != null)) {
+                this.graphBuiltHandler(sender, e);
             }
         }
     }

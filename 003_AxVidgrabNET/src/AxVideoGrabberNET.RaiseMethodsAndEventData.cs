@@ -25,13 +25,13 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnInactive(object sender, System.EventArgs e)
         {
-            if ((eventHandler5 != null))
+            if ((inactiveHandler != null))
             {
                 // sender is passed through as received rather than replaced by this control, so
                 // handlers see whatever object the caller named. If one handler throws, the
                 // handlers after it do not run and the exception reaches the caller of this
                 // method.
-                eventHandler5(sender, e);
+                inactiveHandler(sender, e);
             }
         }
 
@@ -41,9 +41,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnLastCommandCompleted(object sender, System.EventArgs e)
         {
-            if ((eventHandler6 != null))
+            if ((lastCommandCompletedHandler != null))
             {
-                eventHandler6(sender, e);
+                lastCommandCompletedHandler(sender, e);
             }
         }
 
@@ -148,9 +148,9 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnNoVideoDevices(object sender, System.EventArgs e)
         {
-            if ((eventHandler7 != null))
+            if ((noVideoDevicesHandler != null))
             {
-                eventHandler7(sender, e);
+                noVideoDevicesHandler(sender, e);
             }
         }
 
@@ -168,25 +168,25 @@ namespace AxVidgrab_NET
 
         internal void RaiseOnOnPlayerEndOfPlaylist(object sender, System.EventArgs e)
         {
-            if ((eventHandler8 != null))
+            if ((playerEndOfPlaylistHandler != null))
             {
-                eventHandler8(sender, e);
+                playerEndOfPlaylistHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnPlayerEndOfStream(object sender, System.EventArgs e)
         {
-            if ((eventHandler9 != null))
+            if ((playerEndOfStreamHandler != null))
             {
-                eventHandler9(sender, e);
+                playerEndOfStreamHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnPlayerOpened(object sender, System.EventArgs e)
         {
-            if ((eventHandler10 != null))
+            if ((playerOpenedHandler != null))
             {
-                eventHandler10(sender, e);
+                playerOpenedHandler(sender, e);
             }
         }
 
@@ -204,9 +204,9 @@ namespace AxVidgrab_NET
 
         internal void RaiseOnOnPreviewStarted(object sender, System.EventArgs e)
         {
-            if ((eventHandler11 != null))
+            if ((previewStartedHandler != null))
             {
-                eventHandler11(sender, e);
+                previewStartedHandler(sender, e);
             }
         }
 
@@ -273,17 +273,17 @@ namespace AxVidgrab_NET
 
         internal void RaiseOnOnRecordingPaused(object sender, System.EventArgs e)
         {
-            if ((eventHandler12 != null))
+            if ((recordingPausedHandler != null))
             {
-                eventHandler12(sender, e);
+                recordingPausedHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnRecordingReadyToStart(object sender, System.EventArgs e)
         {
-            if ((eventHandler13 != null))
+            if ((recordingReadyToStartHandler != null))
             {
-                eventHandler13(sender, e);
+                recordingReadyToStartHandler(sender, e);
             }
         }
 
@@ -333,9 +333,9 @@ namespace AxVidgrab_NET
 
         internal void RaiseOnOnResize(object sender, System.EventArgs e)
         {
-            if ((eventHandler14 != null))
+            if ((resizeHandler != null))
             {
-                eventHandler14(sender, e);
+                resizeHandler(sender, e);
             }
         }
 
@@ -377,9 +377,9 @@ namespace AxVidgrab_NET
 
         internal void RaiseOnOnAudioDeviceSelected(object sender, System.EventArgs e)
         {
-            if ((eventHandler15 != null))
+            if ((audioDeviceSelectedHandler != null))
             {
-                eventHandler15(sender, e);
+                audioDeviceSelectedHandler(sender, e);
             }
         }
 
@@ -397,9 +397,9 @@ namespace AxVidgrab_NET
 
         internal void RaiseOnOnBacktimedFramesCountReached(object sender, System.EventArgs e)
         {
-            if ((eventHandler16 != null))
+            if ((backtimedFramesCountReachedHandler != null))
             {
-                eventHandler16(sender, e);
+                backtimedFramesCountReachedHandler(sender, e);
             }
         }
 
@@ -416,17 +416,17 @@ namespace AxVidgrab_NET
 
         internal void RaiseOnOnClick(object sender, System.EventArgs e)
         {
-            if ((eventHandler17 != null))
+            if ((clickHandler != null))
             {
-                eventHandler17(sender, e);
+                clickHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnDblClick(object sender, System.EventArgs e)
         {
-            if ((eventHandler18 != null))
+            if ((dblClickHandler != null))
             {
-                eventHandler18(sender, e);
+                dblClickHandler(sender, e);
             }
         }
 
@@ -524,25 +524,25 @@ namespace AxVidgrab_NET
         /// </summary>
         internal void RaiseOnOnDeviceLost(object sender, System.EventArgs e)
         {
-            if ((eventHandler19 != null))
+            if ((deviceLostHandler != null))
             {
-                eventHandler19(sender, e);
+                deviceLostHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnDeviceReconnecting(object sender, System.EventArgs e)
         {
-            if ((eventHandler20 != null))
+            if ((deviceReconnectingHandler != null))
             {
-                eventHandler20(sender, e);
+                deviceReconnectingHandler(sender, e);
             }
         }
 
         internal void RaiseOnOnDeviceReconnected(object sender, System.EventArgs e)
         {
-            if ((eventHandler21 != null))
+            if ((deviceReconnectedHandler != null))
             {
-                eventHandler21(sender, e);
+                deviceReconnectedHandler(sender, e);
             }
         }
 
@@ -559,9 +559,9 @@ namespace AxVidgrab_NET
 
         internal void RaiseOnOnDiskFull(object sender, System.EventArgs e)
         {
-            if ((eventHandler22 != null))
+            if ((diskFullHandler != null))
             {
-                eventHandler22(sender, e);
+                diskFullHandler(sender, e);
             }
         }
 
@@ -607,9 +607,9 @@ namespace AxVidgrab_NET
 
         internal void RaiseOnOnFirstFrameReceived(object sender, System.EventArgs e)
         {
-            if ((eventHandler23 != null))
+            if ((firstFrameReceivedHandler != null))
             {
-                eventHandler23(sender, e);
+                firstFrameReceivedHandler(sender, e);
             }
         }
 

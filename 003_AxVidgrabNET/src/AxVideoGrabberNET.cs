@@ -38,18 +38,18 @@ namespace AxVidgrab_NET
 		/// and EventArgs pair, and the rest take the sender and the event's data object; the notes
 		/// below describe the control's own event parameters (its delegates in Vidgrab_NET).
 		/// </summary>
-		private EventHandler eventHandler1;
+		private EventHandler reinitializingHandler;
 		/// <summary>
 		/// The delegate carries the new width and height as two plain ints rather than a Size.
 		/// </summary>
 		private IVideoGrabberNETEvents_OnResizeVideoEventHandler resizeVideoHandler;
 		private IVideoGrabberNETEvents_OnTextOverlayScrollingCompletedEventHandler textOverlayScrollingCompletedHandler;
 		private IVideoGrabberNETEvents_OnThreadSyncEventHandler threadSyncHandler;
-		private EventHandler eventHandler2;
+		private EventHandler tvChannelScanCompletedHandler;
 		private IVideoGrabberNETEvents_OnTVChannelScanStartedEventHandler tvChannelScanStartedHandler;
 		private IVideoGrabberNETEvents_OnTVChannelSelectedEventHandler tvChannelSelectedHandler;
 		private IVideoGrabberNETEvents_OnVideoCompressionSettingsEventHandler videoCompressionSettingsHandler;
-		private EventHandler eventHandler3;
+		private EventHandler videoDeviceSelectedHandler;
 		/// <summary>
 		/// This delegate takes newFileName and success by ref, so a handler answers the control by
 		/// assigning to them rather than by returning a value.
@@ -63,9 +63,9 @@ namespace AxVidgrab_NET
 		/// </summary>
 		private IVideoGrabberNETEvents_OnFrameProgressEventHandler frameProgressHandler;
 		private IVideoGrabberNETEvents_OnFrameProgress2EventHandler frameProgress2Handler;
-		private EventHandler eventHandler4;
-		private EventHandler eventHandler5;
-		private EventHandler eventHandler6;
+		private EventHandler graphBuiltHandler;
+		private EventHandler inactiveHandler;
+		private EventHandler lastCommandCompletedHandler;
 		private IVideoGrabberNETEvents_OnKeyPressEventHandler keyPressHandler;
 		/// <summary>
 		/// The log delegate receives the text plus showMessageBox by ref, which lets a handler
@@ -78,16 +78,16 @@ namespace AxVidgrab_NET
 		private IVideoGrabberNETEvents_OnMouseMoveEventHandler mouseMoveHandler;
 		private IVideoGrabberNETEvents_OnMouseUpEventHandler mouseUpHandler;
 		private IVideoGrabberNETEvents_OnMouseWheelEventHandler mouseWheelHandler;
-		private EventHandler eventHandler7;
+		private EventHandler noVideoDevicesHandler;
 		private IVideoGrabberNETEvents_OnPlayerBufferingDataEventHandler playerBufferingDataHandler;
-		private EventHandler eventHandler8;
-		private EventHandler eventHandler9;
-		private EventHandler eventHandler10;
+		private EventHandler playerEndOfPlaylistHandler;
+		private EventHandler playerEndOfStreamHandler;
+		private EventHandler playerOpenedHandler;
 		/// <summary>
 		/// newValue arrives by ref, so a handler may replace the trackbar position it was given.
 		/// </summary>
 		private IVideoGrabberNETEvents_OnPlayerUpdateTrackbarPositionEventHandler playerUpdateTrackbarPositionHandler;
-		private EventHandler eventHandler11;
+		private EventHandler previewStartedHandler;
 		private IVideoGrabberNETEvents_OnPlayerStateChangedEventHandler playerStateChangedHandler;
 		/// <summary>
 		/// host and realm come in by value, while username, password and cancel are ref parameters
@@ -101,8 +101,8 @@ namespace AxVidgrab_NET
 		/// as double, then the recorded frame count, dropped frame count and frameBytes as int.
 		/// </summary>
 		private IVideoGrabberNETEvents_OnRecordingCompletedEventHandler recordingCompletedHandler;
-		private EventHandler eventHandler12;
-		private EventHandler eventHandler13;
+		private EventHandler recordingPausedHandler;
+		private EventHandler recordingReadyToStartHandler;
 		private IVideoGrabberNETEvents_OnRecordingStartedEventHandler recordingStartedHandler;
 		private IVideoGrabberNETEvents_OnReencodingCompletedEventHandler reencodingCompletedHandler;
 		/// <summary>
@@ -111,20 +111,20 @@ namespace AxVidgrab_NET
 		/// </summary>
 		private IVideoGrabberNETEvents_OnReencodingProgressEventHandler reencodingProgressHandler;
 		private IVideoGrabberNETEvents_OnReencodingStartedEventHandler reencodingStartedHandler;
-		private EventHandler eventHandler14;
+		private EventHandler resizeHandler;
 		private IVideoGrabberNETEvents_OnCanResizeEventHandler canResizeHandler;
 		private IVideoGrabberNETEvents_OnConstrainedResizeEventHandler constrainedResizeHandler;
 		private IVideoGrabberNETEvents_OnAVIDurationUpdatedEventHandler aviDurationUpdatedHandler;
-		private EventHandler eventHandler15;
+		private EventHandler audioDeviceSelectedHandler;
 		private IVideoGrabberNETEvents_OnAudioPeakEventHandler audioPeakHandler;
-		private EventHandler eventHandler16;
+		private EventHandler backtimedFramesCountReachedHandler;
 		/// <summary>
 		/// loadedCount and totalCount arrive with cancelLoadingBitmaps by ref. For example, 30 of
 		/// 120 means a quarter of the bitmaps are loaded when the handler runs.
 		/// </summary>
 		private IVideoGrabberNETEvents_OnBitmapsLoadingProgressEventHandler bitmapsLoadingProgressHandler;
-		private EventHandler eventHandler17;
-		private EventHandler eventHandler18;
+		private EventHandler clickHandler;
+		private EventHandler dblClickHandler;
 		private IVideoGrabberNETEvents_OnClientConnectionEventHandler clientConnectionHandler;
 		private IVideoGrabberNETEvents_OnColorKeyChangeEventHandler colorKeyChangeHandler;
 		private IVideoGrabberNETEvents_OnCopyPreallocDataCompletedEventHandler copyPreallocDataCompletedHandler;
@@ -139,11 +139,11 @@ namespace AxVidgrab_NET
 		private IVideoGrabberNETEvents_OnCreatePreallocFileProgressEventHandler createPreallocFileProgressHandler;
 		private IVideoGrabberNETEvents_OnCreatePreallocFileStartedEventHandler createPreallocFileStartedHandler;
 		private IVideoGrabberNETEvents_OnDeviceArrivalOrRemovalEventHandler deviceArrivalOrRemovalHandler;
-		private EventHandler eventHandler19;
-		private EventHandler eventHandler20;
-		private EventHandler eventHandler21;
+		private EventHandler deviceLostHandler;
+		private EventHandler deviceReconnectingHandler;
+		private EventHandler deviceReconnectedHandler;
 		private IVideoGrabberNETEvents_OnDirectNetworkStreamingHostUrlEventHandler directNetworkStreamingHostUrlHandler;
-		private EventHandler eventHandler22;
+		private EventHandler diskFullHandler;
 		private IVideoGrabberNETEvents_OnDVDiscontinuityEventHandler dvDiscontinuityHandler;
 		private IVideoGrabberNETEvents_OnDVCommandCompletedEventHandler dvCommandCompletedHandler;
 		/// <summary>
@@ -152,7 +152,7 @@ namespace AxVidgrab_NET
 		/// </summary>
 		private IVideoGrabberNETEvents_OnEnumerateWindowsEventHandler enumerateWindowsHandler;
 		private IVideoGrabberNETEvents_OnFilterSelectedEventHandler filterSelectedHandler;
-		private EventHandler eventHandler23;
+		private EventHandler firstFrameReceivedHandler;
 		private IVideoGrabberNETEvents_OnFrameBitmapEventHandler frameBitmapHandler;
 		private IVideoGrabberNETEvents_OnFrameCaptureCompletedEventHandler frameCaptureCompletedHandler;
 		private IVideoGrabberNETEvents_OnFrameOverlayUsingDCEventHandler frameOverlayUsingDcHandler;
