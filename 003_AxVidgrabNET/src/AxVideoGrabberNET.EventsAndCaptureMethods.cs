@@ -147,8 +147,7 @@ namespace AxVidgrab_NET
 				// needs this string changed too, or the exception will report the old name.
 				throw new AxHost.InvalidActiveXStateException("UseRightToLeftReading", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool pfUseRightToLeftReading = ocx.UseRightToLeftReading();
-			return pfUseRightToLeftReading;
+			return ocx.UseRightToLeftReading();
 		}
 
 		public virtual bool UseRightToLeftScrollBar()
@@ -156,8 +155,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("UseRightToLeftScrollBar", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool pfUseRightToLeftScrollBar = ocx.UseRightToLeftScrollBar();
-			return pfUseRightToLeftScrollBar;
+			return ocx.UseRightToLeftScrollBar();
 		}
 
 		/// <summary>
@@ -193,8 +191,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("DrawTextBiDiModeFlagsReadingOnly", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int pValue = ocx.DrawTextBiDiModeFlagsReadingOnly();
-			return pValue;
+			return ocx.DrawTextBiDiModeFlagsReadingOnly();
 		}
 
 		public virtual void InitiateAction()
@@ -210,8 +207,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("IsRightToLeft", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool pfIsRightToLeft = ocx.IsRightToLeft();
-			return pfIsRightToLeft;
+			return ocx.IsRightToLeft();
 		}
 
 		/// <summary>
@@ -223,8 +219,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("ThirdPartyFilter_RemoveFromList", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_RemoveFromList = ocx.ThirdPartyFilter_RemoveFromList(location, gUIDString);
-			return vidgrab_RemoveFromList;
+			return ocx.ThirdPartyFilter_RemoveFromList(location, gUIDString);
 		}
 
 		/// <summary>
@@ -236,8 +231,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("ThirdPartyFilter_ShowDialog", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_ShowDialog = ocx.ThirdPartyFilter_ShowDialog(location, gUIDString);
-			return vidgrab_ShowDialog;
+			return ocx.ThirdPartyFilter_ShowDialog(location, gUIDString);
 		}
 
 		/// <summary>
@@ -251,8 +245,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("TVGetMinMaxChannels", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool pBtmapInfo = ocx.TVGetMinMaxChannels(ref minChannel, ref maxChannel);
-			return pBtmapInfo;
+			return ocx.TVGetMinMaxChannels(ref minChannel, ref maxChannel);
 		}
 
 		/// <summary>
@@ -263,8 +256,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("TVClearFrequencyOverrides", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool pbInitOK = ocx.TVClearFrequencyOverrides();
-			return pbInitOK;
+			return ocx.TVClearFrequencyOverrides();
 		}
 
 		/// <summary>
@@ -276,8 +268,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("TVSetChannelFrequencyOverride", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int pActualFrequency = ocx.TVSetChannelFrequencyOverride(tVChannel, frequencyInHz);
-			return pActualFrequency;
+			return ocx.TVSetChannelFrequencyOverride(tVChannel, frequencyInHz);
 		}
 
 		/// <summary>
@@ -289,8 +280,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("TVStartAutoScan", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_TVStartAutoScan = ocx.TVStartAutoScan();
-			return vidgrab_TVStartAutoScan;
+			return ocx.TVStartAutoScan();
 		}
 
 		/// <summary>
@@ -302,8 +292,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("TVStartAutoScanChannels", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_TVStartAutoScanChannels = ocx.TVStartAutoScanChannels(minChannel, maxChannel, interval_ms);
-			return vidgrab_TVStartAutoScanChannels;
+			return ocx.TVStartAutoScanChannels(minChannel, maxChannel, interval_ms);
 		}
 
 		/// <summary>
@@ -315,8 +304,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("TVStopAutoScan", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_TVStopAutoScan = ocx.TVStopAutoScan();
-			return vidgrab_TVStopAutoScan;
+			return ocx.TVStopAutoScan();
 		}
 
 		/// <summary>
@@ -340,8 +328,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VDECGetHorizontalLocked", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_VDECGetHorizontalLocked = ocx.VDECGetHorizontalLocked(out plLocked);
-			return vidgrab_VDECGetHorizontalLocked;
+			return ocx.VDECGetHorizontalLocked(out plLocked);
 		}
 
 		/// <summary>
@@ -353,8 +340,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VDECGetNumberOfLines", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_VDECGetNumberOfLines = ocx.VDECGetNumberOfLines(out plNumberOfLines);
-			return vidgrab_VDECGetNumberOfLines;
+			return ocx.VDECGetNumberOfLines(out plNumberOfLines);
 		}
 
 		public virtual bool VDECGetOutputEnable(out int plOutputEnable)
@@ -362,8 +348,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VDECGetOutputEnable", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_VDECGetOutputEnable = ocx.VDECGetOutputEnable(out plOutputEnable);
-			return vidgrab_VDECGetOutputEnable;
+			return ocx.VDECGetOutputEnable(out plOutputEnable);
 		}
 
 		public virtual bool VDECGetVCRHorizontalLocking(out int plVCRHorizontalLocking)
@@ -371,8 +356,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VDECGetVCRHorizontalLocking", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_VDECGetVCRHorizontalLocking = ocx.VDECGetVCRHorizontalLocking(out plVCRHorizontalLocking);
-			return vidgrab_VDECGetVCRHorizontalLocking;
+			return ocx.VDECGetVCRHorizontalLocking(out plVCRHorizontalLocking);
 		}
 
 		/// <summary>
@@ -384,8 +368,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VDECPutTVFormat", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_VDECPutTVFormat = ocx.VDECPutTVFormat(lAnalogVideoStandard);
-			return vidgrab_VDECPutTVFormat;
+			return ocx.VDECPutTVFormat(lAnalogVideoStandard);
 		}
 
 		/// <summary>
@@ -397,8 +380,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VDECPutOutputEnable", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_VDECPutOutputEnable = ocx.VDECPutOutputEnable(lOutputEnable);
-			return vidgrab_VDECPutOutputEnable;
+			return ocx.VDECPutOutputEnable(lOutputEnable);
 		}
 
 		public virtual bool VDECPutVCRHorizontalLocking(int lVCRHorizontalLocking)
@@ -406,8 +388,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VDECPutVCRHorizontalLocking", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_VDECPutVCRHorizontalLocking = ocx.VDECPutVCRHorizontalLocking(lVCRHorizontalLocking);
-			return vidgrab_VDECPutVCRHorizontalLocking;
+			return ocx.VDECPutVCRHorizontalLocking(lVCRHorizontalLocking);
 		}
 
 		/// <summary>
@@ -418,8 +399,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VideoFromImages_CreateSetOfBitmaps", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool pbOK = ocx.VideoFromImages_CreateSetOfBitmaps();
-			return pbOK;
+			return ocx.VideoFromImages_CreateSetOfBitmaps();
 		}
 
 		/// <summary>
@@ -432,8 +412,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VideoQualityValue", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int pValue = ocx.VideoQualityValue(setting);
-			return pValue;
+			return ocx.VideoQualityValue(setting);
 		}
 
 		/// <summary>
@@ -444,8 +423,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VideoQualityAuto", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_VideoQualityAuto = ocx.VideoQualityAuto(setting);
-			return vidgrab_VideoQualityAuto;
+			return ocx.VideoQualityAuto(setting);
 		}
 
 		public virtual int VideoQualityDefault(Vidgrab_NET.TxVideoQuality setting)
@@ -453,8 +431,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VideoQualityDefault", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int plValue = ocx.VideoQualityDefault(setting);
-			return plValue;
+			return ocx.VideoQualityDefault(setting);
 		}
 
 		public virtual int VideoQualityMin(Vidgrab_NET.TxVideoQuality setting)
@@ -462,8 +439,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VideoQualityMin", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int plValue = ocx.VideoQualityMin(setting);
-			return plValue;
+			return ocx.VideoQualityMin(setting);
 		}
 
 		public virtual int VideoQualityMax(Vidgrab_NET.TxVideoQuality setting)
@@ -471,8 +447,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VideoQualityMax", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int plValue = ocx.VideoQualityMax(setting);
-			return plValue;
+			return ocx.VideoQualityMax(setting);
 		}
 
 		public virtual int VideoQualityStep(Vidgrab_NET.TxVideoQuality setting)
@@ -480,8 +455,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("VideoQualityStep", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int plValue = ocx.VideoQualityStep(setting);
-			return plValue;
+			return ocx.VideoQualityStep(setting);
 		}
 
 		/// <summary>
@@ -493,8 +467,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("WriteScriptCommand", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_WriteScriptCommand = ocx.WriteScriptCommand(scriptType, scriptArgument);
-			return vidgrab_WriteScriptCommand;
+			return ocx.WriteScriptCommand(scriptType, scriptArgument);
 		}
 
 		/// <summary>
@@ -506,8 +479,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("MonitorBounds", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_MonitorBounds = ocx.MonitorBounds(monitorNumber, out leftBound, out topBound, out rightBound, out bottomBound);
-			return vidgrab_MonitorBounds;
+			return ocx.MonitorBounds(monitorNumber, out leftBound, out topBound, out rightBound, out bottomBound);
 		}
 
 		/// <summary>
@@ -519,8 +491,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SendImageToVideoFromBitmaps2", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SendImageToVideoFromBitmaps2 = ocx.SendImageToVideoFromBitmaps2(pBtmapInfo, pBitmapBits, endOfData);
-			return vidgrab_SendImageToVideoFromBitmaps2;
+			return ocx.SendImageToVideoFromBitmaps2(pBtmapInfo, pBitmapBits, endOfData);
 		}
 
 		/// <summary>
@@ -556,8 +527,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetImageOverlayFromImageFile", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetImageOverlayFromImageFile = ocx.SetImageOverlayFromImageFile(fileName);
-			return vidgrab_SetImageOverlayFromImageFile;
+			return ocx.SetImageOverlayFromImageFile(fileName);
 		}
 
 		/// <summary>
@@ -569,8 +539,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetImageOverlayFromBMPFile", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetImageOverlayFromBMPFile = ocx.SetImageOverlayFromBMPFile(fileName);
-			return vidgrab_SetImageOverlayFromBMPFile;
+			return ocx.SetImageOverlayFromBMPFile(fileName);
 		}
 
 		public virtual bool SetImageOverlayFromJPEGFile(string fileName)
@@ -578,8 +547,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetImageOverlayFromJPEGFile", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetImageOverlayFromJPEGFile = ocx.SetImageOverlayFromJPEGFile(fileName);
-			return vidgrab_SetImageOverlayFromJPEGFile;
+			return ocx.SetImageOverlayFromJPEGFile(fileName);
 		}
 
 		/// <summary>
@@ -591,8 +559,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetImageOverlayFromHBitmap", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetImageOverlayFromHBitmap = ocx.SetImageOverlayFromHBitmap(bitmap);
-			return vidgrab_SetImageOverlayFromHBitmap;
+			return ocx.SetImageOverlayFromHBitmap(bitmap);
 		}
 
 		/// <summary>
@@ -604,8 +571,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetIPCameraSetting", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetIPCameraSetting = ocx.SetIPCameraSetting(setting, param2);
-			return vidgrab_SetIPCameraSetting;
+			return ocx.SetIPCameraSetting(setting, param2);
 		}
 
 		/// <summary>
@@ -617,8 +583,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetLogoFromBMPFile", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetLogoFromBMPFile = ocx.SetLogoFromBMPFile(fileName);
-			return vidgrab_SetLogoFromBMPFile;
+			return ocx.SetLogoFromBMPFile(fileName);
 		}
 
 		public virtual bool SetLogoFromJPEGFile(string fileName)
@@ -626,8 +591,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetLogoFromJPEGFile", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetLogoFromJPEGFile = ocx.SetLogoFromJPEGFile(fileName);
-			return vidgrab_SetLogoFromJPEGFile;
+			return ocx.SetLogoFromJPEGFile(fileName);
 		}
 
 		/// <summary>
@@ -638,8 +602,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetLogoFromHBitmap", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetLogoFromHBitmap = ocx.SetLogoFromHBitmap(bitmap);
-			return vidgrab_SetLogoFromHBitmap;
+			return ocx.SetLogoFromHBitmap(bitmap);
 		}
 
 		/// <summary>
@@ -652,8 +615,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("ScreenRecordingUsingCoordinates", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_ScreenRecordingUsingCoordinates = ocx.ScreenRecordingUsingCoordinates(functionEnabled, scLeft, scTop, scWidth, scHeight);
-			return vidgrab_ScreenRecordingUsingCoordinates;
+			return ocx.ScreenRecordingUsingCoordinates(functionEnabled, scLeft, scTop, scWidth, scHeight);
 		}
 
 		/// <summary>
@@ -665,8 +627,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SendCameraCommand", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SendCameraCommand = ocx.SendCameraCommand(pan, tilt, relative);
-			return vidgrab_SendCameraCommand;
+			return ocx.SendCameraCommand(pan, tilt, relative);
 		}
 
 		/// <summary>
@@ -677,8 +638,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("PutMiscDeviceControl", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_PutMiscDeviceControl = ocx.PutMiscDeviceControl(miscDeviceControl, index, param3);
-			return vidgrab_PutMiscDeviceControl;
+			return ocx.PutMiscDeviceControl(miscDeviceControl, index, param3);
 		}
 
 		/// <summary>
@@ -690,8 +650,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetWindowRecordingByHandle", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetWindowRecordingByHandle = ocx.SetWindowRecordingByHandle(window_Handle);
-			return vidgrab_SetWindowRecordingByHandle;
+			return ocx.SetWindowRecordingByHandle(window_Handle);
 		}
 
 		/// <summary>
@@ -702,8 +661,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetWindowTransparency", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetWindowTransparency = ocx.SetWindowTransparency(wndHandle, useColorKey, useAlpha, alphaValue);
-			return vidgrab_SetWindowTransparency;
+			return ocx.SetWindowTransparency(wndHandle, useColorKey, useAlpha, alphaValue);
 		}
 
 		/// <summary>
@@ -714,8 +672,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SetWindowRecordingByName", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SetWindowRecordingByName = ocx.SetWindowRecordingByName(windowName, exactMatch);
-			return vidgrab_SetWindowRecordingByName;
+			return ocx.SetWindowRecordingByName(windowName, exactMatch);
 		}
 
 		/// <summary>
@@ -739,8 +696,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("StartAudioRecording", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_StartAudioRecording = ocx.StartAudioRecording();
-			return vidgrab_StartAudioRecording;
+			return ocx.StartAudioRecording();
 		}
 
 		public virtual bool StartAudioRendering()
@@ -748,8 +704,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("StartAudioRendering", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_StartAudioRendering = ocx.StartAudioRendering();
-			return vidgrab_StartAudioRendering;
+			return ocx.StartAudioRendering();
 		}
 
 		/// <summary>
@@ -761,8 +716,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("StartPreview", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_StartPreview = ocx.StartPreview();
-			return vidgrab_StartPreview;
+			return ocx.StartPreview();
 		}
 
 		public virtual bool StartRecording()
@@ -770,8 +724,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("StartRecording", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_StartRecording = ocx.StartRecording();
-			return vidgrab_StartRecording;
+			return ocx.StartRecording();
 		}
 
 		public virtual bool StartReencoding()
@@ -779,8 +732,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("StartReencoding", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_StartReencoding = ocx.StartReencoding();
-			return vidgrab_StartReencoding;
+			return ocx.StartReencoding();
 		}
 
 		/// <summary>
@@ -792,8 +744,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("Stop", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool m_bStopped = ocx.Stop();
-			return m_bStopped;
+			return ocx.Stop();
 		}
 
 		public virtual void StopPreview()
@@ -828,8 +779,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("StopReencoding", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_StopReencoding = ocx.StopReencoding();
-			return vidgrab_StopReencoding;
+			return ocx.StopReencoding();
 		}
 
 		/// <summary>
@@ -842,8 +792,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("TextOverlay_CreateCustomFont", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_CreateCustomFont = ocx.TextOverlay_CreateCustomFont(fHeight, fWidth, fEscapement, fOrientation, fWeight, fItalic, fUnderline, fStrikeOut, fCharSet, fOutputPrecision, fClipPrecision, fQuality, fPitchAndFamily, fontFacename);
-			return vidgrab_CreateCustomFont;
+			return ocx.TextOverlay_CreateCustomFont(fHeight, fWidth, fEscapement, fOrientation, fWeight, fItalic, fUnderline, fStrikeOut, fCharSet, fOutputPrecision, fClipPrecision, fQuality, fPitchAndFamily, fontFacename);
 		}
 
 		/// <summary>
@@ -855,8 +804,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("ThirdPartyFilter_AddToList", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_AddToList = ocx.ThirdPartyFilter_AddToList(location, gUIDString, optionalDLLFilePath, filterName, enable, canSaveFilterState);
-			return vidgrab_AddToList;
+			return ocx.ThirdPartyFilter_AddToList(location, gUIDString, optionalDLLFilePath, filterName, enable, canSaveFilterState);
 		}
 
 		/// <summary>
@@ -867,8 +815,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("ThirdPartyFilter_ClearList", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_ClearList = ocx.ThirdPartyFilter_ClearList();
-			return vidgrab_ClearList;
+			return ocx.ThirdPartyFilter_ClearList();
 		}
 
 		/// <summary>
@@ -880,8 +827,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("ThirdPartyFilter_Enable", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_Enable = ocx.ThirdPartyFilter_Enable(location, gUIDString, enable);
-			return vidgrab_Enable;
+			return ocx.ThirdPartyFilter_Enable(location, gUIDString, enable);
 		}
 
 		/// <summary>
@@ -892,8 +838,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SendDVCommand", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool pbOK = ocx.SendDVCommand(dVCommand);
-			return pbOK;
+			return ocx.SendDVCommand(dVCommand);
 		}
 
 		/// <summary>
@@ -904,8 +849,7 @@ namespace AxVidgrab_NET
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("SendIPCameraCommand", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool vidgrab_SendIPCameraCommand = ocx.SendIPCameraCommand(iPCameraCommand);
-			return vidgrab_SendIPCameraCommand;
+			return ocx.SendIPCameraCommand(iPCameraCommand);
 		}
 
 		/// <summary>
