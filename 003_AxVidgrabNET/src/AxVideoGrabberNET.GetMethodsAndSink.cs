@@ -31,11 +31,7 @@ namespace AxVidgrab_NET {
                 // used before the component was ready.
                 throw new AxHost.InvalidActiveXStateException("GetPlayerDuration", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            // The result is converted explicitly to double. A whole value such as 120 reaches the
-            // caller as 120.0.
-            returnValue = ((double)(this.ocx.GetPlayerDuration()));
-            return returnValue;
+            return this.ocx.GetPlayerDuration();
         }
         
         /// <summary>
@@ -46,9 +42,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetPlayerFrameCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetPlayerFrameCount()));
-            return returnValue;
+            return this.ocx.GetPlayerFrameCount();
         }
         
         /// <summary>
@@ -59,9 +53,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetPlayerFramePosition", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetPlayerFramePosition()));
-            return returnValue;
+            return this.ocx.GetPlayerFramePosition();
         }
         
         /// <summary>
@@ -73,9 +65,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetPlayerTimePosition", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetPlayerTimePosition()));
-            return returnValue;
+            return this.ocx.GetPlayerTimePosition();
         }
         
         /// <summary>
@@ -86,9 +76,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetPlayerFrameRate", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetPlayerFrameRate()));
-            return returnValue;
+            return this.ocx.GetPlayerFrameRate();
         }
         
         /// <summary>
@@ -99,22 +87,17 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetPlayerState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TxPlayerState returnValue;
-            returnValue = this.ocx.GetPlayerState();
-            return returnValue;
+            return this.ocx.GetPlayerState();
         }
         
         /// <summary>
-        /// Integer results like this one are returned without any conversion, unlike the getters
-        /// that cast to double.
+        /// Integer results like this one are returned without any conversion.
         /// </summary>
         public virtual int GetRecordingBacktimedFramesCount() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetRecordingBacktimedFramesCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetRecordingBacktimedFramesCount();
-            return returnValue;
+            return this.ocx.GetRecordingBacktimedFramesCount();
         }
         
         /// <summary>
@@ -125,22 +108,18 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetRecordingCanPause", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetRecordingCanPause();
-            return returnValue;
+            return this.ocx.GetRecordingCanPause();
         }
         
         /// <summary>
-        /// Uses the same explicit double conversion as the player getters, so its result reads the
+        /// Returns a double like the player getters, so its result reads the
         /// same way as GetPlayerDuration.
         /// </summary>
         public virtual double GetRecordingDuration() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetRecordingDuration", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetRecordingDuration()));
-            return returnValue;
+            return this.ocx.GetRecordingDuration();
         }
         
         /// <summary>
@@ -151,9 +130,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetRecordingFourCC", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetRecordingFourCC();
-            return returnValue;
+            return this.ocx.GetRecordingFourCC();
         }
         
         /// <summary>
@@ -164,9 +141,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetRecordingHeight", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetRecordingHeight();
-            return returnValue;
+            return this.ocx.GetRecordingHeight();
         }
         
         /// <summary>
@@ -177,9 +152,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetRecordingWidth", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetRecordingWidth();
-            return returnValue;
+            return this.ocx.GetRecordingWidth();
         }
         
         /// <summary>
@@ -190,9 +163,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetReencodingStartFrame", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetReencodingStartFrame()));
-            return returnValue;
+            return this.ocx.GetReencodingStartFrame();
         }
         
         /// <summary>
@@ -203,9 +174,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetReencodingStartTime", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetReencodingStartTime()));
-            return returnValue;
+            return this.ocx.GetReencodingStartTime();
         }
         
         /// <summary>
@@ -216,9 +185,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDroppedFrameCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetDroppedFrameCount();
-            return returnValue;
+            return this.ocx.GetDroppedFrameCount();
         }
         
         /// <summary>
@@ -229,9 +196,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDisplay_VideoWindowHandle", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetDisplay_VideoWindowHandle();
-            return returnValue;
+            return this.ocx.GetDisplay_VideoWindowHandle();
         }
         
         /// <summary>
@@ -242,9 +207,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDualDisplay_VideoWindowHandle", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetDualDisplay_VideoWindowHandle();
-            return returnValue;
+            return this.ocx.GetDualDisplay_VideoWindowHandle();
         }
         
         /// <summary>
@@ -254,9 +217,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioCompressors", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetAudioCompressors();
-            return returnValue;
+            return this.ocx.GetAudioCompressors();
         }
         
         /// <summary>
@@ -267,9 +228,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioCompressorsCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetAudioCompressorsCount();
-            return returnValue;
+            return this.ocx.GetAudioCompressorsCount();
         }
         
         /// <summary>
@@ -280,18 +239,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioDevices", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetAudioDevices();
-            return returnValue;
+            return this.ocx.GetAudioDevices();
         }
         
         public virtual int GetAudioDevicesCount() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioDevicesCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetAudioDevicesCount();
-            return returnValue;
+            return this.ocx.GetAudioDevicesCount();
         }
         
         /// <summary>
@@ -302,18 +257,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioRenderers", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetAudioRenderers();
-            return returnValue;
+            return this.ocx.GetAudioRenderers();
         }
         
         public virtual int GetAudioRenderersCount() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioRenderersCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetAudioRenderersCount();
-            return returnValue;
+            return this.ocx.GetAudioRenderersCount();
         }
         
         /// <summary>
@@ -324,18 +275,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDualDisplay_VideoHeight", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetDualDisplay_VideoHeight();
-            return returnValue;
+            return this.ocx.GetDualDisplay_VideoHeight();
         }
         
         public virtual int GetDualDisplay_VideoWidth() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDualDisplay_VideoWidth", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetDualDisplay_VideoWidth();
-            return returnValue;
+            return this.ocx.GetDualDisplay_VideoWidth();
         }
         
         /// <summary>
@@ -346,18 +293,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetFrameGrabberCurrentRGBFormat", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TxFrameGrabberRGBFormat returnValue;
-            returnValue = this.ocx.GetFrameGrabberCurrentRGBFormat();
-            return returnValue;
+            return this.ocx.GetFrameGrabberCurrentRGBFormat();
         }
         
         public virtual bool GetHoldRecording() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetHoldRecording", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetHoldRecording();
-            return returnValue;
+            return this.ocx.GetHoldRecording();
         }
         
         /// <summary>
@@ -367,22 +310,18 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetImageOverlaySelector", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetImageOverlaySelector();
-            return returnValue;
+            return this.ocx.GetImageOverlaySelector();
         }
         
         /// <summary>
-        /// A ratio returned through the explicit double conversion. For a 640 by 480 picture, a
+        /// A ratio returned as a double. For a 640 by 480 picture, a
         /// caller comparing it with width over height would expect 1.333.
         /// </summary>
         public virtual double GetImageRatio() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetImageRatio", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetImageRatio()));
-            return returnValue;
+            return this.ocx.GetImageRatio();
         }
         
         /// <summary>
@@ -393,27 +332,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetInFrameProgressEvent", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetInFrameProgressEvent();
-            return returnValue;
+            return this.ocx.GetInFrameProgressEvent();
         }
         
         public virtual bool GetIsAnalogVideoDecoderAvailable() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsAnalogVideoDecoderAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsAnalogVideoDecoderAvailable();
-            return returnValue;
+            return this.ocx.GetIsAnalogVideoDecoderAvailable();
         }
         
         public virtual bool GetIsAudioCrossbarAvailable() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsAudioCrossbarAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsAudioCrossbarAvailable();
-            return returnValue;
+            return this.ocx.GetIsAudioCrossbarAvailable();
         }
         
         /// <summary>
@@ -424,18 +357,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsAudioInputBalanceAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TxTriState returnValue;
-            returnValue = this.ocx.GetIsAudioInputBalanceAvailable();
-            return returnValue;
+            return this.ocx.GetIsAudioInputBalanceAvailable();
         }
         
         public virtual bool GetIsCameraControlAvailable() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsCameraControlAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsCameraControlAvailable();
-            return returnValue;
+            return this.ocx.GetIsCameraControlAvailable();
         }
         
         /// <summary>
@@ -446,36 +375,28 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsDigitalVideoIn", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsDigitalVideoIn();
-            return returnValue;
+            return this.ocx.GetIsDigitalVideoIn();
         }
         
         public virtual bool GetIsDVCommandAvailable() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsDVCommandAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsDVCommandAvailable();
-            return returnValue;
+            return this.ocx.GetIsDVCommandAvailable();
         }
         
         public virtual bool GetIsHorizontalSyncLocked() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsHorizontalSyncLocked", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsHorizontalSyncLocked();
-            return returnValue;
+            return this.ocx.GetIsHorizontalSyncLocked();
         }
         
         public virtual bool GetIsMpegStream() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsMpegStream", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsMpegStream();
-            return returnValue;
+            return this.ocx.GetIsMpegStream();
         }
         
         /// <summary>
@@ -486,9 +407,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsPlayerAudioStreamAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TxTriState returnValue;
-            returnValue = this.ocx.GetIsPlayerAudioStreamAvailable();
-            return returnValue;
+            return this.ocx.GetIsPlayerAudioStreamAvailable();
         }
         
         /// <summary>
@@ -499,18 +418,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsPlayerVideoStreamAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TxTriState returnValue;
-            returnValue = this.ocx.GetIsPlayerVideoStreamAvailable();
-            return returnValue;
+            return this.ocx.GetIsPlayerVideoStreamAvailable();
         }
         
         public virtual bool GetIsRecordingPaused() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsRecordingPaused", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsRecordingPaused();
-            return returnValue;
+            return this.ocx.GetIsRecordingPaused();
         }
         
         /// <summary>
@@ -521,18 +436,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetTimeCodeReaderAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetTimeCodeReaderAvailable();
-            return returnValue;
+            return this.ocx.GetTimeCodeReaderAvailable();
         }
         
         public virtual bool GetIsTVAudioAvailable() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsTVAudioAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsTVAudioAvailable();
-            return returnValue;
+            return this.ocx.GetIsTVAudioAvailable();
         }
         
         /// <summary>
@@ -543,27 +454,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsTVAutoTuneRunning", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsTVAutoTuneRunning();
-            return returnValue;
+            return this.ocx.GetIsTVAutoTuneRunning();
         }
         
         public virtual bool GetIsTVTunerAvailable() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsTVTunerAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsTVTunerAvailable();
-            return returnValue;
+            return this.ocx.GetIsTVTunerAvailable();
         }
         
         public virtual bool GetIsVideoControlAvailable() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetIsVideoControlAvailable", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetIsVideoControlAvailable();
-            return returnValue;
+            return this.ocx.GetIsVideoControlAvailable();
         }
         
         /// <summary>
@@ -574,9 +479,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetBusyCursor", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TxCursors returnValue;
-            returnValue = this.ocx.GetBusyCursor();
-            return returnValue;
+            return this.ocx.GetBusyCursor();
         }
         
         /// <summary>
@@ -594,9 +497,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetVideoCursor", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TxCursors returnValue;
-            returnValue = this.ocx.GetVideoCursor();
-            return returnValue;
+            return this.ocx.GetVideoCursor();
         }
         
         /// <summary>
@@ -614,9 +515,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetNormalCursor", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TxCursors returnValue;
-            returnValue = this.ocx.GetNormalCursor();
-            return returnValue;
+            return this.ocx.GetNormalCursor();
         }
         
         /// <summary>
@@ -637,18 +536,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAnalogVideoStandards", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetAnalogVideoStandards();
-            return returnValue;
+            return this.ocx.GetAnalogVideoStandards();
         }
         
         public virtual int GetAnalogVideoStandardsCount() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAnalogVideoStandardsCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetAnalogVideoStandardsCount();
-            return returnValue;
+            return this.ocx.GetAnalogVideoStandardsCount();
         }
         
         /// <summary>
@@ -658,9 +553,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetBufferCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetBufferCount();
-            return returnValue;
+            return this.ocx.GetBufferCount();
         }
         
         /// <summary>
@@ -671,18 +564,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetASFProfiles", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetASFProfiles();
-            return returnValue;
+            return this.ocx.GetASFProfiles();
         }
         
         public virtual int GetASFProfilesCount() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetASFProfilesCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetASFProfilesCount();
-            return returnValue;
+            return this.ocx.GetASFProfilesCount();
         }
         
         /// <summary>
@@ -693,18 +582,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioBalance", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetAudioBalance();
-            return returnValue;
+            return this.ocx.GetAudioBalance();
         }
         
         public virtual string GetAudioCompressorName() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioCompressorName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetAudioCompressorName();
-            return returnValue;
+            return this.ocx.GetAudioCompressorName();
         }
         
         /// <summary>
@@ -714,27 +599,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioInputBalance", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetAudioInputBalance();
-            return returnValue;
+            return this.ocx.GetAudioInputBalance();
         }
         
         public virtual int GetAudioInputLevel() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioInputLevel", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetAudioInputLevel();
-            return returnValue;
+            return this.ocx.GetAudioInputLevel();
         }
         
         public virtual bool GetAudioInputMono() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioInputMono", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetAudioInputMono();
-            return returnValue;
+            return this.ocx.GetAudioInputMono();
         }
         
         /// <summary>
@@ -744,18 +623,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioInputs", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetAudioInputs();
-            return returnValue;
+            return this.ocx.GetAudioInputs();
         }
         
         public virtual int GetAudioInputsCount() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioInputsCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetAudioInputsCount();
-            return returnValue;
+            return this.ocx.GetAudioInputsCount();
         }
         
         /// <summary>
@@ -765,9 +640,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioDeviceName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetAudioDeviceName();
-            return returnValue;
+            return this.ocx.GetAudioDeviceName();
         }
         
         /// <summary>
@@ -778,18 +651,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioFormats", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetAudioFormats();
-            return returnValue;
+            return this.ocx.GetAudioFormats();
         }
         
         public virtual string GetAudioRendererName() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioRendererName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetAudioRendererName();
-            return returnValue;
+            return this.ocx.GetAudioRendererName();
         }
         
         /// <summary>
@@ -800,9 +669,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetAudioVolume", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetAudioVolume();
-            return returnValue;
+            return this.ocx.GetAudioVolume();
         }
         
         /// <summary>
@@ -813,9 +680,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetBusy", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue;
-            returnValue = this.ocx.GetBusy();
-            return returnValue;
+            return this.ocx.GetBusy();
         }
         
         /// <summary>
@@ -826,30 +691,24 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetCropping_YMax", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetCropping_YMax();
-            return returnValue;
+            return this.ocx.GetCropping_YMax();
         }
         
         public virtual int GetCropping_XMax() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetCropping_XMax", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetCropping_XMax();
-            return returnValue;
+            return this.ocx.GetCropping_XMax();
         }
         
         /// <summary>
-        /// A separate call from GetPlayerFrameRate, converted to double in the same way.
+        /// A separate call from GetPlayerFrameRate, returned as a double in the same way.
         /// </summary>
         public virtual double GetCurrentFrameRate() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetCurrentFrameRate", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetCurrentFrameRate()));
-            return returnValue;
+            return this.ocx.GetCurrentFrameRate();
         }
         
         /// <summary>
@@ -860,9 +719,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetCurrentState", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TxCurrentState returnValue;
-            returnValue = this.ocx.GetCurrentState();
-            return returnValue;
+            return this.ocx.GetCurrentState();
         }
         
         /// <summary>
@@ -873,9 +730,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDeliveredFrames", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue;
-            returnValue = ((double)(this.ocx.GetDeliveredFrames()));
-            return returnValue;
+            return this.ocx.GetDeliveredFrames();
         }
         
         /// <summary>
@@ -885,18 +740,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDirectShowFilters", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue;
-            returnValue = this.ocx.GetDirectShowFilters();
-            return returnValue;
+            return this.ocx.GetDirectShowFilters();
         }
         
         public virtual int GetDirectShowFiltersCount() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDirectShowFiltersCount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetDirectShowFiltersCount();
-            return returnValue;
+            return this.ocx.GetDirectShowFiltersCount();
         }
         
         /// <summary>
@@ -906,18 +757,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDisplay_VideoHeight", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetDisplay_VideoHeight();
-            return returnValue;
+            return this.ocx.GetDisplay_VideoHeight();
         }
         
         public virtual int GetDisplay_VideoWidth() {
             if ((this.ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetDisplay_VideoWidth", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue;
-            returnValue = this.ocx.GetDisplay_VideoWidth();
-            return returnValue;
+            return this.ocx.GetDisplay_VideoWidth();
         }
         #endregion
         
