@@ -24,10 +24,9 @@ namespace AxVidgrab_NET
             
             // All six arguments go to ocx unchanged. The three custom colour ints are not
             // range-checked here, so any value reaches ocx as given.
-            bool returnValue =  ocx.IsVideoSignalDetected(detectConnexantBlueScreen, detectCustomRGB, customR, customG, customB, useAsMaxValues);
             // The bool is returned as is: a false from ocx is not turned into an exception, and an
             // exception from ocx propagates because nothing here catches it.
-            return returnValue;
+            return ocx.IsVideoSignalDetected(detectConnexantBlueScreen, detectCustomRGB, customR, customG, customB, useAsMaxValues);
 			
         }
 
@@ -40,8 +39,7 @@ namespace AxVidgrab_NET
             
             // index is not compared with any device count here, so an out-of-range index goes
             // straight to ocx, and ocx's answer or exception reaches the caller.
-            bool returnValue =  ocx.IsDVDevice(index);
-            return returnValue;
+            return ocx.IsDVDevice(index);
 			
         }
 
@@ -55,8 +53,7 @@ namespace AxVidgrab_NET
             // This method has the same shape as LoadCompressorSettingsFromTextFile, but the
             // settings arrive as text instead of a file name. Neither compressorIndex nor
             // dataString is checked here, so a null or empty string reaches ocx as given.
-            bool returnValue =  ocx.LoadCompressorSettingsFromDataString(isVideoCompressor, compressorIndex, dataString);
-            return returnValue;
+            return ocx.LoadCompressorSettingsFromDataString(isVideoCompressor, compressorIndex, dataString);
 			
         }
 
@@ -69,8 +66,7 @@ namespace AxVidgrab_NET
             
             // This wrapper does not open fileName or check that it exists. A read failure shows up
             // only in the bool ocx returns or in an exception ocx throws.
-            bool returnValue =  ocx.LoadCompressorSettingsFromTextFile(isVideoCompressor, compressorIndex, fileName);
-            return returnValue;
+            return ocx.LoadCompressorSettingsFromTextFile(isVideoCompressor, compressorIndex, fileName);
 			
         }
 
@@ -98,8 +94,7 @@ namespace AxVidgrab_NET
             // the memory or sizes they refer to and does not compare sampleDataLength with
             // sampleBufferSize. For example, a size of 4096 with a length of 8192 still reaches
             // ocx untouched.
-            bool returnValue =  ocx.MixAudioSamples(pSampleBuffer, sampleBufferSize, sampleDataLength, sampleFormatType, pFormat, sampleStartTime, sampleStopTime);
-            return returnValue;
+            return ocx.MixAudioSamples(pSampleBuffer, sampleBufferSize, sampleDataLength, sampleFormatType, pFormat, sampleStartTime, sampleStopTime);
 			
         }
 
@@ -111,8 +106,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("MonitorsCount", AxHost.ActiveXInvokeKind.MethodInvoke); 
             
             // Nothing is cached here, so each call asks ocx again.
-            int returnValue =  ocx.MonitorsCount();
-            return returnValue;
+            return ocx.MonitorsCount();
 			
         }
 
@@ -123,10 +117,8 @@ namespace AxVidgrab_NET
         {
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("MotionDetector_CellMotionRatio", AxHost.ActiveXInvokeKind.MethodInvoke); 
             
-            // The explicit cast fixes the result type to double. No scaling is applied, so a ratio
-            // that ocx reports as 0.25 comes back as 0.25.
-            double returnValue =  (double)ocx.MotionDetector_CellMotionRatio(x, y);
-            return returnValue;
+            // No scaling is applied, so a ratio that ocx reports as 0.25 comes back as 0.25.
+            return ocx.MotionDetector_CellMotionRatio(x, y);
 			
         }
 
@@ -140,8 +132,7 @@ namespace AxVidgrab_NET
             // rGBSelector picks the channel and x and y pick the cell. The cell coordinates are
             // not checked against the grid set by MotionDetector_SetGridSize, so values outside
             // the grid reach ocx.
-            int returnValue =  ocx.MotionDetector_CellColorIntensity(rGBSelector, x, y);
-            return returnValue;
+            return ocx.MotionDetector_CellColorIntensity(rGBSelector, x, y);
 			
         }
 
@@ -154,8 +145,7 @@ namespace AxVidgrab_NET
             
             // The grid text comes straight from ocx. Its layout is not parsed or validated here,
             // and no default replaces a null or empty result.
-            string returnValue =  ocx.MotionDetector_Get2DTextGrid();
-            return returnValue;
+            return ocx.MotionDetector_Get2DTextGrid();
 			
         }
 
@@ -168,8 +158,7 @@ namespace AxVidgrab_NET
             
             // This is the text counterpart of MotionDetector_Get2DTextGrid. The string is returned
             // exactly as ocx produced it, so any parsing is left to the caller.
-            string returnValue =  ocx.MotionDetector_Get2DTextMotion();
-            return returnValue;
+            return ocx.MotionDetector_Get2DTextMotion();
 			
         }
 
@@ -182,8 +171,7 @@ namespace AxVidgrab_NET
             
             // Unlike MotionDetector_CellColorIntensity, this takes only the channel selector and
             // no cell coordinates. The int is returned unchanged.
-            int returnValue =  ocx.MotionDetector_GlobalColorIntensity(rGBSelector);
-            return returnValue;
+            return ocx.MotionDetector_GlobalColorIntensity(rGBSelector);
 			
         }
 
@@ -198,8 +186,7 @@ namespace AxVidgrab_NET
             // xLocation and yLocation are ref, so the caller must initialise them before the call.
             // Afterwards they hold whatever ocx left in them: for example, variables set to 0 stay
             // 0 if ocx writes nothing. Check the bool before relying on them.
-            bool returnValue =  ocx.MotionDetector_GetCellLocation(x, y, ref xLocation, ref yLocation);
-            return returnValue;
+            return ocx.MotionDetector_GetCellLocation(x, y, ref xLocation, ref yLocation);
 			
         }
 
@@ -213,8 +200,7 @@ namespace AxVidgrab_NET
             // param3 is ref, so ocx sees its incoming value, and after the call it holds what ocx
             // left there. MotionDetector_SetCellSensitivity uses the same x and y addressing and
             // takes param3 by value.
-            bool returnValue =  ocx.MotionDetector_GetCellSensitivity(x, y, ref param3);
-            return returnValue;
+            return ocx.MotionDetector_GetCellSensitivity(x, y, ref param3);
 			
         }
 
@@ -227,8 +213,7 @@ namespace AxVidgrab_NET
             
             // Both sizes come back through ref parameters. On a false result they may still hold
             // the caller's original values, so test the bool first.
-            bool returnValue =  ocx.MotionDetector_GetCellSize(ref xSize, ref ySize);
-            return returnValue;
+            return ocx.MotionDetector_GetCellSize(ref xSize, ref ySize);
 			
         }
 
@@ -241,8 +226,7 @@ namespace AxVidgrab_NET
             
             // Whether the new sensitivity took effect is reported only through the returned bool.
             // The x and y cell coordinates are forwarded unchecked.
-            bool returnValue =  ocx.MotionDetector_SetCellSensitivity(x, y, param3);
-            return returnValue;
+            return ocx.MotionDetector_SetCellSensitivity(x, y, param3);
 			
         }
 
@@ -294,8 +278,7 @@ namespace AxVidgrab_NET
             // unsigned while chromaKeyRGBColor is a signed int, so each colour must be supplied in
             // its own type. bitmapHandle is forwarded as given; the wrapper neither keeps nor
             // releases it, so the caller still owns the bitmap.
-            bool returnValue =  ocx.DrawBitmapOverFrame(bitmapHandle, stretched, leftLocation, topLocation, bmWidth, bmHeight, transparent, useTransparentColor, transparentColorValue, alphaBlend, alphaBlendValue, chromaKey, chromaKeyRGBColor, chromaKeyLeewayPercent);
-            return returnValue;
+            return ocx.DrawBitmapOverFrame(bitmapHandle, stretched, leftLocation, topLocation, bmWidth, bmHeight, transparent, useTransparentColor, transparentColorValue, alphaBlend, alphaBlendValue, chromaKey, chromaKeyRGBColor, chromaKeyLeewayPercent);
 			
         }
 
@@ -308,8 +291,7 @@ namespace AxVidgrab_NET
             
             // Only success or failure comes back from this method; the enumerated windows
             // themselves are not returned by this call.
-            bool returnValue =  ocx.EnumerateWindows();
-            return returnValue;
+            return ocx.EnumerateWindows();
 			
         }
 
@@ -322,8 +304,7 @@ namespace AxVidgrab_NET
             
             // inputNumber is not validated here. AssociateMultiplexedSlave takes an inputNumber of
             // the same kind.
-            bool returnValue =  ocx.EnableMultiplexedInput(inputNumber, enable);
-            return returnValue;
+            return ocx.EnableMultiplexedInput(inputNumber, enable);
 			
         }
 
@@ -336,8 +317,7 @@ namespace AxVidgrab_NET
             
             // This takes no arguments and changes no wrapper state. The bool from ocx is the only
             // signal of whether the call succeeded.
-            bool returnValue =  ocx.EnableThreadMode();
-            return returnValue;
+            return ocx.EnableThreadMode();
 			
         }
 
@@ -364,8 +344,7 @@ namespace AxVidgrab_NET
             // found here can be passed to that method with the same list. isSubString and
             // ignoreCase are forwarded unchanged, and the value that marks no match is decided by
             // ocx.
-            int returnValue =  ocx.FindIndexInListByName(list, searchedString, isSubString, ignoreCase);
-            return returnValue;
+            return ocx.FindIndexInListByName(list, searchedString, isSubString, ignoreCase);
 			
         }
 
@@ -377,8 +356,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetLastAverageStreamValue", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // streamType selects which stream is read. The int is passed back without scaling.
-            int returnValue =  ocx.GetLastAverageStreamValue(streamType);
-            return returnValue;
+            return ocx.GetLastAverageStreamValue(streamType);
 			
         }
 
@@ -391,8 +369,7 @@ namespace AxVidgrab_NET
 			
             // The codec name is ocx's string returned as is. No default is substituted for a null
             // or empty result.
-            string returnValue =  ocx.GetAudioCodec();
-            return returnValue;
+            return ocx.GetAudioCodec();
 			
         }
 
@@ -403,10 +380,8 @@ namespace AxVidgrab_NET
         {
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetCameraExposure", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
-            // The cast fixes the result to double for arithmetic. GetCameraExposureAsString
-            // returns the exposure as text instead.
-            double returnValue =  (double)ocx.GetCameraExposure();
-            return returnValue;
+            // The exposure comes back as a double; GetCameraExposureAsString returns it as text.
+            return ocx.GetCameraExposure();
 			
         }
 
@@ -419,8 +394,7 @@ namespace AxVidgrab_NET
 			
             // The text is passed through without formatting, so it cannot be assumed to parse back
             // into the double that GetCameraExposure returns.
-            string returnValue =  ocx.GetCameraExposureAsString();
-            return returnValue;
+            return ocx.GetCameraExposureAsString();
 			
         }
 
@@ -432,8 +406,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetFrameInfo", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // frameId and frameInfoId together select one int. Neither value is checked here.
-            int returnValue =  ocx.GetFrameInfo(frameId, frameInfoId);
-            return returnValue;
+            return ocx.GetFrameInfo(frameId, frameInfoId);
 			
         }
 
@@ -445,8 +418,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetFrameInfoString", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // Unlike GetFrameInfo, this takes no frameId, so it cannot target a specific frame.
-            string returnValue =  ocx.GetFrameInfoString(frameInfoStringId);
-            return returnValue;
+            return ocx.GetFrameInfoString(frameInfoStringId);
 			
         }
 
@@ -459,8 +431,7 @@ namespace AxVidgrab_NET
 			
             // itemIndex is not bounds-checked against the entries in list here. An index outside
             // list reaches ocx as given.
-            string returnValue =  ocx.GetItemNameFromList(list, itemIndex);
-            return returnValue;
+            return ocx.GetItemNameFromList(list, itemIndex);
 			
         }
 
@@ -472,8 +443,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetMiscDeviceControl", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // miscDeviceControl and index are forwarded as a pair without validation.
-            int returnValue =  ocx.GetMiscDeviceControl(miscDeviceControl, index);
-            return returnValue;
+            return ocx.GetMiscDeviceControl(miscDeviceControl, index);
 			
         }
 
@@ -486,8 +456,7 @@ namespace AxVidgrab_NET
 			
             // param1 selects which log is read. The returned text is ocx's string, returned
             // unchanged.
-            string returnValue =  ocx.GetLogString(param1);
-            return returnValue;
+            return ocx.GetLogString(param1);
 			
         }
 
@@ -500,8 +469,7 @@ namespace AxVidgrab_NET
 			
             // Width and height come from separate calls to ocx, and each call needs both preferred
             // values. GetNearestVideoSize gets the pair in a single call.
-            int returnValue =  ocx.GetNearestVideoWidth(preferredVideoWidth, preferredVideoHeight);
-            return returnValue;
+            return ocx.GetNearestVideoWidth(preferredVideoWidth, preferredVideoHeight);
 			
         }
 
@@ -514,8 +482,7 @@ namespace AxVidgrab_NET
 			
             // Pass the same two preferred values as to GetNearestVideoWidth so that the resulting
             // width and height belong to one request.
-            int returnValue =  ocx.GetNearestVideoHeight(preferredVideoWidth, preferredVideoHeight);
-            return returnValue;
+            return ocx.GetNearestVideoHeight(preferredVideoWidth, preferredVideoHeight);
 			
         }
 
@@ -527,8 +494,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetPlayerOpenProgressPercent", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // The percent comes back as ocx gives it; nothing here clamps it to 0 through 100.
-            int returnValue =  ocx.GetPlayerOpenProgressPercent();
-            return returnValue;
+            return ocx.GetPlayerOpenProgressPercent();
 			
         }
 
@@ -540,8 +506,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetPlaylist", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // The playlist arrives as a single string and is not split into items here.
-            string returnValue =  ocx.GetPlaylist();
-            return returnValue;
+            return ocx.GetPlaylist();
 			
         }
 
@@ -555,8 +520,7 @@ namespace AxVidgrab_NET
             // translatedX and translatedY are ref, so initialise them before calling and trust
             // them only when the bool is true. displayIndex is not checked against MonitorsCount
             // here.
-            bool returnValue =  ocx.GetTranslatedCoordinates(displayIndex, nativeX, nativeY, ref translatedX, ref translatedY);
-            return returnValue;
+            return ocx.GetTranslatedCoordinates(displayIndex, nativeX, nativeY, ref translatedX, ref translatedY);
 			
         }
 
@@ -568,8 +532,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetTVChannelInfo", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // param1 selects which piece of channel information is returned as an int.
-            int returnValue =  ocx.GetTVChannelInfo(param1);
-            return returnValue;
+            return ocx.GetTVChannelInfo(param1);
 			
         }
 
@@ -581,8 +544,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("GetVideoCodec", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // This is the video counterpart of GetAudioCodec. The string is returned unchanged.
-            string returnValue =  ocx.GetVideoCodec();
-            return returnValue;
+            return ocx.GetVideoCodec();
 			
         }
 
@@ -595,8 +557,7 @@ namespace AxVidgrab_NET
 			
             // sizeIndex refers to the same list as GetVideoSizeFromIndex, which returns width and
             // height together.
-            int returnValue =  ocx.GetVideoWidthFromIndex(sizeIndex);
-            return returnValue;
+            return ocx.GetVideoWidthFromIndex(sizeIndex);
 			
         }
 
@@ -609,8 +570,7 @@ namespace AxVidgrab_NET
 			
             // This uses the same sizeIndex as GetVideoWidthFromIndex. Querying both separately
             // costs two calls to ocx.
-            int returnValue =  ocx.GetVideoHeightFromIndex(sizeIndex);
-            return returnValue;
+            return ocx.GetVideoHeightFromIndex(sizeIndex);
 			
         }
 
@@ -652,8 +612,7 @@ namespace AxVidgrab_NET
             // For example, minValue 0, maxValue 100 and stepSize 10 would mean (100 - 0) / 10 + 1
             // = 11 settings. The out values are assigned even when the bool is false, so check it
             // first.
-            bool returnValue =  ocx.GetVMR9ImageAdjustmentBounds(mainDisplay, vMR9ControlSetting, out minValue, out maxValue, out stepSize, out defaultValue, out currentValue);
-            return returnValue;
+            return ocx.GetVMR9ImageAdjustmentBounds(mainDisplay, vMR9ControlSetting, out minValue, out maxValue, out stepSize, out defaultValue, out currentValue);
 			
         }
 
@@ -670,8 +629,7 @@ namespace AxVidgrab_NET
             
             // Both dimensions for sizeIndex arrive in one call. The out parameters are assigned
             // even on a false result, so read them only after checking the bool.
-            bool returnValue =  ocx.GetVideoSizeFromIndex(sizeIndex, out _VideoWidth, out _VideoHeight);
-            return returnValue;
+            return ocx.GetVideoSizeFromIndex(sizeIndex, out _VideoWidth, out _VideoHeight);
 			
         }
 
@@ -688,8 +646,7 @@ namespace AxVidgrab_NET
 			
             // duration and frameCount are both doubles. A file name that does not exist reaches
             // ocx unchecked, and failure shows only in the bool.
-            bool returnValue =  ocx.AVIDuration(aVIFile, out duration, out frameCount);
-            return returnValue;
+            return ocx.AVIDuration(aVIFile, out duration, out frameCount);
 			
         }
 
@@ -716,8 +673,7 @@ namespace AxVidgrab_NET
             // Eleven out values are filled in one call to ocx, in the order listed: duration and
             // frame count, video size, frame rate, bit rate, audio format and both codec names.
             // AVIDuration returns only the first two.
-            bool returnValue =  ocx.AVIInfo(aVIFile, out duration, out frameCount, out _VideoWidth, out _VideoHeight, out videoFrameRateFps, out avgBitRate, out audioChannels, out audioSamplesPerSec, out audioBitsPerSample, out videoCodec, out audioCodec);
-            return returnValue;
+            return ocx.AVIInfo(aVIFile, out duration, out frameCount, out _VideoWidth, out _VideoHeight, out videoFrameRateFps, out avgBitRate, out audioChannels, out audioSamplesPerSec, out audioBitsPerSample, out videoCodec, out audioCodec);
 			
         }
 
@@ -742,8 +698,7 @@ namespace AxVidgrab_NET
             // The five numeric settings sit beside five capability flags. A caller should read a
             // setting only where its matching can flag is true; the wrapper itself does not
             // enforce this.
-            bool returnValue =  ocx.GetVideoCompressionSettings(out dataRate, out keyFrameRate, out pFramesPerKeyFrame, out windowSize, out quality, out canQuality, out canCrunch, out canKeyFrame, out canBFrame, out canWindow);
-            return returnValue;
+            return ocx.GetVideoCompressionSettings(out dataRate, out keyFrameRate, out pFramesPerKeyFrame, out windowSize, out quality, out canQuality, out canCrunch, out canKeyFrame, out canBFrame, out canWindow);
 			
         }
 
@@ -780,8 +735,7 @@ namespace AxVidgrab_NET
 			
             // param1 is the standard's name, passed without trimming or case change. The int from
             // ocx is returned without interpretation.
-            int returnValue =  ocx.AnalogVideoStandardIndex(param1);
-            return returnValue;
+            return ocx.AnalogVideoStandardIndex(param1);
 			
         }
 		
@@ -794,8 +748,7 @@ namespace AxVidgrab_NET
 			
             // The allow and deny entries come back as one string, the same entries that
             // ASFStreaming_SetAuthorization adds and ASFStreaming_ResetAuthorizations clears.
-            string returnValue =  ocx.ASFStreaming_GetAuthorizationList();
-            return returnValue;
+            return ocx.ASFStreaming_GetAuthorizationList();
 			
         }
 		
@@ -809,8 +762,7 @@ namespace AxVidgrab_NET
             // This returns the client list as one string. ASFStreaming_GetConnectedClientsCount
             // returns the count separately, and the two are separate calls, so they need not match
             // if clients change in between.
-            string returnValue =  ocx.ASFStreaming_GetConnectedClients();
-            return returnValue;
+            return ocx.ASFStreaming_GetConnectedClients();
 			
         }
 		
@@ -823,8 +775,7 @@ namespace AxVidgrab_NET
 			
             // The count comes straight from ocx and is not derived from the string of
             // ASFStreaming_GetConnectedClients.
-            int returnValue =  ocx.ASFStreaming_GetConnectedClientsCount();
-            return returnValue;
+            return ocx.ASFStreaming_GetConnectedClientsCount();
 			
         }
 		
@@ -837,8 +788,7 @@ namespace AxVidgrab_NET
 			
             // This removes every filter added through ASFStreaming_SetAuthorization in one call.
             // The bool reports whether ocx accepted it.
-            bool returnValue =  ocx.ASFStreaming_ResetAuthorizations();
-            return returnValue;
+            return ocx.ASFStreaming_ResetAuthorizations();
 			
         }
 		
@@ -851,8 +801,7 @@ namespace AxVidgrab_NET
 			
             // allowed chooses between an allow entry and a deny entry. iP and mask are strings
             // that are not parsed here, so a malformed address reaches ocx as given.
-            bool returnValue =  ocx.ASFStreaming_SetAuthorization(allowed, iP, mask);
-            return returnValue;
+            return ocx.ASFStreaming_SetAuthorization(allowed, iP, mask);
 			
         }
 		
@@ -865,8 +814,7 @@ namespace AxVidgrab_NET
 			
             // inputNumber uses the same numbering as EnableMultiplexedInput. slaveUniqueID is
             // forwarded without any check here.
-            bool returnValue =  ocx.AssociateMultiplexedSlave(inputNumber, slaveUniqueID);
-            return returnValue;
+            return ocx.AssociateMultiplexedSlave(inputNumber, slaveUniqueID);
 			
         }
 		
@@ -880,8 +828,7 @@ namespace AxVidgrab_NET
             // The name lookups below all share this shape: the string goes in unchanged and the
             // int from ocx comes back uninterpreted, so ocx decides how a missing name is
             // signalled.
-            int returnValue =  ocx.AudioCompressorIndex(param1);
-            return returnValue;
+            return ocx.AudioCompressorIndex(param1);
 			
         }
 		
@@ -894,8 +841,7 @@ namespace AxVidgrab_NET
 			
             // The device name is matched by ocx, not by the wrapper. No trimming or case folding
             // happens here.
-            int returnValue =  ocx.AudioDeviceIndex(param1);
-            return returnValue;
+            return ocx.AudioDeviceIndex(param1);
 			
         }
 		
@@ -907,8 +853,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("AudioRendererIndex", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // Same lookup shape as AudioDeviceIndex, but for the renderer list.
-            int returnValue =  ocx.AudioRendererIndex(param1);
-            return returnValue;
+            return ocx.AudioRendererIndex(param1);
 			
         }
 		
@@ -920,8 +865,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("AudioInputIndex", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // Same lookup shape again, for the audio input list. param1 reaches ocx as given.
-            int returnValue =  ocx.AudioInputIndex(param1);
-            return returnValue;
+            return ocx.AudioInputIndex(param1);
 			
         }
 		
@@ -935,8 +879,7 @@ namespace AxVidgrab_NET
 			
             // aVIInfoType selects which single piece of information comes back as text. AVIInfo
             // returns all of its values at once.
-            string returnValue =  ocx.AVIInfo2(aVIFile, aVIInfoType);
-            return returnValue;
+            return ocx.AVIInfo2(aVIFile, aVIInfoType);
 			
         }
 				
@@ -950,8 +893,7 @@ namespace AxVidgrab_NET
 			
             // headerAttribute selects which header attribute is read. The file name is not checked
             // before the call.
-            string returnValue =  ocx.AVIHeaderInfo(aVIFile, headerAttribute);
-            return returnValue;
+            return ocx.AVIHeaderInfo(aVIFile, headerAttribute);
 			
         }
 				
@@ -963,11 +905,10 @@ namespace AxVidgrab_NET
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("CameraControlValue", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
-            int returnValue =  ocx.CameraControlValue(setting);
             // CameraControlMin, CameraControlMax, CameraControlStep and CameraControlDefault
             // describe the range for the value read here. For example, a minimum of -10, a maximum
             // of 10 and a step of 2 give 11 allowed values.
-            return returnValue;
+            return ocx.CameraControlValue(setting);
 			
         }
 		
@@ -979,10 +920,9 @@ namespace AxVidgrab_NET
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("CameraControlAuto", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
-            bool returnValue =  ocx.CameraControlAuto(setting);
             // The auto flag for the same setting is read separately from its value, so the two
             // calls may be answered at different moments.
-            return returnValue;
+            return ocx.CameraControlAuto(setting);
 			
         }
         /// <summary>
@@ -993,10 +933,9 @@ namespace AxVidgrab_NET
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("CameraControlDefault", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
-            int returnValue =  ocx.CameraControlDefault(setting);
             // The default is returned as ocx reports it; it is not checked against
             // CameraControlMin or CameraControlMax.
-            return returnValue;
+            return ocx.CameraControlDefault(setting);
 			
         }
 		
@@ -1008,10 +947,9 @@ namespace AxVidgrab_NET
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("CameraControlMin", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
-            int returnValue =  ocx.CameraControlMin(setting);
             // This returns the lower bound for setting. The wrapper keeps no copy, so each call
             // asks ocx again.
-            return returnValue;
+            return ocx.CameraControlMin(setting);
 			
         }
 		
@@ -1023,10 +961,9 @@ namespace AxVidgrab_NET
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("CameraControlMax", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
-            int returnValue =  ocx.CameraControlMax(setting);
             // This returns the upper bound for setting, and it is not compared with
             // CameraControlMin here.
-            return returnValue;
+            return ocx.CameraControlMax(setting);
 			
         }
 		
@@ -1038,9 +975,8 @@ namespace AxVidgrab_NET
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("CameraControlStep", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
-            int returnValue =  ocx.CameraControlStep(setting);
             // The step is returned as is. A zero step is not treated specially by the wrapper.
-            return returnValue;
+            return ocx.CameraControlStep(setting);
 			
         }
 		
@@ -1053,8 +989,7 @@ namespace AxVidgrab_NET
 			
             // This takes no arguments. The bool from ocx reports the outcome, and the wrapper
             // cancels nothing itself.
-            bool returnValue =  ocx.Cancel();
-            return returnValue;
+            return ocx.Cancel();
 			
         }
 		
@@ -1066,8 +1001,7 @@ namespace AxVidgrab_NET
             if (ocx == null) throw new AxHost.InvalidActiveXStateException("CanProcessMessages", AxHost.ActiveXInvokeKind.MethodInvoke); 
 			
             // This is a plain query with no side effects in this wrapper.
-            bool returnValue =  ocx.CanProcessMessages();
-            return returnValue;
+            return ocx.CanProcessMessages();
 			
         }
 		
@@ -1081,8 +1015,7 @@ namespace AxVidgrab_NET
 			
             // dest chooses the destination and fileName is forwarded unchanged, including null or
             // empty. The wrapper does not create the file or check the path.
-            bool returnValue =  ocx.CaptureFrameTo(dest, fileName);
-            return returnValue;
+            return ocx.CaptureFrameTo(dest, fileName);
 			
         }
 		
@@ -1096,8 +1029,7 @@ namespace AxVidgrab_NET
 			
             // This forwards in the same way as CaptureFrameTo; any difference in timing between
             // the two lies in ocx, not in this wrapper.
-            bool returnValue =  ocx.CaptureFrameSyncTo(dest, fileName);
-            return returnValue;
+            return ocx.CaptureFrameSyncTo(dest, fileName);
 			
         }		
     } // end of AxVideoGrabberNET
