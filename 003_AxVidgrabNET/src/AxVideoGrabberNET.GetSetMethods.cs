@@ -88,9 +88,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DVDInfo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            // The cast to double leaves a double result as it is and widens any narrower numeric
-            // result. Callers receive a double whatever the control's own return type is.
-            double returnValue = ((double)(this.ocx.DVDInfo(dVDRootDirectory, dVDInfoType, titleNumber)));
+            double returnValue = this.ocx.DVDInfo(dVDRootDirectory, dVDInfoType, titleNumber);
             return returnValue;
         }
         
@@ -313,7 +311,7 @@ namespace AxVidgrab_NET {
         }
         
         /// <summary>
-        /// GetReencodingStopFrame reads this value back from the control, cast to double. That
+        /// GetReencodingStopFrame reads this value back from the control as a double. That
         /// makes a set-then-get pair a way to see what the control accepted.
         /// </summary>
         public virtual void SetReencodingStopFrame(double value) {
@@ -427,14 +425,14 @@ namespace AxVidgrab_NET {
         }
         
         /// <summary>
-        /// Like DVDInfo, the control's result is cast to double before it is returned. This lets a
+        /// Like DVDInfo, the control's result is returned as a double. This lets a
         /// stop frame be compared directly with the value given to SetReencodingStopFrame.
         /// </summary>
         public virtual double GetReencodingStopFrame() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetReencodingStopFrame", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = ((double)(this.ocx.GetReencodingStopFrame()));
+            double returnValue = this.ocx.GetReencodingStopFrame();
             return returnValue;
         }
         
@@ -442,7 +440,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetReencodingStopTime", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = ((double)(this.ocx.GetReencodingStopTime()));
+            double returnValue = this.ocx.GetReencodingStopTime();
             return returnValue;
         }
         
@@ -817,14 +815,14 @@ namespace AxVidgrab_NET {
         }
         
         /// <summary>
-        /// The ratio is cast to double like the other fractional getters. The wrapper applies no
+        /// The ratio is a double like the other fractional getters. The wrapper applies no
         /// scaling, so the range is whatever the control uses.
         /// </summary>
         public virtual double GetMotionDetector_GlobalMotionRatio() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetMotionDetector_GlobalMotionRatio", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = ((double)(this.ocx.GetMotionDetector_GlobalMotionRatio()));
+            double returnValue = this.ocx.GetMotionDetector_GlobalMotionRatio();
             return returnValue;
         }
         

@@ -645,7 +645,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GraphState", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            Vidgrab_NET.TxGraphState retVal = ((Vidgrab_NET.TxGraphState)(this.ocx.GraphState()));
+            Vidgrab_NET.TxGraphState retVal = this.ocx.GraphState();
             return retVal;
         }
         
