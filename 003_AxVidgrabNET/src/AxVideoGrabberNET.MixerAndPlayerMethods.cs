@@ -622,7 +622,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetPixelsDistance", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double retVal = System.Convert.ToDouble(this.ocx.GetPixelsDistance(x1, y1, x2, y2));
+            double retVal = this.ocx.GetPixelsDistance(x1, y1, x2, y2);
             return retVal;
         }
         
