@@ -63,8 +63,7 @@ namespace AxVidgrab_NET {
             }
             // The handle arrives as a plain int. A caller that wants a managed image has to wrap
             // it itself, and nothing in this wrapper releases it.
-            int returnValue = this.ocx.GetLastFrameAsHBITMAP(bufferIndex, withOverlays, srcLeftLocation, srcTopLocation, srcWidth, srcHeight, destWidth, destHeight, bitmapColorBitCount);
-            return returnValue;
+            return this.ocx.GetLastFrameAsHBITMAP(bufferIndex, withOverlays, srcLeftLocation, srcTopLocation, srcWidth, srcHeight, destWidth, destHeight, bitmapColorBitCount);
         }
         
         /// <summary>
@@ -75,8 +74,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CreatePreallocCapFile", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = this.ocx.CreatePreallocCapFile();
-            return returnValue;
+            return this.ocx.CreatePreallocCapFile();
         }
         
         /// <summary>
@@ -88,8 +86,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DVDInfo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = this.ocx.DVDInfo(dVDRootDirectory, dVDInfoType, titleNumber);
-            return returnValue;
+            return this.ocx.DVDInfo(dVDRootDirectory, dVDInfoType, titleNumber);
         }
         
         /// <summary>
@@ -112,8 +109,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoSourcesCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoSourcesCount();
-            return returnValue;
+            return this.ocx.GetVideoSourcesCount();
         }
         
         /// <summary>
@@ -125,16 +121,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoSubtypes", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoSubtypes();
-            return returnValue;
+            return this.ocx.GetVideoSubtypes();
         }
         
         public virtual int GetVideoSubtypesCount() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoSubtypesCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoSubtypesCount();
-            return returnValue;
+            return this.ocx.GetVideoSubtypesCount();
         }
         
         /// <summary>
@@ -420,8 +414,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetTextOverlay_Font", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetTextOverlay_Font();
-            return returnValue;
+            return this.ocx.GetTextOverlay_Font();
         }
         
         /// <summary>
@@ -432,40 +425,35 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetReencodingStopFrame", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = this.ocx.GetReencodingStopFrame();
-            return returnValue;
+            return this.ocx.GetReencodingStopFrame();
         }
         
         public virtual double GetReencodingStopTime() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetReencodingStopTime", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = this.ocx.GetReencodingStopTime();
-            return returnValue;
+            return this.ocx.GetReencodingStopTime();
         }
         
         public virtual int GetSendToDV_DeviceIndex() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetSendToDV_DeviceIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetSendToDV_DeviceIndex();
-            return returnValue;
+            return this.ocx.GetSendToDV_DeviceIndex();
         }
         
         public virtual int GetSpeakerBalance() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetSpeakerBalance", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetSpeakerBalance();
-            return returnValue;
+            return this.ocx.GetSpeakerBalance();
         }
         
         public virtual int GetSpeakerVolume() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetSpeakerVolume", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetSpeakerVolume();
-            return returnValue;
+            return this.ocx.GetSpeakerVolume();
         }
         
         /// <summary>
@@ -476,8 +464,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetStreamingURL", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetStreamingURL();
-            return returnValue;
+            return this.ocx.GetStreamingURL();
         }
         
         /// <summary>
@@ -488,8 +475,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetSystemTempPath", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetSystemTempPath();
-            return returnValue;
+            return this.ocx.GetSystemTempPath();
         }
         
         /// <summary>
@@ -500,24 +486,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetTextOverlaySelector", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetTextOverlaySelector();
-            return returnValue;
+            return this.ocx.GetTextOverlaySelector();
         }
         
         public virtual int GetTVChannel() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetTVChannel", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetTVChannel();
-            return returnValue;
+            return this.ocx.GetTVChannel();
         }
         
         public virtual int GetTVCountryCode() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetTVCountryCode", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetTVCountryCode();
-            return returnValue;
+            return this.ocx.GetTVCountryCode();
         }
         
         /// <summary>
@@ -528,16 +511,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetTVTunerInputType", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            Vidgrab_NET.TxTunerInputType returnValue = this.ocx.GetTVTunerInputType();
-            return returnValue;
+            return this.ocx.GetTVTunerInputType();
         }
         
         public virtual Vidgrab_NET.TxTunerMode GetTunerMode() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetTunerMode", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            Vidgrab_NET.TxTunerMode returnValue = this.ocx.GetTunerMode();
-            return returnValue;
+            return this.ocx.GetTunerMode();
         }
         
         /// <summary>
@@ -547,16 +528,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetUniqueID", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetUniqueID();
-            return returnValue;
+            return this.ocx.GetUniqueID();
         }
         
         public virtual bool GetVCRHorizontalLocking() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVCRHorizontalLocking", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = this.ocx.GetVCRHorizontalLocking();
-            return returnValue;
+            return this.ocx.GetVCRHorizontalLocking();
         }
         
         /// <summary>
@@ -568,24 +547,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoCompressorName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoCompressorName();
-            return returnValue;
+            return this.ocx.GetVideoCompressorName();
         }
         
         public virtual string GetVideoCompressors() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoCompressors", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoCompressors();
-            return returnValue;
+            return this.ocx.GetVideoCompressors();
         }
         
         public virtual int GetVideoCompressorsCount() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoCompressorsCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoCompressorsCount();
-            return returnValue;
+            return this.ocx.GetVideoCompressorsCount();
         }
         
         /// <summary>
@@ -597,24 +573,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoDevices", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoDevices();
-            return returnValue;
+            return this.ocx.GetVideoDevices();
         }
         
         public virtual string GetVideoDevicesId() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoDevicesId", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoDevicesId();
-            return returnValue;
+            return this.ocx.GetVideoDevicesId();
         }
         
         public virtual int GetVideoDevicesCount() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoDevicesCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoDevicesCount();
-            return returnValue;
+            return this.ocx.GetVideoDevicesCount();
         }
         
         /// <summary>
@@ -625,16 +598,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoFormats", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoFormats();
-            return returnValue;
+            return this.ocx.GetVideoFormats();
         }
         
         public virtual int GetVideoFormatsCount() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoFormatsCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoFormatsCount();
-            return returnValue;
+            return this.ocx.GetVideoFormatsCount();
         }
         
         /// <summary>
@@ -645,16 +616,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoInputs", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoInputs();
-            return returnValue;
+            return this.ocx.GetVideoInputs();
         }
         
         public virtual int GetVideoInputsCount() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoInputsCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoInputsCount();
-            return returnValue;
+            return this.ocx.GetVideoInputsCount();
         }
         
         /// <summary>
@@ -665,8 +634,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoDeviceName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoDeviceName();
-            return returnValue;
+            return this.ocx.GetVideoDeviceName();
         }
         
         /// <summary>
@@ -677,16 +645,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoSizes", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoSizes();
-            return returnValue;
+            return this.ocx.GetVideoSizes();
         }
         
         public virtual int GetVideoSizesCount() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoSizesCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoSizesCount();
-            return returnValue;
+            return this.ocx.GetVideoSizesCount();
         }
         
         /// <summary>
@@ -698,40 +664,35 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoHeight", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoHeight();
-            return returnValue;
+            return this.ocx.GetVideoHeight();
         }
         
         public virtual int GetVideoHeight_PreferredAspectRatio() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoHeight_PreferredAspectRatio", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoHeight_PreferredAspectRatio();
-            return returnValue;
+            return this.ocx.GetVideoHeight_PreferredAspectRatio();
         }
         
         public virtual int GetVideoWidth() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoWidth", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoWidth();
-            return returnValue;
+            return this.ocx.GetVideoWidth();
         }
         
         public virtual int GetVideoWidth_PreferredAspectRatio() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoWidth_PreferredAspectRatio", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetVideoWidth_PreferredAspectRatio();
-            return returnValue;
+            return this.ocx.GetVideoWidth_PreferredAspectRatio();
         }
         
         public virtual string GetVideoSources() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVideoSources", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetVideoSources();
-            return returnValue;
+            return this.ocx.GetVideoSources();
         }
         
         /// <summary>
@@ -742,40 +703,35 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetIsVideoCrossbarAvailable", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = this.ocx.GetIsVideoCrossbarAvailable();
-            return returnValue;
+            return this.ocx.GetIsVideoCrossbarAvailable();
         }
         
         public virtual bool GetIsVideoQualityAvailable() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetIsVideoQualityAvailable", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = this.ocx.GetIsVideoQualityAvailable();
-            return returnValue;
+            return this.ocx.GetIsVideoQualityAvailable();
         }
         
         public virtual bool GetIsVideoPortAvailable() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetIsVideoPortAvailable", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = this.ocx.GetIsVideoPortAvailable();
-            return returnValue;
+            return this.ocx.GetIsVideoPortAvailable();
         }
         
         public virtual bool GetIsVideoInterlaced() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetIsVideoInterlaced", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = this.ocx.GetIsVideoInterlaced();
-            return returnValue;
+            return this.ocx.GetIsVideoInterlaced();
         }
         
         public virtual bool GetIsWDMVideoDriver() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetIsWDMVideoDriver", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = this.ocx.GetIsWDMVideoDriver();
-            return returnValue;
+            return this.ocx.GetIsWDMVideoDriver();
         }
         
         /// <summary>
@@ -786,32 +742,28 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetLast_BurstFrameCapture_FileName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetLast_BurstFrameCapture_FileName();
-            return returnValue;
+            return this.ocx.GetLast_BurstFrameCapture_FileName();
         }
         
         public virtual string GetLast_CaptureFrameTo_FileName() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetLast_CaptureFrameTo_FileName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetLast_CaptureFrameTo_FileName();
-            return returnValue;
+            return this.ocx.GetLast_CaptureFrameTo_FileName();
         }
         
         public virtual string GetLast_Recording_FileName() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetLast_Recording_FileName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetLast_Recording_FileName();
-            return returnValue;
+            return this.ocx.GetLast_Recording_FileName();
         }
         
         public virtual string GetLast_Clip_Played() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetLast_Clip_Played", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetLast_Clip_Played();
-            return returnValue;
+            return this.ocx.GetLast_Clip_Played();
         }
         
         /// <summary>
@@ -822,8 +774,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetMotionDetector_GlobalMotionRatio", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = this.ocx.GetMotionDetector_GlobalMotionRatio();
-            return returnValue;
+            return this.ocx.GetMotionDetector_GlobalMotionRatio();
         }
         
         /// <summary>
@@ -835,32 +786,28 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetMotionDetector_GridXCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetMotionDetector_GridXCount();
-            return returnValue;
+            return this.ocx.GetMotionDetector_GridXCount();
         }
         
         public virtual int GetMotionDetector_GridYCount() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetMotionDetector_GridYCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetMotionDetector_GridYCount();
-            return returnValue;
+            return this.ocx.GetMotionDetector_GridYCount();
         }
         
         public virtual bool GetMotionDetector_IsGridValid() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetMotionDetector_IsGridValid", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = this.ocx.GetMotionDetector_IsGridValid();
-            return returnValue;
+            return this.ocx.GetMotionDetector_IsGridValid();
         }
         
         public virtual Vidgrab_NET.TxMpegStreamType GetMpegStreamType() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetMpegStreamType", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            Vidgrab_NET.TxMpegStreamType returnValue = this.ocx.GetMpegStreamType();
-            return returnValue;
+            return this.ocx.GetMpegStreamType();
         }
         
         /// <summary>
@@ -871,24 +818,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetMultiplexerName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetMultiplexerName();
-            return returnValue;
+            return this.ocx.GetMultiplexerName();
         }
         
         public virtual string GetMultiplexers() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetMultiplexers", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetMultiplexers();
-            return returnValue;
+            return this.ocx.GetMultiplexers();
         }
         
         public virtual int GetMultiplexersCount() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetMultiplexersCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetMultiplexersCount();
-            return returnValue;
+            return this.ocx.GetMultiplexersCount();
         }
         
         /// <summary>
@@ -899,8 +843,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetPlaylistIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetPlaylistIndex();
-            return returnValue;
+            return this.ocx.GetPlaylistIndex();
         }
     }
 }

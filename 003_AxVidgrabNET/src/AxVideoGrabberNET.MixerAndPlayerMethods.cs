@@ -44,8 +44,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Mixer_AddToMixer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Mixer_AddToMixer(sourceUniqueID, sourceVideoInput, mosaicLine, mosaicColumn, alternatedGroup, alternatedTimeIntervalInMs, replacePreviouslyAdded, canEraseBackground);
-            return retVal;
+            return this.ocx.Mixer_AddToMixer(sourceUniqueID, sourceVideoInput, mosaicLine, mosaicColumn, alternatedGroup, alternatedTimeIntervalInMs, replacePreviouslyAdded, canEraseBackground);
         }
         
         /// <summary>
@@ -57,24 +56,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Mixer_AddAudioToMixer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Mixer_AddAudioToMixer(sourceUniqueID);
-            return retVal;
+            return this.ocx.Mixer_AddAudioToMixer(sourceUniqueID);
         }
         
         public virtual bool Mixer_AudioActivation(int id, bool activate) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Mixer_AudioActivation", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.Mixer_AudioActivation(id, activate);
-            return retVal;
+            return this.ocx.Mixer_AudioActivation(id, activate);
         }
         
         public virtual bool Mixer_RemoveAudioFromMixer(int id) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Mixer_RemoveAudioFromMixer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.Mixer_RemoveAudioFromMixer(id);
-            return retVal;
+            return this.ocx.Mixer_RemoveAudioFromMixer(id);
         }
         
         /// <summary>
@@ -97,24 +93,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Mixer_SetupPIPFromSource", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.Mixer_SetupPIPFromSource(sourceUniqueID, source_Left, source_Top, source_Width, source_Height, activatePIP, pIP_Left, pIP_Top, pIP_Width, pIP_Height, moveToTop);
-            return retVal;
+            return this.ocx.Mixer_SetupPIPFromSource(sourceUniqueID, source_Left, source_Top, source_Width, source_Height, activatePIP, pIP_Left, pIP_Top, pIP_Width, pIP_Height, moveToTop);
         }
         
         public virtual bool Mixer_Activation(int id, bool activate) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Mixer_Activation", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.Mixer_Activation(id, activate);
-            return retVal;
+            return this.ocx.Mixer_Activation(id, activate);
         }
         
         public virtual bool Mixer_RemoveFromMixer(int id) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Mixer_RemoveFromMixer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.Mixer_RemoveFromMixer(id);
-            return retVal;
+            return this.ocx.Mixer_RemoveFromMixer(id);
         }
         
         /// <summary>
@@ -126,24 +119,21 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MPEGProgramSetting", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.MPEGProgramSetting(mPEGProgramSetting, param2);
-            return retVal;
+            return this.ocx.MPEGProgramSetting(mPEGProgramSetting, param2);
         }
         
         public virtual string SaveCompressorSettingsToDataString(bool isVideoCompressor, int compressorIndex) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SaveCompressorSettingsToDataString", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = this.ocx.SaveCompressorSettingsToDataString(isVideoCompressor, compressorIndex);
-            return retVal;
+            return this.ocx.SaveCompressorSettingsToDataString(isVideoCompressor, compressorIndex);
         }
         
         public virtual bool SaveCompressorSettingsToTextFile(bool isVideoCompressor, int compressorIndex, string fileName) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SaveCompressorSettingsToTextFile", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.SaveCompressorSettingsToTextFile(isVideoCompressor, compressorIndex, fileName);
-            return retVal;
+            return this.ocx.SaveCompressorSettingsToTextFile(isVideoCompressor, compressorIndex, fileName);
         }
         
         public virtual void SetAVIMuxConfig(Vidgrab_NET.TxAVIMuxConfig aVIMuxSetting, int value) {
@@ -157,8 +147,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetCameraControl", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.SetCameraControl(setting, setAuto, setDefault, setValue);
-            return retVal;
+            return this.ocx.SetCameraControl(setting, setAuto, setDefault, setValue);
         }
         
         public virtual void SetCameraExposure(double value) {
@@ -198,40 +187,35 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetVideoCompressionDefaults", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.SetVideoCompressionDefaults();
-            return retVal;
+            return this.ocx.SetVideoCompressionDefaults();
         }
         
         public virtual bool SetVideoCompressionSettings(int dataRate, int keyFrameRate, int pFramesPerKeyFrame, int windowSize, double quality) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetVideoCompressionSettings", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.SetVideoCompressionSettings(dataRate, keyFrameRate, pFramesPerKeyFrame, windowSize, quality);
-            return retVal;
+            return this.ocx.SetVideoCompressionSettings(dataRate, keyFrameRate, pFramesPerKeyFrame, windowSize, quality);
         }
         
         public virtual bool SetVideoControlMode(bool flipHorizontal, bool flipVertical, bool externalTriggerEnable, bool trigger) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetVideoControlMode", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.SetVideoControlMode(flipHorizontal, flipVertical, externalTriggerEnable, trigger);
-            return retVal;
+            return this.ocx.SetVideoControlMode(flipHorizontal, flipVertical, externalTriggerEnable, trigger);
         }
         
         public virtual bool SetVideoQuality(Vidgrab_NET.TxVideoQuality setting, bool setAuto, bool setDefault, int setValue) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetVideoQuality", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.SetVideoQuality(setting, setAuto, setDefault, setValue);
-            return retVal;
+            return this.ocx.SetVideoQuality(setting, setAuto, setDefault, setValue);
         }
         
         public virtual bool SetVMR9ImageAdjustmentValue(bool mainDisplay, Vidgrab_NET.TxVMR9ImageAdjustment vMR9ControlSetting, int param3, bool fixRange) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetVMR9ImageAdjustmentValue", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.SetVMR9ImageAdjustmentValue(mainDisplay, vMR9ControlSetting, param3, fixRange);
-            return retVal;
+            return this.ocx.SetVMR9ImageAdjustmentValue(mainDisplay, vMR9ControlSetting, param3, fixRange);
         }
         
         /// <summary>
@@ -242,16 +226,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ShowDialog", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.ShowDialog(dialog);
-            return retVal;
+            return this.ocx.ShowDialog(dialog);
         }
         
         public virtual bool PausePreview() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PausePreview", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.PausePreview();
-            return retVal;
+            return this.ocx.PausePreview();
         }
         
         /// <returns>Returns value read or write</returns>
@@ -259,16 +241,14 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PointGreyConfig", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.PointGreyConfig(configType, ref pGRActionValue, ulRegister, ulMode, ulLeft, ulTop, ulWidth, ulHeight, ulPercentage, ulFormat);
-            return retVal;
+            return this.ocx.PointGreyConfig(configType, ref pGRActionValue, ulRegister, ulMode, ulLeft, ulTop, ulWidth, ulHeight, ulPercentage, ulFormat);
         }
         
         public virtual bool ResetPreview() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ResetPreview", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.ResetPreview();
-            return retVal;
+            return this.ocx.ResetPreview();
         }
         
         /// <summary>
@@ -278,8 +258,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ResumePreview", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.ResumePreview();
-            return retVal;
+            return this.ocx.ResumePreview();
         }
         
         /// <summary>
@@ -289,8 +268,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("RecordToNewFileNow", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.RecordToNewFileNow(newRecordingFileName, resetStreamTime);
-            return retVal;
+            return this.ocx.RecordToNewFileNow(newRecordingFileName, resetStreamTime);
         }
         
         /// <summary>
@@ -309,8 +287,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SendImageToVideoFromBitmaps", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.SendImageToVideoFromBitmaps(imageFilePath, bitmapHandle, canFreeBitmapHandle, endOfData);
-            return retVal;
+            return this.ocx.SendImageToVideoFromBitmaps(imageFilePath, bitmapHandle, canFreeBitmapHandle, endOfData);
         }
         
         /// <summary>
@@ -359,8 +336,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MotionDetector_UseThisReferenceSample", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.MotionDetector_UseThisReferenceSample(bitmap_, bMPFile, jPEGFile);
-            return retVal;
+            return this.ocx.MotionDetector_UseThisReferenceSample(bitmap_, bMPFile, jPEGFile);
         }
         
         /// <summary>
@@ -370,8 +346,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MultiplexerIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.MultiplexerIndex(param1);
-            return retVal;
+            return this.ocx.MultiplexerIndex(param1);
         }
         
         /// <summary>
@@ -388,32 +363,28 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("OpenPlayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.OpenPlayer();
-            return retVal;
+            return this.ocx.OpenPlayer();
         }
         
         public virtual bool OpenDVD() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("OpenDVD", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.OpenDVD();
-            return retVal;
+            return this.ocx.OpenDVD();
         }
         
         public virtual bool OpenPlayerAtFramePositions(double startFrame, double stopFrame, bool keepBounds, bool closeAndReopenIfAlreadyOpened) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("OpenPlayerAtFramePositions", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.OpenPlayerAtFramePositions(startFrame, stopFrame, keepBounds, closeAndReopenIfAlreadyOpened);
-            return retVal;
+            return this.ocx.OpenPlayerAtFramePositions(startFrame, stopFrame, keepBounds, closeAndReopenIfAlreadyOpened);
         }
         
         public virtual bool OpenPlayerAtTimePositions(double startTime, double stopTime, bool keepBounds, bool closeAndReopenIfAlreadyOpened) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("OpenPlayerAtTimePositions", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.OpenPlayerAtTimePositions(startTime, stopTime, keepBounds, closeAndReopenIfAlreadyOpened);
-            return retVal;
+            return this.ocx.OpenPlayerAtTimePositions(startTime, stopTime, keepBounds, closeAndReopenIfAlreadyOpened);
         }
         
         /// <summary>
@@ -423,8 +394,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PauseRecording", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.PauseRecording();
-            return retVal;
+            return this.ocx.PauseRecording();
         }
         
         public virtual void PausePlayer() {
@@ -441,32 +411,28 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PlayerFrameStep", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.PlayerFrameStep(frameCount);
-            return retVal;
+            return this.ocx.PlayerFrameStep(frameCount);
         }
         
         public virtual bool Playlist(Vidgrab_NET.TxPlaylist playlistAction, string videoClip) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Playlist", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.Playlist(playlistAction, videoClip);
-            return retVal;
+            return this.ocx.Playlist(playlistAction, videoClip);
         }
         
         public virtual uint RecordingKBytesWrittenToDisk() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("RecordingKBytesWrittenToDisk", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            uint retVal = this.ocx.RecordingKBytesWrittenToDisk();
-            return retVal;
+            return this.ocx.RecordingKBytesWrittenToDisk();
         }
         
         public virtual bool ReencodeVideoClip(string sourceVideoClip, string newVideoClip, bool includeVideoStream, bool includeAudioStream, bool useFrameGrabber, bool useCurrentVideoCompressor, bool useCurrentAudioCompressor) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ReencodeVideoClip", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.ReencodeVideoClip(sourceVideoClip, newVideoClip, includeVideoStream, includeAudioStream, useFrameGrabber, useCurrentVideoCompressor, useCurrentAudioCompressor);
-            return retVal;
+            return this.ocx.ReencodeVideoClip(sourceVideoClip, newVideoClip, includeVideoStream, includeAudioStream, useFrameGrabber, useCurrentVideoCompressor, useCurrentAudioCompressor);
         }
         
         /// <summary>
@@ -490,8 +456,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ResetVideoDeviceSettings", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.ResetVideoDeviceSettings();
-            return retVal;
+            return this.ocx.ResetVideoDeviceSettings();
         }
         
         /// <summary>
@@ -501,8 +466,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ResumeRecording", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.ResumeRecording();
-            return retVal;
+            return this.ocx.ResumeRecording();
         }
         
         /// <summary>
@@ -533,8 +497,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("StartSynchronized", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.StartSynchronized();
-            return retVal;
+            return this.ocx.StartSynchronized();
         }
         
         /// <summary>
@@ -544,8 +507,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("VideoCompressorIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.VideoCompressorIndex(param1);
-            return retVal;
+            return this.ocx.VideoCompressorIndex(param1);
         }
         
         /// <summary>
@@ -555,8 +517,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("VideoDeviceIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.VideoDeviceIndex(param1);
-            return retVal;
+            return this.ocx.VideoDeviceIndex(param1);
         }
         
         /// <summary>
@@ -566,8 +527,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("VideoFormatIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.VideoFormatIndex(param1);
-            return retVal;
+            return this.ocx.VideoFormatIndex(param1);
         }
         
         /// <summary>
@@ -577,8 +537,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("VideoInputIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.VideoInputIndex(param1);
-            return retVal;
+            return this.ocx.VideoInputIndex(param1);
         }
         
         /// <summary>
@@ -588,8 +547,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("VideoSizeIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.VideoSizeIndex(param1);
-            return retVal;
+            return this.ocx.VideoSizeIndex(param1);
         }
         
         /// <summary>
@@ -599,8 +557,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("VideoSubtypeIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.VideoSubtypeIndex(param1);
-            return retVal;
+            return this.ocx.VideoSubtypeIndex(param1);
         }
         
         /// <summary>
@@ -611,8 +568,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetRGBPixelAt", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.GetRGBPixelAt(x, y);
-            return retVal;
+            return this.ocx.GetRGBPixelAt(x, y);
         }
         
         /// <summary>
@@ -622,8 +578,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetPixelsDistance", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double retVal = this.ocx.GetPixelsDistance(x1, y1, x2, y2);
-            return retVal;
+            return this.ocx.GetPixelsDistance(x1, y1, x2, y2);
         }
         
         /// <summary>
@@ -634,8 +589,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVUMeterSetting", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            uint retVal = this.ocx.GetVUMeterSetting(channelIndex, vUMeterSetting);
-            return retVal;
+            return this.ocx.GetVUMeterSetting(channelIndex, vUMeterSetting);
         }
         
         /// <summary>
@@ -645,32 +599,28 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GraphState", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            Vidgrab_NET.TxGraphState retVal = this.ocx.GraphState();
-            return retVal;
+            return this.ocx.GraphState();
         }
         
         public virtual bool IsAudioDeviceConnected(int deviceIndex) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsAudioDeviceConnected", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsAudioDeviceConnected(deviceIndex);
-            return retVal;
+            return this.ocx.IsAudioDeviceConnected(deviceIndex);
         }
         
         public virtual bool IsAudioDeviceASoundCard(int deviceIndex) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsAudioDeviceASoundCard", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsAudioDeviceASoundCard(deviceIndex);
-            return retVal;
+            return this.ocx.IsAudioDeviceASoundCard(deviceIndex);
         }
         
         public virtual bool IsAudioRendererConnected(int rendererIndex) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsAudioRendererConnected", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsAudioRendererConnected(rendererIndex);
-            return retVal;
+            return this.ocx.IsAudioRendererConnected(rendererIndex);
         }
         
         /// <summary>
@@ -680,8 +630,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsCameraControlSettingAvailable", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsCameraControlSettingAvailable(setting);
-            return retVal;
+            return this.ocx.IsCameraControlSettingAvailable(setting);
         }
         
         /// <summary>
@@ -691,8 +640,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsDialogAvailable", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsDialogAvailable(dialog);
-            return retVal;
+            return this.ocx.IsDialogAvailable(dialog);
         }
         
         /// <summary>
@@ -703,8 +651,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsDirectX8OrHigherInstalled", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsDirectX8OrHigherInstalled();
-            return retVal;
+            return this.ocx.IsDirectX8OrHigherInstalled();
         }
         
         /// <summary>
@@ -715,8 +662,7 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsPlaylistActive", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsPlaylistActive();
-            return retVal;
+            return this.ocx.IsPlaylistActive();
         }
         
         /// <summary>
@@ -726,32 +672,28 @@ namespace AxVidgrab_NET {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsVideoQualitySettingAvailable", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsVideoQualitySettingAvailable(setting);
-            return retVal;
+            return this.ocx.IsVideoQualitySettingAvailable(setting);
         }
         
         public virtual bool IsVideoControlModeAvailable(Vidgrab_NET.TxVideoControl mode) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsVideoControlModeAvailable", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsVideoControlModeAvailable(mode);
-            return retVal;
+            return this.ocx.IsVideoControlModeAvailable(mode);
         }
         
         public virtual bool IsVMR9ImageAdjustmentAvailable(bool mainDisplay) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsVMR9ImageAdjustmentAvailable", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsVMR9ImageAdjustmentAvailable(mainDisplay);
-            return retVal;
+            return this.ocx.IsVMR9ImageAdjustmentAvailable(mainDisplay);
         }
         
         public virtual bool IsVideoDeviceConnected(int deviceIndex) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsVideoDeviceConnected", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.IsVideoDeviceConnected(deviceIndex);
-            return retVal;
+            return this.ocx.IsVideoDeviceConnected(deviceIndex);
         }
     }
 }
