@@ -43,7 +43,7 @@ namespace ZalvaBex.EncryptionLibrary
             sReturn = EncodingUtility.GetString(hashedResult, encodingResult);
 
             //strip off == from end of base64 strings, otherwise we need to encode on the ui
-            if (encodingResult == EncodingUtility.encodingOptions.Base64String && sReturn.Substring(sReturn.Length - 2).ToString().Equals("=="))
+            if (encodingResult == EncodingUtility.encodingOptions.Base64String && sReturn.Substring(sReturn.Length - 2).Equals("=="))
             {
                 sReturn = sReturn.Substring(0, sReturn.Length - 2);
             }
