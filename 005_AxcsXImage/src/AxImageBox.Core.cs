@@ -1,5 +1,5 @@
 /*
- * The wrapper's core slice: the hosted control (`ocx`), the CLSID it is created from, attaching
+ * The wrapper's core: the hosted control (`ocx`), the CLSID it is created from, attaching
  * the control's interface, the event sink that turns the control's events into the wrapper's 11
  * events, and those events' delegates and data.
  */
