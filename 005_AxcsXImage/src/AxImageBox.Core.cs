@@ -15,10 +15,10 @@ namespace AxcsXImage
         private csXImage.IImageBox ocx;
         private AxImageBoxEventMulticaster eventMulticaster;
         private AxHost.ConnectionPointCookie cookie;
-        private IImageBoxEvents_OnMouseMoveEventHandler a;
-        private IImageBoxEvents_OnMouseUpEventHandler b;
-        private IImageBoxEvents_OnMouseDownEventHandler c;
-        private EventHandler d, f, g, h, i, j, k, l;
+        private IImageBoxEvents_OnMouseMoveEventHandler onMouseMove;
+        private IImageBoxEvents_OnMouseUpEventHandler onMouseUp;
+        private IImageBoxEvents_OnMouseDownEventHandler onMouseDown;
+        private EventHandler onClick, onDblClick, onScroll, onAcquire, onAcquireCancel, onAcquireFinish, onDragDrop, onStartDragDrop;
 
         public AxImageBox() : base("96720bf5-776e-4336-813c-fc8cbecf25ee")
         {
@@ -47,17 +47,17 @@ namespace AxcsXImage
             catch (Exception) { }
         }
 
-        internal void RaiseOnOnMouseMove(object sender, IImageBoxEvents_OnMouseMoveEvent e) { a?.Invoke(sender, e); }
-        internal void RaiseOnOnMouseUp(object sender, IImageBoxEvents_OnMouseUpEvent e) { b?.Invoke(sender, e); }
-        internal void RaiseOnOnMouseDown(object sender, IImageBoxEvents_OnMouseDownEvent e) { c?.Invoke(sender, e); }
-        internal void RaiseOnOnClick(object sender, EventArgs e) { d?.Invoke(sender, e); }
-        internal void RaiseOnOnDblClick(object sender, EventArgs e) { f?.Invoke(sender, e); }
-        internal void RaiseOnOnScroll(object sender, EventArgs e) { g?.Invoke(sender, e); }
-        internal void RaiseOnOnAcquire(object sender, EventArgs e) { h?.Invoke(sender, e); }
-        internal void RaiseOnOnAcquireCancel(object sender, EventArgs e) { i?.Invoke(sender, e); }
-        internal void RaiseOnOnAcquireFinish(object sender, EventArgs e) { j?.Invoke(sender, e); }
-        internal void RaiseOnOnDragDrop(object sender, EventArgs e) { k?.Invoke(sender, e); }
-        internal void RaiseOnOnStartDragDrop(object sender, EventArgs e) { l?.Invoke(sender, e); }
+        internal void RaiseOnOnMouseMove(object sender, IImageBoxEvents_OnMouseMoveEvent e) { onMouseMove?.Invoke(sender, e); }
+        internal void RaiseOnOnMouseUp(object sender, IImageBoxEvents_OnMouseUpEvent e) { onMouseUp?.Invoke(sender, e); }
+        internal void RaiseOnOnMouseDown(object sender, IImageBoxEvents_OnMouseDownEvent e) { onMouseDown?.Invoke(sender, e); }
+        internal void RaiseOnOnClick(object sender, EventArgs e) { onClick?.Invoke(sender, e); }
+        internal void RaiseOnOnDblClick(object sender, EventArgs e) { onDblClick?.Invoke(sender, e); }
+        internal void RaiseOnOnScroll(object sender, EventArgs e) { onScroll?.Invoke(sender, e); }
+        internal void RaiseOnOnAcquire(object sender, EventArgs e) { onAcquire?.Invoke(sender, e); }
+        internal void RaiseOnOnAcquireCancel(object sender, EventArgs e) { onAcquireCancel?.Invoke(sender, e); }
+        internal void RaiseOnOnAcquireFinish(object sender, EventArgs e) { onAcquireFinish?.Invoke(sender, e); }
+        internal void RaiseOnOnDragDrop(object sender, EventArgs e) { onDragDrop?.Invoke(sender, e); }
+        internal void RaiseOnOnStartDragDrop(object sender, EventArgs e) { onStartDragDrop?.Invoke(sender, e); }
     }
 
     // Forwards the control's event callbacks to the owning AxImageBox.

@@ -355,12 +355,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.a += value;
+				this.onMouseMove += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.a -= value;
+				this.onMouseMove -= value;
 			}
 		}
 
@@ -369,12 +369,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.b += value;
+				this.onMouseUp += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.b -= value;
+				this.onMouseUp -= value;
 			}
 		}
 
@@ -383,12 +383,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.c += value;
+				this.onMouseDown += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.c -= value;
+				this.onMouseDown -= value;
 			}
 		}
 
@@ -397,12 +397,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.d += value;
+				this.onClick += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.d -= value;
+				this.onClick -= value;
 			}
 		}
 
@@ -411,12 +411,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.f += value;
+				this.onDblClick += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.f -= value;
+				this.onDblClick -= value;
 			}
 		}
 
@@ -425,12 +425,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.g += value;
+				this.onScroll += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.g -= value;
+				this.onScroll -= value;
 			}
 		}
 
@@ -439,12 +439,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.h += value;
+				this.onAcquire += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.h -= value;
+				this.onAcquire -= value;
 			}
 		}
 
@@ -453,12 +453,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.i += value;
+				this.onAcquireCancel += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.i -= value;
+				this.onAcquireCancel -= value;
 			}
 		}
 
@@ -467,12 +467,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.j += value;
+				this.onAcquireFinish += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.j -= value;
+				this.onAcquireFinish -= value;
 			}
 		}
 
@@ -481,12 +481,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.k += value;
+				this.onDragDrop += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.k -= value;
+				this.onDragDrop -= value;
 			}
 		}
 
@@ -495,12 +495,12 @@ namespace AxcsXImage
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				this.l += value;
+				this.onStartDragDrop += value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				this.l -= value;
+				this.onStartDragDrop -= value;
 			}
 		}
 
