@@ -347,7 +347,7 @@ namespace AxcsXImage
 			{
 				throw new AxHost.InvalidActiveXStateException("get_TwainResAllowedValue", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			return (double)this.ocx.get_TwainResAllowedValue(index);
+			return this.ocx.get_TwainResAllowedValue(index);
 		}
 
 		public event IImageBoxEvents_OnMouseMoveEventHandler OnMouseMove
@@ -861,7 +861,7 @@ namespace AxcsXImage
 			{
 				throw new AxHost.InvalidActiveXStateException("RGBToHue", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			return (double)this.ocx.RGBToHue(color);
+			return this.ocx.RGBToHue(color);
 		}
 
 		public virtual double RGBToLightness(uint color)
@@ -870,7 +870,7 @@ namespace AxcsXImage
 			{
 				throw new AxHost.InvalidActiveXStateException("RGBToLightness", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			return (double)this.ocx.RGBToLightness(color);
+			return this.ocx.RGBToLightness(color);
 		}
 
 		public virtual double RGBToSaturation(uint color)
@@ -879,7 +879,7 @@ namespace AxcsXImage
 			{
 				throw new AxHost.InvalidActiveXStateException("RGBToSaturation", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			return (double)this.ocx.RGBToSaturation(color);
+			return this.ocx.RGBToSaturation(color);
 		}
 	}
 }

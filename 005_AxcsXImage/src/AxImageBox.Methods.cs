@@ -3,7 +3,7 @@
  * palette and pixel access, drawing, PDF and TIFF building, printing, capture and upload. Every
  * method follows one path. It checks `ocx`, throws if `ocx` is null, and otherwise forwards its
  * arguments unchanged and returns whatever `ocx` returns. The only changes on the way are colour
- * conversion in two getters, a double cast and zero-filled out parameters. The class keeps no
+ * conversion in two getters and zero-filled out parameters. The class keeps no
  * state of its own, so multi-step sequences such as adding pages and then writing a file are not
  * enforced or tracked here.
  */
@@ -254,9 +254,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("RationalToReal", ActiveXInvokeKind.MethodInvoke);
             }
-            // The explicit conversion means the caller always receives a `double`, whatever type
-            // `ocx` declares for this result.
-            double returnValue = (double)ocx.RationalToReal(value);
+            double returnValue = ocx.RationalToReal(value);
             return returnValue;
         }
 

@@ -495,7 +495,7 @@ namespace AxcsXImage
 				if ((this.ocx == null)) {
 					throw new AxHost.InvalidActiveXStateException("BackgroundColor", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
-				return ((Color)(AxHost.GetColorFromOleColor(this.ocx.BackgroundColor)));
+				return AxHost.GetColorFromOleColor(this.ocx.BackgroundColor);
 			}
 			set {
 				if ((this.ocx == null)) {
@@ -513,7 +513,7 @@ namespace AxcsXImage
 				if ((this.ocx == null)) {
 					throw new AxHost.InvalidActiveXStateException("TransparentColor", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
-				return ((Color)(AxHost.GetColorFromOleColor(this.ocx.TransparentColor)));
+				return AxHost.GetColorFromOleColor(this.ocx.TransparentColor);
 			}
 			set {
 				if ((this.ocx == null)) {
