@@ -43,8 +43,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ImageCount", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.ImageCount(fileName);
-            return returnValue;
+            return ocx.ImageCount(fileName);
         }
 
 
@@ -58,8 +57,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ImageCountBinary", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.ImageCountBinary(format, oLEInput);
-            return returnValue;
+            return ocx.ImageCountBinary(format, oLEInput);
         }
 
 
@@ -73,8 +71,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_TwainFileFormatAllowed", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.get_TwainFileFormatAllowed(fileType);
-            return returnValue;
+            return ocx.get_TwainFileFormatAllowed(fileType);
         }
 
 
@@ -107,10 +104,9 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_PaletteEntry", ActiveXInvokeKind.MethodInvoke);
             }
-            uint returnValue = ocx.get_PaletteEntry(index);
             // `AxHost.GetColorFromOleColor` reads the uint in the OLE layout, with red in the low
             // byte. For example, 0x000000FF becomes a `Color` with R=255, G=0 and B=0.
-            return GetColorFromOleColor(returnValue);
+            return GetColorFromOleColor(ocx.get_PaletteEntry(index));
         }
 
         /// <summary>
@@ -138,8 +134,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ColorIndex", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.ColorIndex(color);
-            return returnValue;
+            return ocx.ColorIndex(color);
         }
 
 
@@ -153,8 +148,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("FindUnusedColor", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.FindUnusedColor();
-            return returnValue;
+            return ocx.FindUnusedColor();
         }
 
 
@@ -168,8 +162,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("CopyBinaryFromURL", ActiveXInvokeKind.MethodInvoke);
             }
-            object returnValue = ocx.CopyBinaryFromURL(uRL);
-            return returnValue;
+            return ocx.CopyBinaryFromURL(uRL);
         }
 
 
@@ -183,8 +176,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_PixelArray", ActiveXInvokeKind.MethodInvoke);
             }
-            object returnValue = ocx.get_PixelArray(row);
-            return returnValue;
+            return ocx.get_PixelArray(row);
         }
 
         public virtual void set_PixelArray(int row, object value)
@@ -217,8 +209,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("LoadDialog", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.LoadDialog();
-            return returnValue;
+            return ocx.LoadDialog();
         }
 
 
@@ -232,8 +223,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ExifDelete", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.ExifDelete(name);
-            return returnValue;
+            return ocx.ExifDelete(name);
         }
 
 
@@ -243,8 +233,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ExifSetAttribute", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.ExifSetAttribute(name, value);
-            return returnValue;
+            return ocx.ExifSetAttribute(name, value);
         }
 
 
@@ -254,8 +243,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("RationalToReal", ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = ocx.RationalToReal(value);
-            return returnValue;
+            return ocx.RationalToReal(value);
         }
 
 
@@ -270,8 +258,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ExifDateToString", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ocx.ExifDateToString(value);
-            return returnValue;
+            return ocx.ExifDateToString(value);
         }
 
 
@@ -281,8 +268,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ExifStringToDate", ActiveXInvokeKind.MethodInvoke);
             }
-            DateTime returnValue = ocx.ExifStringToDate(value);
-            return returnValue;
+            return ocx.ExifStringToDate(value);
         }
 
 
@@ -295,8 +281,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ExifAttributeName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ocx.ExifAttributeName(tag);
-            return returnValue;
+            return ocx.ExifAttributeName(tag);
         }
 
 
@@ -310,8 +295,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ExifDataCount", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.ExifDataCount(name);
-            return returnValue;
+            return ocx.ExifDataCount(name);
         }
 
 
@@ -321,8 +305,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ExifDataType", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.ExifDataType(name);
-            return returnValue;
+            return ocx.ExifDataType(name);
         }
 
 
@@ -346,8 +329,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("SaveDialog", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.SaveDialog();
-            return returnValue;
+            return ocx.SaveDialog();
         }
 
 
@@ -361,8 +343,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("ResizeFit", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.ResizeFit(maxWidth, maxHeight);
-            return returnValue;
+            return ocx.ResizeFit(maxWidth, maxHeight);
         }
 
 
@@ -386,8 +367,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_ColorCount", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.get_ColorCount(color);
-            return returnValue;
+            return ocx.get_ColorCount(color);
         }
 
 
@@ -497,8 +477,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_PrinterName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ocx.get_PrinterName(index);
-            return returnValue;
+            return ocx.get_PrinterName(index);
         }
 
 
@@ -508,8 +487,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("SelectPrinterByName", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.SelectPrinterByName(name);
-            return returnValue;
+            return ocx.SelectPrinterByName(name);
         }
 
 
@@ -677,8 +655,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_TwainDeviceName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ocx.get_TwainDeviceName(index);
-            return returnValue;
+            return ocx.get_TwainDeviceName(index);
         }
 
 
@@ -688,8 +665,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("SelectTwainDevice", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.SelectTwainDevice();
-            return returnValue;
+            return ocx.SelectTwainDevice();
         }
 
 
@@ -703,8 +679,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_TwainUnitsAllowed", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.get_TwainUnitsAllowed(unitType);
-            return returnValue;
+            return ocx.get_TwainUnitsAllowed(unitType);
         }
 
 
@@ -714,8 +689,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_TwainPixelTypeAllowed", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.get_TwainPixelTypeAllowed(pixType);
-            return returnValue;
+            return ocx.get_TwainPixelTypeAllowed(pixType);
         }
 
 
@@ -729,8 +703,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("PostImage", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.PostImage(uRL, fileName, formVarName, fileType);
-            return returnValue;
+            return ocx.PostImage(uRL, fileName, formVarName, fileType);
         }
 
 
@@ -754,8 +727,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_ExifValueByIndex", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ocx.get_ExifValueByIndex(index);
-            return returnValue;
+            return ocx.get_ExifValueByIndex(index);
         }
 
 
@@ -765,8 +737,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_ExifValueByName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ocx.get_ExifValueByName(name);
-            return returnValue;
+            return ocx.get_ExifValueByName(name);
         }
 
 
@@ -776,8 +747,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_ExifName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ocx.get_ExifName(index);
-            return returnValue;
+            return ocx.get_ExifName(index);
         }
 
 
@@ -825,8 +795,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_TextWidth", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.get_TextWidth(textString);
-            return returnValue;
+            return ocx.get_TextWidth(textString);
         }
 
 
@@ -836,8 +805,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_TextHeight", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.get_TextHeight(textString);
-            return returnValue;
+            return ocx.get_TextHeight(textString);
         }
 
 
@@ -850,8 +818,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("AutoScale", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ocx.AutoScale();
-            return returnValue;
+            return ocx.AutoScale();
         }
 
 
@@ -889,8 +856,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_FFO_Keywords", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ocx.get_FFO_Keywords(index);
-            return returnValue;
+            return ocx.get_FFO_Keywords(index);
         }
 
         public virtual void set_FFO_Keywords(int index, string value)
@@ -913,8 +879,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("FFO_KeywordsAdd", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.FFO_KeywordsAdd(keyword);
-            return returnValue;
+            return ocx.FFO_KeywordsAdd(keyword);
         }
 
 
@@ -958,8 +923,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_FFO_SuppCat", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ocx.get_FFO_SuppCat(index);
-            return returnValue;
+            return ocx.get_FFO_SuppCat(index);
         }
 
         public virtual void set_FFO_SuppCat(int index, string value)
@@ -978,8 +942,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("FFO_SuppCatAdd", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.FFO_SuppCatAdd(cat);
-            return returnValue;
+            return ocx.FFO_SuppCatAdd(cat);
         }
 
 
@@ -1056,8 +1019,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("PrintImage", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ocx.PrintImage();
-            return returnValue;
+            return ocx.PrintImage();
         }
 
 
@@ -1161,8 +1123,7 @@ namespace AxcsXImage
             {
                 throw new InvalidActiveXStateException("get_PixelColor", ActiveXInvokeKind.MethodInvoke);
             }
-            uint returnValue = ocx.get_PixelColor(x, y);
-            return GetColorFromOleColor(returnValue);
+            return GetColorFromOleColor(ocx.get_PixelColor(x, y));
         }
 
         /// <summary>
