@@ -457,7 +457,7 @@ namespace AxcsXImage
         /// The index is 16-bit, so a caller holding an int must cast it. Values outside -32768 to
         /// 32767 will not fit.
         /// </summary>
-        public virtual void AddCursor(Int16 index, string fileName)
+        public virtual void AddCursor(short index, string fileName)
         {
             if (ocx == null)
             {
@@ -599,9 +599,9 @@ namespace AxcsXImage
 
         /// <summary>
         /// The argument order is left, right, top, bottom. This is easy to confuse with the more
-        /// common left, top, right, bottom. `System.Double` is the same type as `double`.
+        /// common left, top, right, bottom.
         /// </summary>
-        public virtual void SetTwainLayout(System.Double left, System.Double right, System.Double top, System.Double bottom)
+        public virtual void SetTwainLayout(double left, double right, double top, double bottom)
         {
             if (ocx == null)
             {
@@ -718,10 +718,10 @@ namespace AxcsXImage
 
 
         /// <summary>
-        /// `Int32` is the same type as `int`. The index is forwarded without a range check, as in
+        /// The index is forwarded without a range check, as in
         /// `get_ExifName`.
         /// </summary>
-        public virtual string get_ExifValueByIndex(Int32 index)
+        public virtual string get_ExifValueByIndex(int index)
         {
             if (ocx == null)
             {
@@ -741,7 +741,7 @@ namespace AxcsXImage
         }
 
 
-        public virtual string get_ExifName(Int32 index)
+        public virtual string get_ExifName(int index)
         {
             if (ocx == null)
             {
