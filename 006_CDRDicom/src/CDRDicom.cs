@@ -248,13 +248,13 @@ namespace CDRDicom
         public int m_dwCookie;
 
         // Methods
-        public void OnAcquireImage(object a)
+        public void OnAcquireImage(object image)
         {
             // A call for an event this helper was not created for finds its delegate null and goes
             // no further.
             if (m_OnAcquireImageDelegate != null)
             {
-                m_OnAcquireImageDelegate(a);
+                m_OnAcquireImageDelegate(image);
             }
         }
 
@@ -550,21 +550,21 @@ namespace CDRDicom
         public int m_dwCookie;
 
         // Methods
-        public void OnNewExam(object a)
+        public void OnNewExam(object Study)
         {
             // Passes the server's Study object straight to the handler when this helper was made
             // for OnNewExam.
             if (m_OnNewExamDelegate != null)
             {
-                m_OnNewExamDelegate(a);
+                m_OnNewExamDelegate(Study);
             }
         }
 
-        public void OnOpenPatient(object a)
+        public void OnOpenPatient(object Patient)
         {
             if (m_OnOpenPatientDelegate != null)
             {
-                m_OnOpenPatientDelegate(a);
+                m_OnOpenPatientDelegate(Patient);
             }
         }
 
