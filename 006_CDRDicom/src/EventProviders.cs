@@ -1,4 +1,4 @@
-// Rest of the two event providers: the cleanup their Dispose runs (unadvise every sink, release the point).
+// The finalizers of the two event providers, which their Dispose also runs: unadvise every sink, release the point.
 using System;
 using System.Runtime.InteropServices;
 using System.Runtime.InteropServices.ComTypes;
