@@ -30,11 +30,9 @@ namespace AlarmLib
         void Init()
         {
             System.Guid IID__DAlarmEvents = new System.Guid("7A5C88A2-AB5A-101D-85F5-6EBA1EE93AF4");
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint pConnectionPoint = null;
             // Asks the container given to the constructor for the connection point of the event
             // interface identified by this IID.
-            m_ConnectionPointContainer.FindConnectionPoint(ref IID__DAlarmEvents, out pConnectionPoint);
-            m_ConnectionPoint = pConnectionPoint;
+            m_ConnectionPointContainer.FindConnectionPoint(ref IID__DAlarmEvents, out m_ConnectionPoint);
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
