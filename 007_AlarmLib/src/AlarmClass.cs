@@ -27,7 +27,7 @@ namespace AlarmLib
 
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(4)]
-        public virtual extern void set_AlarmTime(int index, [MarshalAs(UnmanagedType.BStr)] string param0);
+        public virtual extern void set_AlarmTime(int index, [MarshalAs(UnmanagedType.BStr)] string alarmTime);
 
         public virtual extern event _DAlarmEvents_AlarmEventHandler Alarm;
 

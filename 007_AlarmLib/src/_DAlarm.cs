@@ -26,7 +26,7 @@ namespace AlarmLib
 
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(4)]
-        void set_AlarmTime(int index, [MarshalAs(UnmanagedType.BStr)] string param0);
+        void set_AlarmTime(int index, [MarshalAs(UnmanagedType.BStr)] string alarmTime);
 
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(3)]

@@ -10,19 +10,19 @@ namespace AlarmLib
         public _DAlarmEvents_NewDateEventHandler m_NewDateDelegate;
         public int m_dwCookie;
 
-        public void Alarm(ref int a, ref string b)
+        public void Alarm(ref int AlarmIndex, ref string TimeNow)
         {
             if (m_AlarmDelegate != null)
             {
-                m_AlarmDelegate(ref a, ref b);
+                m_AlarmDelegate(ref AlarmIndex, ref TimeNow);
                 return;
             }
         }
-        public void NewDate(ref string a)
+        public void NewDate(ref string DateNow)
         {
             if (m_NewDateDelegate != null)
             {
-                m_NewDateDelegate(ref a);
+                m_NewDateDelegate(ref DateNow);
                 return;
             }
         }
