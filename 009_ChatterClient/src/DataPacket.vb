@@ -16,9 +16,7 @@ Public Class DataPacket
     Default Public ReadOnly Property Arguments(ByVal count As Integer) As String()
         Get
             Dim separator() As Char = {" "c}
-            Dim array() As String = _other.Split(separator, count)
-
-            Return array
+            Return _other.Split(separator, count)
         End Get
     End Property
 
