@@ -88,7 +88,7 @@ Partial Class MyApplication
         Using bm As New Bitmap(rect.Width, rect.Height)
 
             ' Now create a Graphics object from the image.
-            Using gr As Object = Graphics.FromImage(bm)
+            Using gr As Graphics = Graphics.FromImage(bm)
 
                 ' Copy the main form to a new Bitmap.
                 gr.CopyFromScreen( _
