@@ -70,7 +70,7 @@ Public Class ChatWindowTests
         End Using
     End Sub
 
-    ' 9b: the application's handler mails the screenshot (here no server takes it) and asks
+    ' The application's handler mails the screenshot (here no server takes it) and asks
     ' Abort/Retry/Ignore; then it lets go of error.jpg, which the next error writes again.
     <Fact>
     Public Sub UnhandledErrorHandlerLetsGoOfTheScreenshot()
