@@ -383,7 +383,7 @@ DBClosed:
     ''' error report and does not follow execution order.
     ''' </summary>
     Private Sub TestPriKey()
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
         Using oConnect11 As New System.Data.OleDb.OleDbConnection(OleConn.ConnectionString())
             oConnect11.Open()
             iC = 1
@@ -519,7 +519,7 @@ DBClosed:
             oConnect9.Close()
         End Using
         Exit Sub
-L0:
+ErrorHandler:
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         If InStr(Err.Description, "already") Then Resume Next
         ' iC is set only after a successful Open, so it names the last table reached, or keeps its
