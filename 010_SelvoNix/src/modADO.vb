@@ -1269,9 +1269,9 @@ Module modADO
 
     Public Function GetKbytes(ByVal amount As Integer) As String
         Try
-            ' WM_USER is 1024, so this converts bytes to whole kilobytes. For example, 2048000
+            ' This converts bytes to whole kilobytes. For example, 2048000
             ' bytes becomes 2000, shown as "2,000K".
-            amount = amount \ WM_USER
+            amount = amount \ 1024
             GetKbytes = VB6.Format(amount, "###,###,###K")
         Catch
         End Try
