@@ -150,7 +150,7 @@ Module modFiller
             Using cnct = New OleDb.OleDbConnection(OleConn.ConnectionString)
                 cnct.Open()
                 Using cmd = New OleDb.OleDbCommand("Select Memo22 FROM tblPref WHERE ID = 1", cnct)
-                    s = CStr(cmd.ExecuteScalar().ToString & "")
+                    s = cmd.ExecuteScalar().ToString & ""
                 End Using
                 cnct.Close()
             End Using
@@ -188,9 +188,8 @@ Module modFiller
     End Function
 
     Private Function StringToInteger(ByVal S As String) As Integer
-        Dim str As String = S
         Dim result As Integer = 0
-        If Integer.TryParse(str, result) Then
+        If Integer.TryParse(S, result) Then
             Return CInt(S)
         Else
             Return &HFFFFFF
