@@ -683,11 +683,11 @@ Module modADO
 
     Public Function ConnectString() As String
         Dim vers As String
-        Dim Vers2 As String = ""
+        Dim sSqlServ As String = ""
         Dim OS As Integer
         vers = My.Computer.Info.OSVersion
         OS = CInt(Left(vers, 1))
-        Dim bExist As Boolean
+        Dim bNetDrive As Boolean
         Dim srdTxt As System.IO.StreamReader
         Try
             sDataPath = "C:\users\public"
@@ -721,13 +721,13 @@ Module modADO
                 ' Only the first line of sql.txt is read, and it becomes the Server= value below.
                 bSQLSer = True
                 srdTxt = New StreamReader(sDBPath & "sql.txt")
-                Vers2 = srdTxt.ReadLine.Trim
+                sSqlServ = srdTxt.ReadLine.Trim
                 srdTxt.Close()
             Else
                 bSQLSer = False
             End If
-            bExist = IsNetworkDrive(sDBDrive)
-            If bExist = False Then
+            bNetDrive = IsNetworkDrive(sDBDrive)
+            If bNetDrive = False Then
                 sServer = "Server"
             Else
                 sServer = "Client"
@@ -759,7 +759,7 @@ Module modADO
                 ' With SQL Server, OleConn is blanked, so code that uses OleConn must check
                 ' bSQLSer first. The function's return value is only assigned in the Jet branch,
                 ' so here it returns Nothing.
-                SqlConn.ConnectionString = "Server=" & Vers2 & ";Database=ace;MultipleActiveResultSets=True;Integrated Security=False;Persist Security Info=true;User ID=YOUR_USER_ID;Password=YOUR_PASSWORD;"
+                SqlConn.ConnectionString = "Server=" & sSqlServ & ";Database=ace;MultipleActiveResultSets=True;Integrated Security=False;Persist Security Info=true;User ID=YOUR_USER_ID;Password=YOUR_PASSWORD;"
                 OleConn.ConnectionString = ""
             End If
 
