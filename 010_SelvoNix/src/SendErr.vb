@@ -7,11 +7,11 @@ Public Class SendErr
 
             Dim sPlainBody As String
             Dim mailbody As AlternateView
-            Dim HTMLbody As String
+            Dim sMediaType As String
             Using Obj As New MailMessage("reports@vendor.example", "reports@vendor.example")
 
             Obj.Subject = "Compacting good" & strPracName & "  " & strPracZip & " " & iBuildNo & "  " & iMemory & " MB"
-            HTMLbody = "text/html"
+            sMediaType = "text/html"
 
             Dim B As StringBuilder = New StringBuilder
             With B
@@ -27,7 +27,7 @@ Public Class SendErr
             End With
             sPlainBody = B.ToString
             Obj.Body = sPlainBody
-            mailbody = AlternateView.CreateAlternateViewFromString(sPlainBody, Nothing, HTMLbody)
+            mailbody = AlternateView.CreateAlternateViewFromString(sPlainBody, Nothing, sMediaType)
             Obj.AlternateViews.Add(mailbody)
 
             Using SmtpMail As New SmtpClient(My.Settings.SMTPServerName)
