@@ -60,7 +60,7 @@ Public Class SelvoNixBackupTests
         End Using
     End Function
 
-    ' 10c, 10d, 10g: Backup now, Access branch, with the code's own waits (about 2.5 minutes), on
+    ' Backup now, Access branch, with the code's own waits (about 2.5 minutes), on
     ' the preferences that loading the form read from the database; its name's extension is in
     ' capitals, as Windows may keep it.
     <Fact>
@@ -91,7 +91,7 @@ Public Class SelvoNixBackupTests
         Assert.True(WaitFor(Function() SinkLog().Contains(practice & " - Primary key problem. 4"), 10))
     End Sub
 
-    ' 10c: once the maintenance date (Text3) has passed, Backup now copies the database and stops:
+    ' Once the maintenance date (Text3) has passed, Backup now copies the database and stops:
     ' no compaction, no archive, no upload; the clients may come back.
     <Fact>
     Public Sub BackupNowStopsAfterTheCopyOnceMaintenanceHasExpired()
@@ -109,7 +109,7 @@ Public Class SelvoNixBackupTests
         Assert.False(File.Exists("C:\Data\stop.txt"))
     End Sub
 
-    ' 10d: Compress and Upload archives the file with the password and uploads the archive.
+    ' Compress and Upload archives the file with the password and uploads the archive.
     <Fact>
     Public Sub CompressAndUploadArchivesAndUploads()
         Dim content As String = "backup " & Now.Ticks
@@ -124,7 +124,7 @@ Public Class SelvoNixBackupTests
         Assert.Equal(File.ReadAllBytes("c:\ACERemind\" & m_Archive), S3Object(modADO.strPracName, modADO.strPracPhn))
     End Sub
 
-    ' 10d, 10g: an upload that fails (no S3 server there) is reported, not shown as done.
+    ' An upload that fails (no S3 server there) is reported, not shown as done.
     <Fact>
     Public Sub FailedUploadIsReportedNotShownAsDone()
         Touch("C:\aceremind\ace.bku", "backup")
@@ -155,7 +155,6 @@ Public Class SelvoNixBackupTests
         Assert.ThrowsAny(Of Exception)(Sub() modFiller.UploadFile("upload.bin", "ftp://127.0.0.1:2121/", "selvonix", "wrong"))
     End Sub
 
-    ' 10g
     <Fact>
     Public Sub SendErrorDeliversToSink()
         Dim body As String = "report " & Guid.NewGuid().ToString("N")

@@ -121,7 +121,7 @@ Public Class SelvoNixTests
         SaveSetting("ACE Dental", "Settings", "DBName", "C:\Data\ace.mdb")
     End Sub
 
-    ' 10a, 10h: hidden at start; Show.txt shows it on Timer2's tick, loading it (which makes the
+    ' Hidden at start; Show.txt shows it on Timer2's tick, loading it (which makes the
     ' Startup shortcut); Hide deletes Show.txt and hides it again.
     <Fact>
     Public Sub StartsHiddenShowTxtShowsItAndHideHidesIt()
@@ -146,7 +146,7 @@ Public Class SelvoNixTests
         Assert.False(f.Visible)
     End Sub
 
-    ' 10a, 10g: the first tick of the hidden form's timer loads the preferences from the database
+    ' The first tick of the hidden form's timer loads the preferences from the database
     ' and logs it.
     <Fact>
     Public Sub FirstTimerTickRunsSubLoad()
@@ -161,7 +161,7 @@ Public Class SelvoNixTests
         Assert.Equal("5550104321", modADO.strPracPhn)
     End Sub
 
-    ' 10b: Save keeps the time; the next start shows it again.
+    ' Save keeps the time; the next start shows it again.
     <Fact>
     Public Sub SavedBackupTimeComesBackOnNextStart()
         Dim f As frmBackup = Form
@@ -179,7 +179,6 @@ Public Class SelvoNixTests
         Assert.False(f.RadioButton1.Checked)
     End Sub
 
-    ' 10e
     <Fact>
     Public Sub ForceWritesStopTxtInDatabaseFolder()
         Dim f As frmBackup = Form
@@ -188,7 +187,7 @@ Public Class SelvoNixTests
         Assert.True(File.Exists("C:\Data\stop.txt"))
     End Sub
 
-    ' 10f: the preferences reload through Main from the picked file; the next Main (start, DOpen)
+    ' The preferences reload through Main from the picked file; the next Main (start, DOpen)
     ' goes back through ConnectString's setting.
     <Fact>
     Public Sub OpenFilePicksDatabaseAndReloadsPreferences()
